@@ -1,0 +1,56 @@
+Partial Class frmTableauxOGParametrage
+    Inherits modTooltipAide
+
+    Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents CtrlParamManuel As ctrlBoutonEncadre
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents btnParamDefautOG24 As System.Windows.Forms.Button
+    Friend WithEvents btnParamDefautOG27 As System.Windows.Forms.Button
+    Friend WithEvents btnParamDefautOG31 As System.Windows.Forms.Button
+    Friend WithEvents CtrlDeuxBoutons1 As ctrlDeuxBoutons
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cAZ4 As ctrlListe
+    Friend WithEvents cAZ3 As ctrlListe
+    Friend WithEvents cAZ2 As ctrlListe
+    Friend WithEvents cAZ1 As ctrlListe
+    Friend WithEvents cBC4 As ctrlListe
+    Friend WithEvents cBC3 As ctrlListe
+    Friend WithEvents cBC2 As ctrlListe
+    Friend WithEvents cBC1 As ctrlListe
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents c24EN As ctrlListe
+    Friend WithEvents c24EG As ctrlListe
+    Friend WithEvents c24ED As ctrlListe
+    Friend WithEvents c24EA As ctrlListe
+    Friend WithEvents c24DX As ctrlListe
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents c24ER As ctrlListe
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents c24FR As ctrlListe
+    Friend WithEvents c24FK As ctrlListe
+    Friend WithEvents c24FD3 As ctrlListe
+    Friend WithEvents c24FD2 As ctrlListe
+    Friend WithEvents c24FD1 As ctrlListe
+    Friend WithEvents c24FA As ctrlListe
+    Friend WithEvents c24EU As ctrlListe
+    Friend WithEvents balctp0 As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FichierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuitterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemisesEnBanqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TierspayantEtPaiementsDifférésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImmobilisationsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatistiquesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SystèmeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OutilsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DéveloppementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ValidationDuBrouillardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PointageCaisseEtBanquesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DépensesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActesMédicauxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutresrecettesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VirementsinternesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransfertsDeCompteÀCompteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VisualisationsDeContrôleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditionsDeContrôleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ConsultationsÉcranToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JournauxEtLivresComptablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DéclarationFiscale2035ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BalancesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AnalysesAnnuellesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClôtureAnnuelleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents QuitterAg2035ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InterrogationParcompteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RechercheDécrituresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChèquesEtCartesBancairesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EspècesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SuiviEttraitementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SuiviEtTraitementNOEMIEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditionDesTierspayantDusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DépensesComptabiliséesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActesMédicauxComptabilisésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutresrecettesComptabiliséesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,2 @@
+Partial Class dtsTableauOG31
+End Class

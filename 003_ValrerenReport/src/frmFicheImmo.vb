@@ -1,0 +1,96 @@
+Imports Microsoft.Reporting.WinForms
+Imports System.ComponentModel
+Imports Valreren.Kernel
+
+Public Class frmFicheImmo
+    Private m_ModeImpression As OutilsReport.eModeImpression
+    Private m_IsLoaded As Boolean = False
+    Private m_CallingForm As Form
+    Public NoRecord As Boolean = False
+    Private m_exercice As DateTime
+    Private m_nofiche As Long
+
+    Private m_nbreg, m_nbpatients, m_compterubrique As Integer
+
+    Public Sub New(ModeImpression As OutilsReport.eModeImpression, CallingForm As Form, exercice As DateTime, Optional nofiche As Long = 0)
+        InitializeComponent()
+        m_ModeImpression = ModeImpression
+        m_CallingForm = CallingForm
+        m_exercice = exercice
+        m_nofiche = nofiche
+
+        Dim f As Form = OutilsEcran.OuvrirFenetreAttente(Ressources.LireChaine("Msg000019", False), "")
+        ChargementDonnees()
+        OutilsEcran.FermerFenetreAttente(f)
+    End Sub
+
+    Private Sub frmFicheImmo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ReportViewer1.CancelRendering(-1)
+        OutilsReport.EnregistrerParametresReportviewer(ReportViewer1)
+    End Sub
+
+
+    Private Sub rptficheimmo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        OutilsReport.InitialiserFenetreReport(Me, ReportViewer1)
+        CancelButton = Button1
+        InitialiserReportViewer()
+        ' Must be set before RefreshReport, or RenderingBegin cancels that render.
+        m_IsLoaded = True
+        ReportViewer1.RefreshReport()
+    End Sub
+
+    Private Sub InitialiserReportViewer()
+        ' Five slots, 0 to 4; only 3 and 4 are set here.
+        Dim tabParametre(4) As ReportParameter
+        OutilsReport.InitialiserReportViewer(ReportViewer1)
+        OutilsReport.ChargerParametresStandard(tabParametre)
+
+        Dim str As String = Ressources.LireChaine("rptTitre00023", False)
+        tabParametre(3) = New ReportParameter("TITRE", str)
+
+        tabParametre(4) = New ReportParameter("TITRE2", Ressources.LireChaine("rptLib00017", False))
+
+        ReportViewer1.LocalReport.SetParameters(tabParametre)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ReportViewer1.CancelRendering(-1)
+        Me.Close()
+    End Sub
+
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+
+        If m_ModeImpression = OutilsReport.eModeImpression.Imprimer Then
+            Try
+
+                ' Stopped before the modal print dialog so further ticks cannot open a second one;
+                ' if printing throws, the timer is restarted and retries every 300 ms.
+                Timer1.Enabled = False
+                ReportViewer1.PrintDialog()
+                Me.Close()
+
+            Catch ex As Exception
+                Timer1.Enabled = True
+
+            End Try
+        End If
+
+    End Sub
+
+    Private Sub ReportViewer1_RenderingBegin(sender As Object, e As CancelEventArgs) Handles ReportViewer1.RenderingBegin
+        ' Blocks any render that starts before Load has set the report parameters; the render from
+        ' RefreshReport in Load is the first one allowed through.
+        e.Cancel = Not m_IsLoaded
+    End Sub
+
+    Private Sub ReportViewer1_RenderingComplete(sender As Object, e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
+        If NoRecord Then
+            Me.Close()
+        End If
+        If m_IsLoaded Then
+            ' Printing starts only after a render has completed.
+            Timer1.Enabled = True
+        End If
+    End Sub
+
+End Class
