@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Shared state between the reports. EdiBal1 must run first: EdiBal2 reads wfbal1, wfbal2 and

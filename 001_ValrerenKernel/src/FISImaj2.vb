@@ -8,7 +8,7 @@ Public Module FISImaj2
 		If iUtilisateur.UtilisateurDemo Or iUtilisateur.Numero <= 0 Then
 			Return False
 		End If
-		Dim cheminFISImaj2 As String = iSysteme.CheminApplication()
+		Dim cheminFISImaj2 As String = iSysteme.CheminApplication
 		OutilsConv.AjouterAntislash(cheminFISImaj2)
 		cheminFISImaj2 &= "FISImaj2.exe"
 		If Not File.Exists(cheminFISImaj2) Then
@@ -36,7 +36,7 @@ Public Module FISImaj2
 								nomFichierMAJ = Path.GetFileName(nomFichierMAJ)
 								If Path.GetExtension(nomFichierMAJ).ToLower <> ".exe" Then
 									Dim exeFileMAJ As String = Path.GetFileNameWithoutExtension(nomFichierMAJ) & ".exe"
-									Dim workdir As String = iSysteme.DossierFISImaj()
+									Dim workdir As String = iSysteme.DossierFISImaj
 									OutilsConv.AjouterAntislash(workdir)
 									Try
 										If File.Exists(workdir & exeFileMAJ) Then File.Delete(workdir & exeFileMAJ)
@@ -48,7 +48,7 @@ Public Module FISImaj2
 								OutilsDev.Journal("Demarrage de la mise a jour de l'application avec le fichier " & nomFichierMAJ, True)
 								Dim psi As New ProcessStartInfo()
 								psi.FileName = cheminFISImaj2
-								psi.WorkingDirectory = iSysteme.CheminApplication()
+								psi.WorkingDirectory = iSysteme.CheminApplication
 								psi.Arguments = nomFichierMAJ
 								Process.Start(psi)
 								Return True

@@ -64,7 +64,7 @@ Public Module Outils
                 message += LireChaine("Err00087")
             ElseIf TypeOf TheEx Is System.Data.DuplicateNameException Then
                 message += LireChaine("Err00088")
-            ElseIf TypeOf TheEx Is System.Data.OleDb.OleDbException Then
+            ElseIf TypeOf TheEx Is OleDb.OleDbException Then
                 Dim lastError = LireErreurOleDB(TheEx)
                 ' For these two SQLState values the whole message, title included, is replaced by
                 ' MsgRODatabase2.
@@ -116,7 +116,7 @@ Public Module Outils
                    MsgBoxStyle.Critical, "Valreren : Erreur de démarrage")
     End Sub
 
-    Public Function LireErreurOleDB(ByVal e As System.Data.OleDb.OleDbException) As String
+    Public Function LireErreurOleDB(ByVal e As OleDb.OleDbException) As String
         ' Only the first error's SQLState is used, and it is empty when the collection holds no
         ' errors.
         If e.Errors.Count > 0 Then Return e.Errors(0).SQLState

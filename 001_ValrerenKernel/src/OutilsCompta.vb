@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.IO
 Imports System.Net
 
@@ -129,7 +129,7 @@ Public Module OutilsCompta
     ''' <returns>Solde à la date voulue.</returns>
     Function SoldeDebut(ByVal CompteTresorerie As String, ByVal Ecritures As eEcritures, Optional ByVal DateDebut As Date = #12:00:00 AM#) As Double
         Dim TableauECR() As String
-        Dim da As System.Data.OleDb.OleDbDataAdapter
+        Dim da As OleDb.OleDbDataAdapter
         Dim dt As System.Data.DataTable
         Dim SoldeDateDebut As Double
 
@@ -152,7 +152,7 @@ Public Module OutilsCompta
 
         ' Addition
         For Each TableECR As String In TableauECR
-            da = New System.Data.OleDb.OleDbDataAdapter("select MTE,MON,TYP from " & TableECR & " where CTP = '" & Replace(CompteTresorerie, "'", "''") & "' and DAT < " & OutilsConv.Date2DateSQL(DateDebut), Params.iUtilisateur.Base)
+            da = New OleDb.OleDbDataAdapter("select MTE,MON,TYP from " & TableECR & " where CTP = '" & Replace(CompteTresorerie, "'", "''") & "' and DAT < " & OutilsConv.Date2DateSQL(DateDebut), Params.iUtilisateur.Base)
             dt = New DataTable()
             da.Fill(dt)
             For Each dr As DataRow In dt.Rows
@@ -218,7 +218,7 @@ Public Module OutilsCompta
     ''' </summary>
     Sub DeblocageDesSoldes()
         Params.iCompta.SoldesDebloques = True
-        Dim cmd As System.Data.OleDb.OleDbCommand
+        Dim cmd As OleDb.OleDbCommand
         Try
             cmd = New OleDbCommand("UPDATE agfsys SET VALEUR = 0 WHERE CLE='MOD'", Params.iUtilisateur.Base)
             cmd.ExecuteNonQuery()
@@ -277,12 +277,12 @@ Public Module OutilsCompta
 
         ' Brouillard
         If Ecritures = eEcritures.Brouillard Or Ecritures = eEcritures.Toutes Then
-            da = New System.Data.OleDb.OleDbDataAdapter("SELECT MTE,MON,PCT FROM agfbro where DAT < " & OutilsConv.Date2DateSQL(DateDebut) & " and " & wFiltre, Params.iUtilisateur.Base)
+            da = New OleDb.OleDbDataAdapter("SELECT MTE,MON,PCT FROM agfbro where DAT < " & OutilsConv.Date2DateSQL(DateDebut) & " and " & wFiltre, Params.iUtilisateur.Base)
             da.Fill(dt)
         End If
         ' Ecritures validees
         If Ecritures = eEcritures.EcrituresValidees Or Ecritures = eEcritures.Toutes Then
-            da = New System.Data.OleDb.OleDbDataAdapter("SELECT MTE,MON,PCT FROM agfecr where DAT < " & OutilsConv.Date2DateSQL(DateDebut) & " and " & wFiltre, Params.iUtilisateur.Base)
+            da = New OleDb.OleDbDataAdapter("SELECT MTE,MON,PCT FROM agfecr where DAT < " & OutilsConv.Date2DateSQL(DateDebut) & " and " & wFiltre, Params.iUtilisateur.Base)
             da.Fill(dt)
         End If
 
@@ -349,7 +349,7 @@ Public Module OutilsCompta
         If Acte.Trim = "" Then Exit Sub
 
         ' Verif existance de l'acte
-        da = New System.Data.OleDb.OleDbDataAdapter("select * from AGFSYS where CLE = 'ACT' and CODE = '" & Replace(Acte, "'", "''") & "'", Params.iUtilisateur.Base)
+        da = New OleDb.OleDbDataAdapter("select * from AGFSYS where CLE = 'ACT' and CODE = '" & Replace(Acte, "'", "''") & "'", Params.iUtilisateur.Base)
         If Not Transaction Is Nothing Then da.SelectCommand.Transaction = Transaction
         cb = New OleDb.OleDbCommandBuilder(da)
         dt = New DataTable
@@ -393,7 +393,7 @@ Public Module OutilsCompta
         If TypeTP.Trim = "" Then Exit Sub
 
         ' Verif existance du tiers payant
-        da = New System.Data.OleDb.OleDbDataAdapter("select * from AGFSYS where CLE = 'TIE' and CODE = '" & Replace(TypeTP, "'", "''") & "'", Params.iUtilisateur.Base)
+        da = New OleDb.OleDbDataAdapter("select * from AGFSYS where CLE = 'TIE' and CODE = '" & Replace(TypeTP, "'", "''") & "'", Params.iUtilisateur.Base)
         If Not Transaction Is Nothing Then da.SelectCommand.Transaction = Transaction
         cb = New OleDb.OleDbCommandBuilder(da)
         dt = New DataTable
@@ -991,7 +991,7 @@ Public Module OutilsCompta
             Dim drr As DataRow
 
             ' Ouverture et lecture
-            daa = New System.Data.OleDb.OleDbDataAdapter("select * from agfplc where code = '" & Replace(Params.iCompta.CompteExploitant, "'", "''") & "'", Params.iUtilisateur.Base)
+            daa = New OleDb.OleDbDataAdapter("select * from agfplc where code = '" & Replace(Params.iCompta.CompteExploitant, "'", "''") & "'", Params.iUtilisateur.Base)
             cbb = New OleDb.OleDbCommandBuilder(daa)
             dss = New DataTable
             daa.Fill(dss)
@@ -1025,7 +1025,7 @@ Public Module OutilsCompta
         Dim dt, rdef As DataTable
         Dim dr As DataRow
         Dim chaine, SQL_UPDATE As String
-        Dim DaUpdate As System.Data.OleDb.OleDbDataAdapter
+        Dim DaUpdate As OleDb.OleDbDataAdapter
         Dim dtUpdate As DataTable
         Dim col As DataColumn
         Dim ColMontant() As Integer
@@ -1043,13 +1043,13 @@ Public Module OutilsCompta
 
         End If
 
-        da = New System.Data.OleDb.OleDbDataAdapter(chaine, Params.iUtilisateur.Base)
+        da = New OleDb.OleDbDataAdapter(chaine, Params.iUtilisateur.Base)
         dt = New DataTable
         rdef = New DataTable
         da.Fill(dt)
 
         SQL_UPDATE = "SELECT * from AGFECR where DAT >= " & OutilsConv.Date2DateSQL(m_exercice) & " and DAT <= " & OutilsConv.Date2DateSQL(CDate("31/12/" & CStr(Year(m_exercice))))
-        DaUpdate = New System.Data.OleDb.OleDbDataAdapter(SQL_UPDATE, Params.iUtilisateur.Base)
+        DaUpdate = New OleDb.OleDbDataAdapter(SQL_UPDATE, Params.iUtilisateur.Base)
         dtUpdate = New DataTable
 
         DaUpdate.Fill(dtUpdate)
@@ -1190,7 +1190,7 @@ Public Module OutilsCompta
         sqldt1 = ""
         sqldt1 = "SELECT * from AGFBRO"
 
-        da1 = New System.Data.OleDb.OleDbDataAdapter(sqldt1, Params.iUtilisateur.Base)
+        da1 = New OleDb.OleDbDataAdapter(sqldt1, Params.iUtilisateur.Base)
 
         dt1 = New DataTable
         dtn = New DataTable

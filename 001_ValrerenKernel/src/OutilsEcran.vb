@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Outils pour l'écran
@@ -76,7 +76,7 @@ Public Module OutilsEcran
    ''' <param name="chainemessage">Le message dans la table de ressources</param>
    ''' <param name="titre">Eventuellement, on peut transmettre directement la valeur du titre</param>
    ''' <param name="message">Eventuellement, on peut transmettre directement le contenu du message</param>
-   Public Sub MessageInformation(ByVal chainetitre As String, ByVal chainemessage As String, Optional ByVal titre As String = "", Optional ByVal message As String = "")
+   Public Sub MessageInformation(ByVal chainetitre As String, Optional ByVal chainemessage As String = "", Optional ByVal titre As String = "", Optional ByVal message As String = "")
       Dim t, m As String
 
       ' Text passed directly wins, and the resource key is read only when that text is empty.
@@ -121,7 +121,7 @@ Public Module OutilsEcran
    ''' <param name="message">Eventuellement, on peut transmettre directement le contenu du message</param>
    ''' <param name="ep">Eventuellement, si un provider error est associé au formulaire</param>
    ''' <param name="ControlEnErreur">Eventuellement, le contrôle qui est en erreur</param>
-   Public Sub MessageErreur(ByVal chainetitre As String, ByVal chainemessage As String, Optional ByVal titre As String = "", Optional ByVal message As String = "", Optional ByVal ep As ErrorProvider = Nothing, Optional ByVal ControlEnErreur As Control = Nothing)
+   Public Sub MessageErreur(ByVal chainetitre As String, Optional ByVal chainemessage As String = "", Optional ByVal titre As String = "", Optional ByVal message As String = "", Optional ByVal ep As ErrorProvider = Nothing, Optional ByVal ControlEnErreur As Control = Nothing)
       Dim t, m As String
 
       If titre = "" Then

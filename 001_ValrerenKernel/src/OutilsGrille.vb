@@ -41,6 +41,7 @@ Public Module OutilsGrille
 
     ' Lire l'ID de la ligne sélectionnée
     ' --------------------------------------------------------------------
+    <Runtime.CompilerServices.Extension()>
     Public Function IDselectionne(dg As DataGridView, Optional ColumnId As String = "ID") As Long
 
         ' With no selected row, or with no column bound to ColumnId, the function returns 0, the
@@ -74,7 +75,8 @@ Public Module OutilsGrille
 
     ' Sélectionne la ligne ayant l'ID donné 
     ' --------------------------------------------------------------------
-    Public Sub SelectionnerID(dg As DataGridView, Id As Long, ColumnId As String)
+    <Runtime.CompilerServices.Extension()>
+    Public Sub SelectionnerID(dg As DataGridView, Id As Long, Optional ColumnId As String = "ID")
 
         ' Trouver la colonne qui contient l'ID
         Dim colid As Integer = -1
@@ -104,6 +106,7 @@ Public Module OutilsGrille
 
     ' Initialiser le comportement des dataview grille
     ' --------------------------------------------------------------------
+    <Runtime.CompilerServices.Extension()>
     Public Sub InitialiserDataview(ByRef dtg As DataGridView, Optional ByRef tt As ToolTip = Nothing, Optional ByVal AutoriserModifs As Boolean = False)
 
         ' Définir le texte du tooltip
@@ -225,6 +228,7 @@ Public Module OutilsGrille
 
     ' Charger le paramétrage de largeur de colonnes
     ' --------------------------------------------------------------------------------------------------------------------------------------
+    <Runtime.CompilerServices.Extension()>
     Public Sub ChargerParametrageColonnes(dtg As DataGridView, Optional largeurColonnes As Integer() = Nothing, Optional section As String = "")
         ' Every error here is ignored, so a bad stored value leaves the defaults in place.
         Try
@@ -315,6 +319,7 @@ Public Module OutilsGrille
     ' Devrai-ton sauver le paramétrage de largeur de colonnes ?
     ' (s'appelle lors d'un événement Utilisateur : initialisation écran ou fermeture écran)
     ' --------------------------------------------------------------------------------------------------------------------------------------
+    <Runtime.CompilerServices.Extension()>
     Public Sub SauverParametrageColonnes(dtg As DataGridView, Optional ForcerSauvegarde As Boolean = False, Optional section As String = "")
 
         ' Nothing is written unless the user option is on or the caller forces the save.
@@ -353,6 +358,7 @@ Public Module OutilsGrille
 
     ' Faire apparaître / disparaître la flèche de tri sur une colonne
     ' --------------------------------------------------------------------
+    <Runtime.CompilerServices.Extension()>
     Public Sub AfficherColonneTriee(dg As System.Windows.Forms.DataGridView, Optional ForcerColonneNo As Integer = -1, Optional EffacerTout As Boolean = False)
 
         ' An explicit column index takes priority over SortedColumn, and EffacerTout is ignored in

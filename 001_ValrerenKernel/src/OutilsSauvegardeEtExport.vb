@@ -1,6 +1,6 @@
 Imports System.IO
 Imports ICSharpCode.SharpZipLib.Zip
-Imports System.Data.OleDb
+Imports OleDb
 
 Public Module OutilsSauvegardeEtExport
     Public Enum TypeFichierImportExport

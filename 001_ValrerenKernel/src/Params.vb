@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports System.Configuration

@@ -1,7 +1,7 @@
 #Region "Imports"
 Imports System.IO
 Imports System.Data
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.Windows.Forms
 #End Region
 

@@ -1,7 +1,7 @@
 Imports System.IO
-Imports Valreren.Outils
-Imports Valreren.OutilsBD
-Imports Valreren.Params
+Imports Valreren.Kernel.Outils
+Imports Valreren.Kernel.OutilsBD
+Imports Valreren.Kernel.Params
 Imports DAO
 
 Public Module StructureBase

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Each Calculer function replaces its public table, and ExporterDonneesEDI writes whatever tables

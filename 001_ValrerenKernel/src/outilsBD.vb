@@ -1,8 +1,23 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports JRO
 Imports System.Windows.Forms
 
 Public Module OutilsBD
+
+    ''' <summary>Rangs des colonnes de référence d'AGFECR / AGFBRO lues par SELECT *</summary>
+    Public Enum IndexColTableRef
+        mon = 19
+    End Enum
+
+    ''' <summary>Rangs des colonnes de montant d'AGFECR / AGFBRO lues par SELECT *</summary>
+    Public Enum IndexColTableDecim
+        mnt = 4
+    End Enum
+
+    ''' <summary>Rang du montant dans les requêtes "V, DAT, LIB, REF, MTE, MON, ..."</summary>
+    Public Enum eMontant
+        MTE = 4
+    End Enum
 
 
 
@@ -145,6 +160,7 @@ Public Module OutilsBD
         Return True
     End Function
 
+    <Runtime.CompilerServices.Extension()>
     Public Sub AjouterWhere(ByRef whereActuel As String, ByVal whereAjoute As String)
         '1) ajouter WHERE ou AND:
         If whereActuel = "" Then

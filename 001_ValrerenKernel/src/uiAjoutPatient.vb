@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Public Class uiAjoutPatient
     '---------------------------------------------------------------------------------
     Public Shared Function VerificationNouveauNom(ByVal nom As String, ByRef da As OleDbDataAdapter, ByRef dt As DataTable) As String

@@ -8,7 +8,7 @@ Public Class uiMain
     Public Shared Function TitrePrincipal() As String
         Dim rc As String
         Dim sapp, slong As String
-        Dim u As TUtilisateur
+        Dim u As Params.ParametresUtilisateur
 
         u = Params.iUtilisateur
         sapp = GetApplicationVersion(Params.iSysteme.ExecutableAg, False, False, True)

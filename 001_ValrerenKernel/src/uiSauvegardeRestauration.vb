@@ -155,11 +155,11 @@ Public Class uiSauvegardeRestauration
         Catch DirNotFoundException As IO.DirectoryNotFoundException
             ' Path, I/O and access errors are shown as a plain message under Titre00058. Anything
             ' else goes to the generic exception display.
-            Erreur(DirNotFoundException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
+            Outils.Erreur(DirNotFoundException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
         Catch IOException As IO.IOException
-            Erreur(IOException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
+            Outils.Erreur(IOException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
         Catch UnauthorizedException As UnauthorizedAccessException
-            Erreur(UnauthorizedException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
+            Outils.Erreur(UnauthorizedException.Message, "", "", "Titre00058", MsgBoxStyle.Exclamation)
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
@@ -191,7 +191,7 @@ Public Class uiSauvegardeRestauration
                 If IO.File.Exists(DossierOrigine & "Valreren.zip") = False Then
                     sErr = LireChaine("Err00037")
                     sErr = sErr.Replace("%1", DossierOrigine & "Valreren.zip")
-                    Erreur(sErr, "", "", "Titre00062", MsgBoxStyle.Exclamation)
+                    Outils.Erreur(sErr, "", "", "Titre00062", MsgBoxStyle.Exclamation)
                     ' The base is still open here, and the reload and structure check below are
                     ' skipped.
                     Exit Sub
@@ -205,7 +205,7 @@ Public Class uiSauvegardeRestauration
                     sErr = LireChaine("Err00036")
                     sErr = sErr.Replace("%1", DossierOrigine & UrlUserSpecifique)
 
-                    Erreur(sErr, "", "", "Titre00062", MsgBoxStyle.Exclamation)
+                    Outils.Erreur(sErr, "", "", "Titre00062", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
                 ' Restauration au format non compresse

@@ -10,13 +10,13 @@ Public Class frmChoixPlanComptable
     Public ReadOnly Property PlanComptable As ePlanComptable
         Get
             If ctrlValreren.Checked Then
-                Return ePlanComptable.Nomenclature2035
+                Return ePlanComptable.Valreren
             ElseIf ctrl1957.Checked Then
-                Return ePlanComptable.Plan57
+                Return ePlanComptable.PC1957
             Else
                 ' Any state where neither of the other two is checked falls back to the 1999/1982
                 ' chart, which is also the designer default.
-                Return ePlanComptable.Plan82
+                Return ePlanComptable.PC1982
             End If
         End Get
     End Property

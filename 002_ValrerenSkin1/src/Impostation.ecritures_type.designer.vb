@@ -238,7 +238,7 @@ Partial Class frmEcritureType
         Me.ctrlMTE.agAutoriserFrancs = False
         Me.ctrlMTE.agAvecCalculatrice = True
         Me.ctrlMTE.agCanBeZero = True
-        Me.ctrlMTE.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euro
+        Me.ctrlMTE.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
         Me.ctrlMTE.agFormatValeur = "0.00"
         Me.ctrlMTE.agMaxValue = 999999.99R
         Me.ctrlMTE.agMinValue = -999999.99R

@@ -1,5 +1,5 @@
 Imports Valreren.Kernel
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Report
 
 Public Class frmEcritureType
@@ -524,7 +524,7 @@ Public Class frmEcritureType
     Private Sub Print(ByVal WithPreview As Boolean)
         Try
             ' When NoRecord is set, no dialog is shown.
-            Dim f As New frmEditionEcrituresType(IIf(WithPreview, OutilsReport.eModeImpression.ModeApercu, OutilsReport.eModeImpression.ModeImpression), Me)
+            Dim f As New frmEditionEcrituresType(IIf(WithPreview, OutilsReport.eModeImpression.Apercu, OutilsReport.eModeImpression.Impression), Me)
             If Not f.NoRecord Then
                 f.ShowDialog()
             End If

@@ -16,11 +16,11 @@ Partial Class Test
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents CtrlDate1 As Valreren.Kernel.ctrlDate
-    Friend WithEvents CtrlBoutonEncadre1 As Valreren.Kernel.ctrlBoutonEncadre
-    Friend WithEvents CtrlBoutonEncadre2 As Valreren.Kernel.ctrlBoutonEncadre
-    Friend WithEvents CtrlBoutonEncadre3 As Valreren.Kernel.ctrlBoutonEncadre
-    Friend WithEvents CtrlBoutonEncadre4 As Valreren.Kernel.ctrlBoutonEncadre
+    Friend WithEvents CtrlDate1 As Valreren.Skin1.ctrlDate
+    Friend WithEvents CtrlBoutonEncadre1 As Valreren.Skin1.ctrlBoutonEncadre
+    Friend WithEvents CtrlBoutonEncadre2 As Valreren.Skin1.ctrlBoutonEncadre
+    Friend WithEvents CtrlBoutonEncadre3 As Valreren.Skin1.ctrlBoutonEncadre
+    Friend WithEvents CtrlBoutonEncadre4 As Valreren.Skin1.ctrlBoutonEncadre
     Friend WithEvents Button3 As System.Windows.Forms.Button
 
     Private components As System.ComponentModel.IContainer
@@ -34,11 +34,11 @@ Partial Class Test
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
-        Me.CtrlDate1 = New Valreren.Kernel.ctrlDate()
-        Me.CtrlBoutonEncadre1 = New Valreren.Kernel.ctrlBoutonEncadre()
-        Me.CtrlBoutonEncadre2 = New Valreren.Kernel.ctrlBoutonEncadre()
-        Me.CtrlBoutonEncadre3 = New Valreren.Kernel.ctrlBoutonEncadre()
-        Me.CtrlBoutonEncadre4 = New Valreren.Kernel.ctrlBoutonEncadre()
+        Me.CtrlDate1 = New Valreren.Skin1.ctrlDate()
+        Me.CtrlBoutonEncadre1 = New Valreren.Skin1.ctrlBoutonEncadre()
+        Me.CtrlBoutonEncadre2 = New Valreren.Skin1.ctrlBoutonEncadre()
+        Me.CtrlBoutonEncadre3 = New Valreren.Skin1.ctrlBoutonEncadre()
+        Me.CtrlBoutonEncadre4 = New Valreren.Skin1.ctrlBoutonEncadre()
         Me.Button3 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -70,8 +70,8 @@ Partial Class Test
         '
         Me.CtrlDate1.agDateValue = resources.GetObject("CtrlDate1.agDateValue")
         Me.CtrlDate1.agLibelle = ""
-        Me.CtrlDate1.agMode = Valreren.Kernel.ctrlDate.eMode.ModeExerciceEnCoursAnneeEnCours
-        Me.CtrlDate1.agModeLibelle = Valreren.Kernel.ctrlDate.eModeLibelle.JourSemaine
+        Me.CtrlDate1.agMode = Valreren.Skin1.ctrlDate.eMode.ModeExerciceEnCoursAnneeEnCours
+        Me.CtrlDate1.agModeLibelle = Valreren.Skin1.ctrlDate.eModeLibelle.JourSemaine
         Me.CtrlDate1.agObligatoire = True
         Me.CtrlDate1.agTextValue = ""
         Me.CtrlDate1.agXlibelle = 103

@@ -1,6 +1,6 @@
 Imports Valreren.Kernel
 Imports Valreren.Report
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Test form whose buttons raise errors on purpose and count clicks in the title.

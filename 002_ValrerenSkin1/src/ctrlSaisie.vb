@@ -230,7 +230,7 @@ Public Class ctrlSaisie
     ''' With SaisieTerminee False, the trim and m_valeur update still happen, but no event is raised
     ''' and the baseline is kept.
     ''' </summary>
-    Public Sub agVerifierSaisie(ByVal SaisieTerminee As Boolean, Optional ByVal ForcerPasDeModification As Boolean = False)
+    Public Sub agVerifierSaisie(ByVal SaisieTerminee As Boolean, Optional ByVal ForcerPasDeModification As Boolean = False) Implements OutilsEcran.IControleAg.agVerifierSaisie
         Dim messagedecontrole As String = ""
 
         ' Trimming writes back to the box, so the caller sees the trimmed text; multiline text

@@ -888,7 +888,7 @@ Public Class frmActiviteJournaliere
     End Sub
 
     Private Sub Impression(ByVal ApercuSeulement As Boolean)
-        Dim Imprimante As OutilsReport.eModeImpression = IIf(ApercuSeulement, OutilsReport.eModeImpression.PREV, OutilsReport.eModeImpression.IMPR)
+        Dim Imprimante As OutilsReport.eModeImpression = IIf(ApercuSeulement, OutilsReport.eModeImpression.Apercu, OutilsReport.eModeImpression.Impression)
 
         Try
             Dim Tri As String = CType(dg.DataSource, DataTable).DefaultView.Sort

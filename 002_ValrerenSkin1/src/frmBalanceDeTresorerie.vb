@@ -105,11 +105,11 @@ Public Class frmBalanceDeTresorerie
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        EtatDesSoldes(eModeImpression.DLL)
+        EtatDesSoldes(eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick
-        EtatDesSoldes(eModeImpression.DIRECT)
+        EtatDesSoldes(eModeImpression.Impression)
     End Sub
 
     Private Sub EtatDesSoldes(ByVal mode As eModeImpression)
@@ -134,11 +134,11 @@ Public Class frmBalanceDeTresorerie
     End Sub
 
     Private Sub CtrlPreviewPrint2_agPreviewClick() Handles CtrlPreviewPrint2.agPreviewClick
-        BalanceDeTresorerie(eModeImpression.DLL)
+        BalanceDeTresorerie(eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint2_agPrintClick() Handles CtrlPreviewPrint2.agPrintClick
-        BalanceDeTresorerie(eModeImpression.DIRECT)
+        BalanceDeTresorerie(eModeImpression.Impression)
     End Sub
 
     Private Sub BalanceDeTresorerie(ByVal mode As eModeImpression)
@@ -158,11 +158,11 @@ Public Class frmBalanceDeTresorerie
     End Sub
 
     Private Sub CtrlPreviewPrint3_agPreviewClick() Handles CtrlPreviewPrint3.agPreviewClick
-        ReconstitutionResultatFiscal(eModeImpression.DLL)
+        ReconstitutionResultatFiscal(eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint3_agPrintClick() Handles CtrlPreviewPrint3.agPrintClick
-        ReconstitutionResultatFiscal(eModeImpression.DIRECT)
+        ReconstitutionResultatFiscal(eModeImpression.Impression)
     End Sub
 
     Private Sub ReconstitutionResultatFiscal(ByVal mode As eModeImpression)

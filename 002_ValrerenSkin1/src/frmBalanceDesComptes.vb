@@ -173,7 +173,7 @@ Public Class frmBalanceDesComptes
 
 #Region "Evènements boutons"
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        Zyva(eModeImpression.Previsualisation)
+        Zyva(eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick

@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel
 Imports Valreren.Report
 Public Class frmCloture
@@ -530,7 +530,7 @@ Public Class frmCloture
         ' This selects every entry posted during this closing by its REF. It must run before
         ' SupprimerEcrituresArchivees.
         dt = OutilsBD.LireTable("select * from AGFECR where REF = '" & m_reference & "' order by CPT,ID", iUtilisateur.Base, Nothing)
-        Dim f As New frmEditionJournalDeCloture(OutilsReport.eModeImpression.directe, Me, dt, New Date(iUtilisateur.ExerciceEC, 1, 1))
+        Dim f As New frmEditionJournalDeCloture(OutilsReport.eModeImpression.Impression, Me, dt, New Date(iUtilisateur.ExerciceEC, 1, 1))
         f.ShowDialog()
     End Sub
 

@@ -71,7 +71,7 @@ Partial Class frmCompteTresorerie
         '
         Me.ctrlMONTANT.agAutoriserFrancs = False
         Me.ctrlMONTANT.agCanBeZero = True
-        Me.ctrlMONTANT.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euro
+        Me.ctrlMONTANT.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
         Me.ctrlMONTANT.agFormatValeur = "0.00"
         Me.ctrlMONTANT.agMaxValue = 9999999.99R
         Me.ctrlMONTANT.agMinValue = -999999.99R

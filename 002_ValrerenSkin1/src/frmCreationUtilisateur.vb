@@ -1,5 +1,5 @@
 Imports Valreren.Kernel
-Imports System.Data.OleDb
+Imports OleDb
 
 Public Class frmCreationUtilisateur
 
@@ -124,14 +124,14 @@ Public Class frmCreationUtilisateur
         Select Case err
 
           Case 1
-            Call Erreur(LireChaine("Err00029", False), "", Nothing, Nothing)
+            Call OutilsEcran.Erreur(LireChaine("Err00029", False), "", Nothing, Nothing)
 
           Case 2
-            Call Erreur(LireChaine("Err00030", False), "", Nothing, Nothing)
+            Call OutilsEcran.Erreur(LireChaine("Err00030", False), "", Nothing, Nothing)
 
           ' The third check, if refused, closes the form as if Quitter were pressed.
           Case 3
-            Call Erreur(LireChaine("Err00031", False), "", Nothing, Nothing)
+            Call OutilsEcran.Erreur(LireChaine("Err00031", False), "", Nothing, Nothing)
             Call ctrlQuitter_agClick()
 
         End Select
@@ -163,7 +163,7 @@ Public Class frmCreationUtilisateur
     Dim dt As DataTable
 
     If ctrlNom.agValue = "" Then
-      Call Erreur(LireChaine("Err00028", False), "", Nothing, Nothing)
+      Call OutilsEcran.Erreur(LireChaine("Err00028", False), "", Nothing, Nothing)
       ctrlSuivant.Enabled = False
       Exit Sub
     End If
@@ -177,7 +177,7 @@ Public Class frmCreationUtilisateur
       For Each ro As DataRow In dt.Rows
         ' The user's own row is allowed; the same name under another number clears the name.
         If ro("NOM") = ctrlNom.agValue And ro("NUM") <> m_noutil Then
-          Call Erreur(LireChaine("Err00032", False).Replace("%1", Format$(ro("NUM"), "00")), "", Nothing, Nothing)
+          Call OutilsEcran.Erreur(LireChaine("Err00032", False).Replace("%1", Format$(ro("NUM"), "00")), "", Nothing, Nothing)
           ctrlNom.agValue = ""
           ctrlSuivant.Enabled = False
         End If

@@ -38,7 +38,7 @@ Public Class frmDemonstration
             lbl4.Top = lbl2.Top
             lbl4.Left = lbl2.Left
             lbl5.Top = lbl3.Top
-            lbl4.Left = lbl3.Left
+            lbl5.Left = lbl3.Left
             img1.Visible = False
             lbl1.Visible = False
             lbl2.Visible = False

@@ -97,11 +97,11 @@ Public Class frmEdition
 #Region "CtrlDeuxBoutons"
 	' - Bouton Prévisualiser
 	Private Sub CtrlDeuxBoutons1_agBouton1Click() Handles CtrlDeuxBoutons1.agBouton1Click
-        Impression(OutilsReport.eModeImpression.PREVIEW)
+        Impression(OutilsReport.eModeImpression.Apercu)
 	End Sub
 	'------------------------------------------------------- CtrlDeuxBoutons1::btnImprimer
 	Private Sub CtrlDeuxBoutons1_agBouton2Click() Handles CtrlDeuxBoutons1.agBouton2Click
-		Impression(OutilsReport.eModeImpression.PRINT)
+		Impression(OutilsReport.eModeImpression.Impression)
 	End Sub
 	'-----------------------------------------------------------------frmEdition::Impression
 	Private Sub Impression(mode As OutilsReport.eModeImpression)

@@ -125,11 +125,11 @@ Public Class frmEditionSelectionAnnee
 #End Region
 #Region "Preview Print"
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        Edition(OutilsReport.eModeImpression.Preview)
+        Edition(OutilsReport.eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick
-        Edition(OutilsReport.eModeImpression.Print)
+        Edition(OutilsReport.eModeImpression.Impression)
     End Sub
     Private Sub Edition(ByVal mode As OutilsReport.eModeImpression)
         ' Clearing the active control moves focus off the combo, so its LostFocus check runs

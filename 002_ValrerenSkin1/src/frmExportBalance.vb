@@ -126,7 +126,7 @@ Public Class frmExportBalance : Inherits modTooltipAide
         If DateDeb.agDateValue > DateFin.agDateValue Then
             ' The order error goes on DateDeb only when DateDeb has no error yet, so its own error
             ' is not overwritten.
-            If ErrorProvider1.GetError(DateDeb) = "" Then Erreur(Ressources.LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
+            If ErrorProvider1.GetError(DateDeb) = "" Then OutilsEcran.Erreur(Ressources.LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
         End If
 
         If EnErreur(Me, ErrorProvider1) Then

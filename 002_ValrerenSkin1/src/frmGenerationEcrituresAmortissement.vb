@@ -199,8 +199,8 @@ Public Class frmGenerationEcrituresAmortissement
         ' 4/ Sauvegarde de la table via la clause Update du DataAdapter
         '-------------------------------------------------------------------------
 
-        Dim AdaptateurCourant As System.Data.OleDb.OleDbDataAdapter
-        Dim MyCB As System.Data.OleDb.OleDbCommandBuilder
+        Dim AdaptateurCourant As OleDb.OleDbDataAdapter
+        Dim MyCB As OleDb.OleDbCommandBuilder
         Dim DS As DataTable
         Dim newrow As DataRow
 
@@ -208,7 +208,7 @@ Public Class frmGenerationEcrituresAmortissement
             ' The "id < 0" filter is there so that Fill brings the table schema, which the command
             ' builder uses to generate the insert for Update.
             AdaptateurCourant = New OleDb.OleDbDataAdapter("select * from " & table & " where id < 0", Params.iUtilisateur.Base)
-            MyCB = New System.Data.OleDb.OleDbCommandBuilder(AdaptateurCourant)
+            MyCB = New OleDb.OleDbCommandBuilder(AdaptateurCourant)
             DS = New DataTable
             AdaptateurCourant.Fill(DS)
 

@@ -1,5 +1,5 @@
 Imports System.IO
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel
 Imports Valreren.Kernel.Params
 Public Class frmImportationDeVersion5
@@ -141,7 +141,7 @@ Public Class frmImportationDeVersion5
         OutilsEcran.ChangerLook(Me, True)
         OutilsEcran.ChangerTaille(Me)
 
-        OutilsEcran.ChangerTitre(Me, , Me.Text)
+        OutilsEcran.ChangerTitre(Me, "", Me.Text)
         Me.CancelButton = CtrlExit1.btnExit
 
         Dim i As Integer = 0

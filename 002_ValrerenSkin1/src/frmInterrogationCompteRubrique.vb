@@ -5,7 +5,6 @@ Imports Valreren.Kernel.OutilsCompta
 Imports Valreren.Kernel.OutilsBD
 Imports Valreren.Kernel.OutilsGrille
 Imports Valreren.Kernel.OutilsEcran
-Imports Valreren.Kernel.OutilsCalculs
 Public Class frmInterrogationCompteRubrique
     Inherits modTooltipAide
 
@@ -20,7 +19,7 @@ Public Class frmInterrogationCompteRubrique
     Private m_reportreel As Double = 0
     Private m_reportfiscal As Double = 0
 
-    Public Sub New(Optional ByVal Mode As eEcritures = eEcritures.ModeAll)
+    Public Sub New(Optional ByVal Mode As eEcritures = eEcritures.Toutes)
         InitializeComponent()
         m_mode = Mode
     End Sub
@@ -66,11 +65,11 @@ Public Class frmInterrogationCompteRubrique
         ' Setting a radio button raises CheckedChanged and enables the timer. The first search
         ' runs only after Load returns, by which point PreparerTableau has prepared the tables.
         Select Case m_mode
-            Case eEcritures.ModeBrouillard
+            Case eEcritures.Brouillard
                 rbBRO.Checked = True
                 Me.pnlEcritures.Visible = False 'Fix Bug 1005
                 ChangerTitre(Me, "Titre00069", "")
-            Case eEcritures.ModeEcriture
+            Case eEcritures.EcrituresValidees
                 rbECR.Checked = True
                 Me.pnlEcritures.Visible = False 'Fix Bug 1005
                 ChangerTitre(Me, "Titre00068", "")
@@ -133,7 +132,7 @@ Public Class frmInterrogationCompteRubrique
     Private Sub PreparerTableau()
         Dim mySQL As OleDb.OleDbDataAdapter
         ' Read only for its columns; no rows are added here.
-        mySQL = New System.Data.OleDb.OleDbDataAdapter("SELECT '' as V, DAT, LIB, REF, ACT, MTE, MON, CPT, CTP, PCT, ID, TYP, AUT FROM " & _
+        mySQL = New OleDb.OleDbDataAdapter("SELECT '' as V, DAT, LIB, REF, ACT, MTE, MON, CPT, CTP, PCT, ID, TYP, AUT FROM " & _
                                                        "        agfbro where ID < 0", iUtilisateur.Base)
         mySQL.Fill(m_tablerecherche)
 
@@ -290,7 +289,7 @@ Public Class frmInterrogationCompteRubrique
             ' Fill maps columns by name, so the order here may differ from PreparerTableau. Every
             ' column selected must already exist there, or Fill adds it to m_tablerecherche only
             ' and the ItemArray copy below no longer lines up.
-            mySQL = New System.Data.OleDb.OleDbDataAdapter("SELECT '' as V, DAT, TYP, LIB, REF, ACT, MTE, AUT, MON, CPT, CTP, PCT, ID FROM " & _
+            mySQL = New OleDb.OleDbDataAdapter("SELECT '' as V, DAT, TYP, LIB, REF, ACT, MTE, AUT, MON, CPT, CTP, PCT, ID FROM " & _
                                                            "        agfbro" & Clause, iUtilisateur.Base)
             ' OleDb "?" markers are positional. Parametres must keep the same order as the
             ' AjouterWhere calls above: heading first, then account.
@@ -303,7 +302,7 @@ Public Class frmInterrogationCompteRubrique
             ' V carries the validation character for validated entries and '' for drafts. An empty
             ' V is how the rest of the form tells a draft apart. agfecr has no ACT column, so ACT
             ' stays null for these rows.
-            mySQL = New System.Data.OleDb.OleDbDataAdapter("SELECT '" & iCompta.CaractereValidation & "' as V, DAT, TYP, LIB, REF, MTE, AUT, MON, CPT, CTP, PCT, ID FROM " & _
+            mySQL = New OleDb.OleDbDataAdapter("SELECT '" & iCompta.CaractereValidation & "' as V, DAT, TYP, LIB, REF, MTE, AUT, MON, CPT, CTP, PCT, ID FROM " & _
                                                            "        agfecr" & Clause, iUtilisateur.Base)
             For Each Valeur As String In Parametres
                 mySQL.SelectCommand.Parameters.AddWithValue("?", Valeur)

@@ -192,7 +192,7 @@ Public Class frmJournalEcrituresParComptesNomenclature
         If DateDeb.agDateValue > DateFin.agDateValue Then
             ' Does not overwrite a message the date control already set on DateDeb.
             If ErrorProvider1.GetError(DateDeb) = "" Then
-                Erreur(LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
+                OutilsEcran.Erreur(LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
             End If
         End If
 
@@ -201,7 +201,7 @@ Public Class frmJournalEcrituresParComptesNomenclature
 
         If cCPT1.agValue > cCPT2.agValue Then
             If ErrorProvider1.GetError(cCPT1) = "" Then
-                Erreur(LireChaine("Err00045", False), "", ErrorProvider1, cCPT1)
+                OutilsEcran.Erreur(LireChaine("Err00045", False), "", ErrorProvider1, cCPT1)
             End If
         End If
 
@@ -271,19 +271,19 @@ Public Class frmJournalEcrituresParComptesNomenclature
         Dim mode As eModeImpression
 
         If ApercuUniquement = True Then
-            mode = eModeImpression.Visualiser
-        Else : mode = eModeImpression.Imprimante
+            mode = eModeImpression.Apercu
+        Else : mode = eModeImpression.Impression
         End If
 
         ' Load always checks one of the bro_ecr buttons, so bro is assigned.
         Dim bro As frmListeEcrituresParCompte.brouillard
 
         If bro_ecr1.Checked Then
-            bro = frmListeEcrituresParCompte.brouillard.BrouillardSeulement
+            bro = frmListeEcrituresParCompte.brouillard.brouillardseul
         ElseIf bro_ecr2.Checked Then
-            bro = frmListeEcrituresParCompte.brouillard.Tout
+            bro = frmListeEcrituresParCompte.brouillard.broetval
         ElseIf bro_ecr3.Checked Then
-            bro = frmListeEcrituresParCompte.brouillard.ValideesSeulement
+            bro = frmListeEcrituresParCompte.brouillard.valideesseules
         End If
         Dim grapp As Boolean = IIf(cbGRAP.Visible And cbGRAP.Checked = True, True, False)
 
@@ -293,8 +293,8 @@ Public Class frmJournalEcrituresParComptesNomenclature
                 ' The last argument equals pnt3.Checked here. In the condensed branch it is always
                 ' False.
                 frm = New frmListeEcrituresParCompte(mode, Me, bro, DateDeb.agDateValue, DateFin.agDateValue, cCPT1.agValue,
-                                                     cCPT2.agValue, frmListeEcrituresParCompte.typeetat.DetailleEcritures,
-                                                        frmListeEcrituresParCompte.typeselection.NomenclatureSeulement, grapp, det.Checked And pnt3.Checked)
+                                                     cCPT2.agValue, frmListeEcrituresParCompte.typeetat.detaille,
+                                                        frmListeEcrituresParCompte.typeselection.parcompte, grapp, det.Checked And pnt3.Checked)
                 ' When the selection returns no records, no dialog is shown.
                 If frm.NoRecord = False Then
                     frm.ShowDialog()
@@ -305,16 +305,16 @@ Public Class frmJournalEcrituresParComptesNomenclature
         ElseIf cond.Checked Then
             Try
                 Dim typeetat As frmListeEcrituresParCompte.typeetat
-                typeetat = frmListeEcrituresParCompte.typeetat.EcrituresCond
+                typeetat = frmListeEcrituresParCompte.typeetat.condensesstotjour
                 If cumuls1.Checked Then
-                    typeetat = frmListeEcrituresParCompte.typeetat.EcrituresCondAvecCumuls
+                    typeetat = frmListeEcrituresParCompte.typeetat.condenseavtotjour
                 Else
-                    typeetat = frmListeEcrituresParCompte.typeetat.EcrituresCond
+                    typeetat = frmListeEcrituresParCompte.typeetat.condensesstotjour
                 End If
 
                 frm = New frmListeEcrituresParCompte(mode, Me, bro, DateDeb.agDateValue, DateFin.agDateValue, cCPT1.agValue,
                                                     cCPT2.agValue, typeetat,
-                                                        frmListeEcrituresParCompte.typeselection.NomenclatureSeulement, grapp, det.Checked And pnt3.Checked)
+                                                        frmListeEcrituresParCompte.typeselection.parcompte, grapp, det.Checked And pnt3.Checked)
                 If frm.NoRecord = False Then
                     frm.ShowDialog()
                 End If

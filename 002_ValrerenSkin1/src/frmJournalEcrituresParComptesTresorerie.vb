@@ -366,15 +366,15 @@ Public Class frmJournalEcrituresParComptesTresorerie
         Dim nbCT As Integer = -1
         Dim NumCT As String
         If ApercuUniquement Then
-            Affich = OutilsReport.eModeImpression.AperçuEnMémoire
+            Affich = OutilsReport.eModeImpression.Apercu
         Else
             Affich = OutilsReport.eModeImpression.Impression
         End If
 
         ' Load checks bro_ecr1 or bro_ecr2 depending on the mode, so one branch applies.
         If bro_ecr1.Checked Then DCEC = OutilsCompta.eEcritures.Brouillard _
-                    Else If bro_ecr2.Checked Then DCEC = OutilsCompta.eEcritures.BroEtVal _
-                    Else If bro_ecr3.Checked Then DCEC = OutilsCompta.eEcritures.Validees
+                    Else If bro_ecr2.Checked Then DCEC = OutilsCompta.eEcritures.Toutes _
+                    Else If bro_ecr3.Checked Then DCEC = OutilsCompta.eEcritures.EcrituresValidees
 
         ' The pnt buttons keep their Checked state while disabled. In the condensed layout DCBR
         ' still carries the last pointage choice, or the default if none was made.

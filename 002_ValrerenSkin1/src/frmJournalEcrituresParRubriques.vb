@@ -247,7 +247,7 @@ Public Class frmJournalEcrituresParRubriques
 
             ' The order error is added only when no error is already set, so the control's own
             ' message is never overwritten.
-            If ErrorProvider1.GetError(DateDeb) = "" Then Erreur(Ressources.LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
+            If ErrorProvider1.GetError(DateDeb) = "" Then OutilsEcran.Erreur(Ressources.LireChaine("ErrDatesDebEtFin", False), "", ErrorProvider1, DateDeb)
 
         End If
 
@@ -256,7 +256,7 @@ Public Class frmJournalEcrituresParRubriques
         ' Heading codes are compared as strings, not numbers, so "10" sorts before "9".
         If cRUB1.agValue > cRUB2.agValue Then
 
-            If ErrorProvider1.GetError(cRUB1) = "" Then Erreur(Ressources.LireChaine("Err00046", False), "", ErrorProvider1, cRUB1)
+            If ErrorProvider1.GetError(cRUB1) = "" Then OutilsEcran.Erreur(Ressources.LireChaine("Err00046", False), "", ErrorProvider1, cRUB1)
 
         End If
 
@@ -334,11 +334,11 @@ Public Class frmJournalEcrituresParRubriques
 
         ' Load checks one option for each mode, so b is set before it is used.
         If bro_ecr1.Checked Then
-            b = Report.frmListeEcrituresParCompte.brouillard.MODE_BROUILLARD_SEUL
+            b = Report.frmListeEcrituresParCompte.brouillard.brouillardseul
         ElseIf bro_ecr2.Checked Then
-            b = Report.frmListeEcrituresParCompte.brouillard.MODE_BROUILLARD_VALIDE
+            b = Report.frmListeEcrituresParCompte.brouillard.broetval
         ElseIf bro_ecr3.Checked Then
-            b = Report.frmListeEcrituresParCompte.brouillard.MODE_VALIDE_SEUL
+            b = Report.frmListeEcrituresParCompte.brouillard.valideesseules
         End If
 
         If det.Checked Then
@@ -354,8 +354,8 @@ Public Class frmJournalEcrituresParRubriques
                                            DateFin.agDateValue,
                                            cRUB1.agValue,
                                            cRUB2.agValue,
-                                           Report.frmListeEcrituresParCompte.typeetat.ETAT_DETAIL,
-                                           Report.frmListeEcrituresParCompte.typeselection.PAR_RUBRIQUE,
+                                           Report.frmListeEcrituresParCompte.typeetat.detaille,
+                                           Report.frmListeEcrituresParCompte.typeselection.parrubrique,
                                            False,
                                            False)
                 ' When the selection has no records, nothing is shown.
@@ -375,12 +375,12 @@ Public Class frmJournalEcrituresParRubriques
             Try
                 Dim modeetat As Valreren.Report.frmListeEcrituresParCompte.typeetat
 
-                modeetat = Report.frmListeEcrituresParCompte.typeetat.ETAT_CONDENSE
+                modeetat = Report.frmListeEcrituresParCompte.typeetat.condensesstotjour
                 ' cumuls1 adds daily totals; otherwise the plain condensed layout is used.
                 If cumuls1.Checked Then
-                    modeetat = Report.frmListeEcrituresParCompte.typeetat.ETAT_CONDENSE_AVEC_CUMUL_JOURNALIER
+                    modeetat = Report.frmListeEcrituresParCompte.typeetat.condenseavtotjour
                 Else
-                    modeetat = Report.frmListeEcrituresParCompte.typeetat.ETAT_CONDENSE
+                    modeetat = Report.frmListeEcrituresParCompte.typeetat.condensesstotjour
                 End If
                 Dim frm As New Report.frmListeEcrituresParCompte(
                                            modeImpression,
@@ -391,7 +391,7 @@ Public Class frmJournalEcrituresParRubriques
                                            cRUB1.agValue,
                                            cRUB2.agValue,
                                            modeetat,
-                                           Report.frmListeEcrituresParCompte.typeselection.PAR_RUBRIQUE,
+                                           Report.frmListeEcrituresParCompte.typeselection.parrubrique,
                                            False,
                                            False)
                 If Not frm.NoRecord Then

@@ -187,11 +187,11 @@ Public Class frmJournalTresorerie
 #Region "Edition"
 
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        Edition(eModeImpression.Preview)
+        Edition(eModeImpression.Apercu)
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick
-        Edition(eModeImpression.Print)
+        Edition(eModeImpression.Impression)
     End Sub
 
     Private Sub Edition(ByVal mode As eModeImpression)
@@ -214,17 +214,17 @@ Public Class frmJournalTresorerie
 
             If rbDET.Checked Then
                 If m_mode = eMode.Depenses Then
-                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.DetailleParSens
+                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.detailleavecnom
                 Else
                     ' For receipts, "with names" maps to DetailleParSens and "without names" to
                     ' DetailleParDate.
-                    eTypeEtat = IIf(rbNOM.Checked, frmListeEcrituresParDate.eTypeEtat.DetailleParSens, frmListeEcrituresParDate.eTypeEtat.DetailleParDate)
+                    eTypeEtat = IIf(rbNOM.Checked, frmListeEcrituresParDate.eTypeEtat.detailleavecnom, frmListeEcrituresParDate.eTypeEtat.detaillesansnom)
                 End If
             Else
                 If rbCONDA.Checked Then
-                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.CondenseParSens
+                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.condenseavtotjour
                 Else
-                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.CondenseParDate
+                    eTypeEtat = frmListeEcrituresParDate.eTypeEtat.condensesstotjour
                 End If
             End If
 
@@ -238,18 +238,18 @@ Public Class frmJournalTresorerie
             ' bro_ecr3 starts checked and the three buttons share MyPanel2, so one branch always
             ' matches.
             If bro_ecr1.Checked Then
-                eTypeEcr = eEcritures.BrouillardSeulement
+                eTypeEcr = eEcritures.Brouillard
             ElseIf bro_ecr2.Checked Then
-                eTypeEcr = eEcritures.BrouillardPlusVal
+                eTypeEcr = eEcritures.Toutes
             ElseIf bro_ecr3.Checked Then
-                eTypeEcr = eEcritures.ValideSeulement
+                eTypeEcr = eEcritures.EcrituresValidees
             End If
 
             Dim eRegroup As frmListeEcrituresParDate.eRegroupement
             If regroup_ctp.Checked Then
-                eRegroup = frmListeEcrituresParDate.eRegroupement.ParTresorerie
+                eRegroup = frmListeEcrituresParDate.eRegroupement.ParCTP
             ElseIf regroup_cpt.Checked Then
-                eRegroup = frmListeEcrituresParDate.eRegroupement.ParCompte
+                eRegroup = frmListeEcrituresParDate.eRegroupement.ParCPT
             Else
                 eRegroup = frmListeEcrituresParDate.eRegroupement.Aucun
             End If

@@ -140,7 +140,7 @@ Public Class frmLexique
     Private m_dt As New DataTable
     Private Sub ChargerListe()
         Dim msql As String = "SELECT *, '' as SUPPRIME FROM agflex order by mot;"
-        m_da = New System.Data.OleDb.OleDbDataAdapter(msql, iUtilisateur.Base)
+        m_da = New OleDb.OleDbDataAdapter(msql, iUtilisateur.Base)
         m_dt = New DataTable
         m_da.Fill(m_dt)
 

@@ -26,7 +26,7 @@ Partial Class frmMain
     Friend WithEvents SuiviEtTraitementNOEMIEToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ImpressionDesTableauxOGToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AccèsAuSiteWebFISIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccèsAuSiteWebDALNERIAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CalculatriceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BlocnotesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripMenuItem

@@ -349,7 +349,7 @@ Partial Public Class frmMain
     Try
       SaisieMdpPersonnel(Ressources.LireChaine("Titre00019", False))
       If Params.iUtilisateur.MdpPersoOK = True Then
-        Dim myF As New frmBrouillardActes(OutilsCompta.eEcritures.Comptabilise)
+        Dim myF As New frmBrouillardActes(OutilsCompta.eEcritures.EcrituresValidees)
         myF.MdiParent = Me
         AddHandler myF.FormClosed, AddressOf AllFormClosed
         myF.Show()
@@ -366,7 +366,7 @@ Partial Public Class frmMain
     Try
       SaisieMdpPersonnel(Ressources.LireChaine("Titre00020", False))
       If Params.iUtilisateur.MdpPersoOK = True Then
-        Dim myF As New frmBrouillardDepenses(OutilsCompta.eEcritures.Comptabilise)
+        Dim myF As New frmBrouillardDepenses(OutilsCompta.eEcritures.EcrituresValidees)
         myF.MdiParent = Me
         AddHandler myF.FormClosed, AddressOf AllFormClosed
         myF.Show()
@@ -383,7 +383,7 @@ Partial Public Class frmMain
     Try
       SaisieMdpPersonnel(Ressources.LireChaine("Titre00021", False))
       If Params.iUtilisateur.MdpPersoOK = True Then
-        Dim myF As New frmBrouillardRecettes(OutilsCompta.eEcritures.Comptabilise)
+        Dim myF As New frmBrouillardRecettes(OutilsCompta.eEcritures.EcrituresValidees)
         myF.MdiParent = Me
         AddHandler myF.FormClosed, AddressOf AllFormClosed
         myF.Show()

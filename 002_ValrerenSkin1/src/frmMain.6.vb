@@ -1,5 +1,5 @@
 Imports Valreren.Kernel
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.Runtime.InteropServices
 Imports System.IO
 Imports Valreren.Kernel.OutilsUtilisateur
@@ -44,18 +44,18 @@ Partial Public Class frmMain
                     '----------------------------------
 
                     'on regarde combien il y a d'utilisateurs créés
-                    Dim da As New Data.OleDb.OleDbDataAdapter("select * from agfuser", Valreren.Kernel.Params.iSysteme.Base)
+                    Dim da As New OleDb.OleDbDataAdapter("select * from agfuser", Valreren.Kernel.Params.iSysteme.Base)
                     ' All rows of agfuser are counted. Their content is not inspected.
                     Dim dtuser As New Data.DataTable
                     da.Fill(dtuser)
                     NombreUtilisateurActif = dtuser.Rows.Count
 
                     'code pas utile mais s'il ne subsiste qu'un utilisateur ,  on le choisit selectionné automatiquement
-                    UtilisateurDemo = (Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.VERSION_DEMO)
+                    UtilisateurDemo = (Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.Demo)
                     ' In the demo version the target user is always number 1. Otherwise it is the
                     ' count of rows in agfuser: with 3 rows, user 3 is the one checked and offered
                     ' for creation.
-                    NumeroUtilisateurCourant = IIf(Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.VERSION_DEMO, 1, NombreUtilisateurActif)
+                    NumeroUtilisateurCourant = IIf(Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.Demo, 1, NombreUtilisateurActif)
                     BaseUtilisateurSlcExistante = System.IO.File.Exists(OutilsUtilisateur.DeterminerCheminBaseUtilisateur(NumeroUtilisateurCourant))
                     RCreer = False
                     ' The real-data check is always made on user 1, whichever user is targeted.
@@ -64,7 +64,7 @@ Partial Public Class frmMain
 
                     ' A demo version started outside the menu first shows the demonstration screen
                     ' (step 10). Every other case goes straight to choosing a user (step 40).
-                    EtapeSuivante = IIf(Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.VERSION_DEMO And Not AppelDepuisMenu, 10, 40)
+                    EtapeSuivante = IIf(Valreren.Kernel.Params.iSysteme.Version.TypeVersion = Kernel.Protection.eVersion.Demo And Not AppelDepuisMenu, 10, 40)
 
                 Case 10
                     '----------------------------------
@@ -365,7 +365,7 @@ Partial Public Class frmMain
                 Next
 
             End If
-            Dim da As New Data.OleDb.OleDbDataAdapter("select * from agfout", Params.iUtilisateur.Base)
+            Dim da As New OleDb.OleDbDataAdapter("select * from agfout", Params.iUtilisateur.Base)
             Dim dt As New Data.DataTable
             da.Fill(dt)
             Dim t As New ToolStripSeparator

@@ -2,7 +2,7 @@ Imports Valreren.Kernel
 Imports Microsoft.Win32
 Imports Valreren.Report
 Imports System
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.Windows.Forms
 Imports System.Security.Permissions
 

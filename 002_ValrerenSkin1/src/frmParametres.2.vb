@@ -2,7 +2,6 @@ Imports Valreren.Kernel
 
 Imports System.Drawing
 Imports Valreren.Report
-Imports Valreren.Report.AgCollectReq.ReqCreateOn
 
 
 Partial Public Class frmParametres

@@ -74,5 +74,5 @@ Partial Public Class frmParametres
     ''' code inside this class can call RaiseEvent on it, and RaiseEvent does nothing when no
     ''' handler is attached, so raising it needs no check for subscribers.
     ''' </summary>
-    Public Event agParametresModifies As agParametresModifiesEventHandler
+    Public Event agParametresModifies()
 End Class

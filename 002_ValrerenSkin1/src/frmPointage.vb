@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel
 
 Public Class frmPointage
@@ -20,7 +20,7 @@ Public Class frmPointage
     Private m_soldeT As Double = 0
     Private m_ResteAPointer As Boolean = False
 
-    Sub New(Optional ByVal Mode As OutilsCompta.eEcritures = OutilsCompta.eEcritures.PasToutes)
+    Sub New(Optional ByVal Mode As OutilsCompta.ePointage = OutilsCompta.ePointage.NonPointees)
 
         ' Cet appel est requis par le concepteur.
         InitializeComponent()
@@ -63,9 +63,9 @@ Public Class frmPointage
         Select Case m_mode
             ' Ticked entries are shown for PasToutes and unticked ones for ToutesLesEcritures;
             ' other modes only change the title.
-            Case OutilsCompta.ePointage.PasToutes
+            Case OutilsCompta.ePointage.Pointees
                 rbPNT.Checked = True
-            Case OutilsCompta.ePointage.ToutesLesEcritures
+            Case OutilsCompta.ePointage.NonPointees
                 rbNPNT.Checked = True
             Case Else
                 OutilsEcran.ChangerTitre(Me, "Titre00068", "")

@@ -219,7 +219,7 @@ Partial Class frmRechercheEcritures
         Me.cMTE1.agAutoriserFrancs = False
         Me.cMTE1.agAvecCalculatrice = True
         Me.cMTE1.agCanBeZero = True
-        Me.cMTE1.agDevise = Valreren.Kernel.OutilsCompta.eDevise.eEuro
+        Me.cMTE1.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
         Me.cMTE1.agFormatValeur = "0.00"
         Me.cMTE1.agMaxValue = 999999.99R
         Me.cMTE1.agMinValue = -999999.99R
@@ -242,7 +242,7 @@ Partial Class frmRechercheEcritures
         Me.cMTE2.agAutoriserFrancs = False
         Me.cMTE2.agAvecCalculatrice = True
         Me.cMTE2.agCanBeZero = True
-        Me.cMTE2.agDevise = Valreren.Kernel.OutilsCompta.eDevise.eEuro
+        Me.cMTE2.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
         Me.cMTE2.agFormatValeur = "0.00"
         Me.cMTE2.agMaxValue = 999999.99R
         Me.cMTE2.agMinValue = -999999.99R

@@ -20,7 +20,7 @@ Public Class frmRechercheEcritures
     ''' Mode sets which entries are searched. A draft-only or validated-only mode also hides the
     ''' choice panel.
     ''' </summary>
-    Sub New(Optional ByVal Mode As Kernel.OutilsCompta.eEcritures = eEcritures.eecr_BOTH)
+    Sub New(Optional ByVal Mode As Kernel.OutilsCompta.eEcritures = eEcritures.Toutes)
         ' Cet appel est requis par le Concepteur Windows Form.
         InitializeComponent()
         m_mode = Mode
@@ -41,12 +41,12 @@ Public Class frmRechercheEcritures
         dg.AutoGenerateColumns = False
         ' In the other mode, rbALL stays checked as set in the designer.
         Select Case m_mode
-            Case eEcritures.eecr_BRO
+            Case eEcritures.Brouillard
                 rbBRO.Checked = True
                 pnlEcritures.Visible = False
                 ChangerTitre(Me, "Titre00067", "")
 
-            Case eEcritures.eecr_ECR
+            Case eEcritures.EcrituresValidees
                 rbECR.Checked = True
                 pnlEcritures.Visible = False
                 ChangerTitre(Me, "Titre00066", "")
@@ -374,18 +374,18 @@ Public Class frmRechercheEcritures
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        ApercuEtImpression(eModeImpression.ePreview)
+        ApercuEtImpression(eModeImpression.Apercu)
     End Sub
 
     Private Sub ApercuEtImpression(mode As eModeImpression)
         Try
-            Dim Brct As frmListeEcrituresSurCriteres.Brouillard = frmListeEcrituresSurCriteres.Brouillard.iBothBroEcrVal
+            Dim Brct As frmListeEcrituresSurCriteres.Brouillard = frmListeEcrituresSurCriteres.Brouillard.broetval
             If rbBRO.Checked = True Then
-                Brct = frmListeEcrituresSurCriteres.Brouillard.iBroEnly
+                Brct = frmListeEcrituresSurCriteres.Brouillard.brouillardseul
             ElseIf rbECR.Checked = True Then
-                Brct = frmListeEcrituresSurCriteres.Brouillard.iEcrVal
+                Brct = frmListeEcrituresSurCriteres.Brouillard.valideesseules
             Else
-                Brct = frmListeEcrituresSurCriteres.Brouillard.iBothBroEcrVal
+                Brct = frmListeEcrituresSurCriteres.Brouillard.broetval
             End If
             ' With cbMTE unchecked, the full Double range is passed so amounts do not filter.
             ' Unchecked text boxes were already reset to "".
@@ -400,7 +400,7 @@ Public Class frmRechercheEcritures
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick
-        ApercuEtImpression(eModeImpression.ePrint)
+        ApercuEtImpression(eModeImpression.Impression)
     End Sub
 
     Private Sub PrevisualiserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrevisualiserToolStripMenuItem.Click

@@ -100,14 +100,14 @@ Public Class frmRemiseEnBanqueSuite
 
         ' 0 means No, and any other value means Yes. SauverValeursDefaut writes back exactly 0 or
         ' 1.
-        Dim res As Integer = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_SousTotaux", TypeParametre.Entier)
+        Dim res As Integer = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_SousTotaux", TypeParametre.Valeur)
         If res = 0 Then
             rbSTN.Checked = True
         Else
             rbSTO.Checked = True
         End If
 
-        res = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_OrdreChrono", TypeParametre.Entier)
+        res = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_OrdreChrono", TypeParametre.Valeur)
         If res = 0 Then
             rbOCC.Checked = True
         Else
@@ -116,7 +116,7 @@ Public Class frmRemiseEnBanqueSuite
 
         ' For account "7" the reference option is hidden and forced to No.
         If m_comptetres <> "7" Then
-            res = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_ImpRef", TypeParametre.Entier)
+            res = LireParametre(iUtilisateur.Base, "agfsys6", "USR", "frmRemiseEnBanque_ImpRef", TypeParametre.Valeur)
             If res = 0 Then
                 rbIZN.Checked = True
             Else
@@ -208,15 +208,15 @@ Public Class frmRemiseEnBanqueSuite
         If m_phase < 3 Then m_phase += 1
         ' When no deposit slip is configured for cheques or cards, Next skips phase 2 and goes
         ' straight to validation.
-        If (m_libelle = "Chèques" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCHQ", TypeParametre.Entier) = 1) _
-            Or (m_libelle = "Cartes bancaires" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCB", TypeParametre.Entier) = 1) Then
+        If (m_libelle = "Chèques" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCHQ", TypeParametre.Valeur) = 1) _
+            Or (m_libelle = "Cartes bancaires" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCB", TypeParametre.Valeur) = 1) Then
             If m_phase = 2 Then m_phase = 3
         End If
         AfficherSelonPhase()
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        ApercuEtImpression(Kernel.eModeImpression.Previsualisation)
+        ApercuEtImpression(Kernel.eModeImpression.Apercu)
     End Sub
 
     Private Sub ApercuEtImpression(mode As OutilsReport.eModeImpression)
@@ -224,21 +224,21 @@ Public Class frmRemiseEnBanqueSuite
             Try
                 ' Subtotals Yes/No crossed with chronological/alphabetical order gives the four
                 ' sort modes of the report.
-                Dim trietat As frmRemiseEnBanque.tri
+                Dim trietat As Report.frmRemiseEnBanque.tri
                 If rbSTO.Checked Then
                     If rbOCC.Checked Then
-                        trietat = frmRemiseEnBanque.tri.StccSsTot
+                        trietat = Report.frmRemiseEnBanque.tri.bqechrono
                     Else
-                        trietat = frmRemiseEnBanque.tri.StcaSsTot
+                        trietat = Report.frmRemiseEnBanque.tri.bqealpha
                     End If
                 Else
                     If rbOCC.Checked Then
-                        trietat = frmRemiseEnBanque.tri.StccccSsRupt
+                        trietat = Report.frmRemiseEnBanque.tri.chrono
                     Else
-                        trietat = frmRemiseEnBanque.tri.StcaccSsRupt
+                        trietat = Report.frmRemiseEnBanque.tri.alpha
                     End If
                 End If
-                Dim frm As New frmRemiseEnBanque(mode,
+                Dim frm As New Report.frmRemiseEnBanque(mode,
                 Me, trietat,
                 Int(m_comptetres), Int(cCTP.agValue), rbIZN.Checked, m_dateremise)
 
@@ -257,11 +257,11 @@ Public Class frmRemiseEnBanqueSuite
     End Sub
 
     Private Sub PrevisualiserToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrevisualiserToolStripMenuItem.Click
-        ApercuEtImpression(Kernel.eModeImpression.Previsualisation)
+        ApercuEtImpression(Kernel.eModeImpression.Apercu)
     End Sub
 
     Private Sub Previsualiser2ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Previsualiser2ToolStripMenuItem.Click
-        ApercuEtImpression(Kernel.eModeImpression.Previsualisation)
+        ApercuEtImpression(Kernel.eModeImpression.Apercu)
     End Sub
 
     Private Sub ImprimerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImprimerToolStripMenuItem.Click
@@ -284,8 +284,8 @@ Public Class frmRemiseEnBanqueSuite
 
         ' When no deposit slip is configured for this kind of item, validation goes ahead without
         ' asking. Otherwise, if no printing was attempted, answering No returns to phase 2.
-        If (m_libelle = "Chèques" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCHQ", TypeParametre.Entier) = 1) _
-            Or (m_libelle = "Cartes bancaires" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCB", TypeParametre.Entier) = 1) Then
+        If (m_libelle = "Chèques" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCHQ", TypeParametre.Valeur) = 1) _
+            Or (m_libelle = "Cartes bancaires" And LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCB", TypeParametre.Valeur) = 1) Then
 
         Else
 

@@ -91,7 +91,7 @@ Public Class frmTableauxOG
         End With
         ' Archive mode forces validated entries only and locks the choice. VerifierSaisie also
         ' disables the export, and the settings button is disabled below.
-        If iUtilisateur.ModeArchive() Then
+        If iUtilisateur.ModeArchive Then
             bro_ecr3.Checked = True
             MyPanel3.Enabled = False
         End If
@@ -143,7 +143,7 @@ Public Class frmTableauxOG
         cppbal.agPreviewActif = sOK
         cppbal.agPrintActif = sOK
 
-        If iUtilisateur.ModeArchive() Then
+        If iUtilisateur.ModeArchive Then
             CtrlExportEDI.Button1.Enabled = False
         Else
             CtrlExportEDI.Button1.Enabled = sOK
@@ -160,35 +160,35 @@ Public Class frmTableauxOG
     End Sub
 
     Private Sub cpp24_agPreviewClick() Handles cpp24.agPreviewClick
-        TableauOG24(OutilsReport.eModeImpression.mAperçu)
+        TableauOG24(OutilsReport.eModeImpression.Apercu)
     End Sub
 
     Private Sub cpp24_agPrintClick() Handles cpp24.agPrintClick
-        TableauOG24(OutilsReport.eModeImpression.mImprimante)
+        TableauOG24(OutilsReport.eModeImpression.Impression)
     End Sub
 
     Private Sub cpp27_agPreviewClick() Handles cpp27.agPreviewClick
-        TableauOG27(OutilsReport.eModeImpression.mAperçu)
+        TableauOG27(OutilsReport.eModeImpression.Apercu)
     End Sub
 
     Private Sub cpp27_agPrintClick() Handles cpp27.agPrintClick
-        TableauOG27(OutilsReport.eModeImpression.mImprimante)
+        TableauOG27(OutilsReport.eModeImpression.Impression)
     End Sub
 
     Private Sub cpp31_agPreviewClick() Handles cpp31.agPreviewClick
-        TableauOG31(OutilsReport.eModeImpression.mAperçu)
+        TableauOG31(OutilsReport.eModeImpression.Apercu)
     End Sub
 
     Private Sub cpp31_agPrintClick() Handles cpp31.agPrintClick
-        TableauOG31(OutilsReport.eModeImpression.mImprimante)
+        TableauOG31(OutilsReport.eModeImpression.Impression)
     End Sub
 
     Private Sub cppbal_agPreviewClick() Handles cppbal.agPreviewClick
-        BalanceDeCloture(OutilsReport.eModeImpression.mAperçu)
+        BalanceDeCloture(OutilsReport.eModeImpression.Apercu)
     End Sub
 
     Private Sub cppbal_agPrintClick() Handles cppbal.agPrintClick
-        BalanceDeCloture(OutilsReport.eModeImpression.mImprimante)
+        BalanceDeCloture(OutilsReport.eModeImpression.Impression)
     End Sub
 
 

@@ -48,7 +48,7 @@ Partial Public Class frmTableauxOGParametrage
                 Try
                     ' Any failure of this delete is ignored. The reload and display below still
                     ' run, so the screen shows whatever the reload returns.
-                    Dim MoCMD As New Data.OleDb.OleDbCommand("delete from AGFSYS6 where CLE = 'BAL'", Params.iUtilisateur.Base)
+                    Dim MoCMD As New OleDb.OleDbCommand("delete from AGFSYS6 where CLE = 'BAL'", Params.iUtilisateur.Base)
                     MoCMD.ExecuteNonQuery()
                 Catch ex As Exception
                     'rien

@@ -2,7 +2,7 @@ Imports Valreren.Kernel
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmTableauxOGParametrage
-    Inherits Valreren.Kernel.modTooltipAide
+    Inherits modTooltipAide
 
     'Requise par le Concepteur Windows Form
     Private components As System.ComponentModel.IContainer

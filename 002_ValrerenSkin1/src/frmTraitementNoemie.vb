@@ -1,7 +1,6 @@
 Imports Valreren.Kernel
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel.Protection
-Imports Valreren.Kernel.OutilsBureautique
 Imports Valreren.Kernel.OutilsCompta
 Imports Valreren.Kernel.OutilsGrille
 Imports Valreren.Kernel.OutilsConv

@@ -225,10 +225,10 @@ Public Class frmTraitementTPSuite
     ''' </summary>
     Private Function nepasafficherecranbordereau() As Boolean
         If m_mode = eMode.TraitementTP Then
-            If LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "TPSUPECRANBOR", TypeParametre.Standard) = 1 Then Return True
+            If LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "TPSUPECRANBOR", TypeParametre.Valeur) = 1 Then Return True
         Else
             If m_mode = eMode.TraitementNOEMIE Then
-                If LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "NOEMIESUPECRANBOR", TypeParametre.Standard) = 1 Then Return True
+                If LireParametre(iUtilisateur.Base, "agfsys6", "VAF", "NOEMIESUPECRANBOR", TypeParametre.Valeur) = 1 Then Return True
             End If
         End If
         Return False
@@ -271,7 +271,7 @@ Public Class frmTraitementTPSuite
         If m_phase = 3 Then
             ' Step 3 only advances while cRLV has no error recorded by cRLV_SaisieTerminee.
             If Me.ErrorProvider1.GetError(cRLV) <> "" Then
-                Erreur(Me.ErrorProvider1.GetError(cRLV), "", Me.ErrorProvider1, cRLV)
+                OutilsEcran.Erreur(Me.ErrorProvider1.GetError(cRLV), "", Me.ErrorProvider1, cRLV)
                 Exit Sub
             End If
         End If
@@ -282,7 +282,7 @@ Public Class frmTraitementTPSuite
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPreviewClick() Handles CtrlPreviewPrint1.agPreviewClick
-        ApercuEtImpression(eModeImpression.Previsualisation)
+        ApercuEtImpression(eModeImpression.Apercu)
     End Sub
 
     Private Sub ApercuEtImpression(ByVal mode As eModeImpression)
@@ -291,7 +291,7 @@ Public Class frmTraitementTPSuite
             If m_mode = eMode.TraitementTP Then
                 frm = New frmJournalTiersPayantsSelectionnes(mode, Me, frmJournalTiersPayantsSelectionnes.eMODE.TP, m_typetp, m_donnees, m_tri)
             Else
-                frm = New frmJournalTiersPayantsSelectionnes(mode, Me, frmJournalTiersPayantsSelectionnes.eMODE.NOEMIE, "", m_donnees, m_tri)
+                frm = New frmJournalTiersPayantsSelectionnes(mode, Me, frmJournalTiersPayantsSelectionnes.eMODE.TPNOEMIE, "", m_donnees, m_tri)
             End If
             ' The report dialog opens only when the selection gives rows.
             If Not frm.NoRecord Then
@@ -300,29 +300,29 @@ Public Class frmTraitementTPSuite
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
-        If mode = eModeImpression.Edition Then m_editiondemandee = True
+        If mode = eModeImpression.Impression Then m_editiondemandee = True
     End Sub
 
     Private Sub CtrlPreviewPrint1_agPrintClick() Handles CtrlPreviewPrint1.agPrintClick
-        ApercuEtImpression(eModeImpression.Edition)
+        ApercuEtImpression(eModeImpression.Impression)
     End Sub
 
 #Region "Raccourcis d'impression"
 
     Private Sub PrevisualiserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrevisualiserToolStripMenuItem.Click
-        ApercuEtImpression(eModeImpression.Previsualisation)
+        ApercuEtImpression(eModeImpression.Apercu)
     End Sub
 
     Private Sub Previsualiser2ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Previsualiser2ToolStripMenuItem.Click
-        ApercuEtImpression(eModeImpression.Previsualisation)
+        ApercuEtImpression(eModeImpression.Apercu)
     End Sub
 
     Private Sub ImprimerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimerToolStripMenuItem.Click
-        ApercuEtImpression(eModeImpression.Edition)
+        ApercuEtImpression(eModeImpression.Impression)
     End Sub
 
     Private Sub Imprimer2ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Imprimer2ToolStripMenuItem.Click
-        ApercuEtImpression(eModeImpression.Edition)
+        ApercuEtImpression(eModeImpression.Impression)
     End Sub
 
 #End Region

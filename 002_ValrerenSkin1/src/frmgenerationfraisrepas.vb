@@ -1,11 +1,9 @@
 #Region "Imports"
 Imports sh = System.Runtime.InteropServices
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel
 Imports Valreren.Kernel.OutilsEcran
-Imports Valreren.Kernel.language
 Imports Valreren.Kernel.OutilsConv
-Imports Valreren.Kernel.OutilsADO
 #End Region
 
 Public Class frmgenerationfraisrepas

@@ -109,7 +109,7 @@ Public Class modTooltipAide
     ''' Call this before Load. Load applies the stored tooltip state, and the tab control and grid
     ''' only follow it if they are already set here.
     ''' </summary>
-    Public Sub InitialiserModele(ByVal t As ToolTip, ByRef h As System.Windows.Forms.HelpProvider, ByVal TabStopSurBoutons As Boolean, Optional ByRef tc As TabControl = Nothing, Optional ByRef dg As DataGridView = Nothing)
+    Public Sub InitialiserModele(ByVal t As ToolTip, ByRef h As System.Windows.Forms.HelpProvider, Optional ByVal TabStopSurBoutons As Boolean = False, Optional ByRef tc As TabControl = Nothing, Optional ByRef dg As DataGridView = Nothing)
         OutilsEcran.ChangerLookTooltip(t)
         m_HelpProvider = h
         h.HelpNamespace = Params.iSysteme.FichierAide

@@ -89,7 +89,7 @@ Public Class frmAnalyseComparativeDesComptes
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.DirectToPrinter Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is disabled before PrintDialog so the 300 ms timer cannot fire again
                 ' while the dialog is open. On failure it is re-enabled to retry on the next tick.

@@ -1,14 +1,5 @@
 Imports Valreren.Kernel
 Imports Valreren.Kernel.Params
-Imports Valreren.Kernel.Context
-Imports Valreren.Kernel.Forms
-Imports Valreren.Kernel.Rubriques.Compta
-Imports Valreren.Kernel.Rubriques.Immo
-Imports Valreren.Kernel.Rubriques.Contacts
-Imports Valreren.Kernel.Rubriques.Concernes
-Imports Valreren.Kernel.Rubriques.Distribution.PC
-Imports Valreren.Kernel.Rubriques.Distribution.Deliberations
-Imports Valreren.Kernel.Rubriques.Distribution.Attributions
 Public Class frmBalanceDeCloture
 
     Private m_ModeImpression As OutilsReport.eModeImpression
@@ -97,7 +88,7 @@ Public Class frmBalanceDeCloture
 
 #Region "Timer1_"
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.Imprimer Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' Déclencher l'impression
                 Timer1.Enabled = False

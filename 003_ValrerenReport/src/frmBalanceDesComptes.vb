@@ -67,7 +67,7 @@ Public Class frmBalanceDesComptes
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.eDirect Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped first so that no tick opens a second print dialog while
                 ' this one is open.

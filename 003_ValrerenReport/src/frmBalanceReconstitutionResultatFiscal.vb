@@ -1,8 +1,6 @@
 Imports Microsoft.Reporting.WinForms
 Imports Valreren.Kernel.OutilsReport
-Imports Valreren.Kernel.OutilsReport.ArgSourceDonnees
 Imports Valreren.Kernel
-Imports Valreren.Kernel.OutilsGlobal
 
 Public Class frmBalanceReconstitutionResultatFiscal
 

@@ -41,7 +41,7 @@ Public Class frmBalanceSoldeCaisseEtBanque
         ' The array has eight slots (0 to 7); this method sets slots 3 to 7.
         Dim ReportParameters(7) As Microsoft.Reporting.WinForms.ReportParameter
 
-        InitialiserReportViewer(Me.ReportViewer1)
+        OutilsReport.InitialiserReportViewer(Me.ReportViewer1)
         ChargerParametresStandard(ReportParameters)
         'Titre Principal
         Dim sTitre0 As String = Ressources.LireChaine("rptLib00012", False)

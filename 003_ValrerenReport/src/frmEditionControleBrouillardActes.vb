@@ -111,7 +111,7 @@ Public Class frmEditionControleBrouillardActes
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Ouvre la fenêtre de choix d'imprimante.
 
-        If m_ModeImpression = OutilsReport.eModeImpression.Dialogue Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the modal dialog, so further ticks cannot open a
                 ' second dialog. On failure it is restarted, and the dialog is retried every 300

@@ -79,7 +79,7 @@ Public Class frmEditionControleBrouillardDepensesRecettes
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If (m_ModeImpression = OutilsReport.eModeImpression.DirectPrevisu) Then
+        If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
                 ' Disabled first so the next tick cannot re-enter while the dialog is open. On
                 ' failure it is re-enabled to retry 300 ms later.

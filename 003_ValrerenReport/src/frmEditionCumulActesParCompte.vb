@@ -134,7 +134,7 @@ Public Class frmEditionCumulActesParCompte
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.impression Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the dialog so further ticks cannot open it again. If
                 ' printing throws, the timer is restarted and another attempt follows after 300

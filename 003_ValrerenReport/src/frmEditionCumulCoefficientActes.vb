@@ -65,7 +65,7 @@ Public Class frmEditionCumulCoefficientActes
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.impression Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the print dialog so it cannot fire again meanwhile.
                 ' If printing throws, it is restarted and printing is retried after 300 ms.

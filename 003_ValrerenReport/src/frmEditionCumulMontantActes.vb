@@ -100,7 +100,7 @@ Public Class frmEditionCumulMontantActes
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' On failure, the timer is re-enabled so the print is retried on the next tick.
-        If m_ModeImpression = OutilsReport.eModeImpression.eImmediate Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Me.Timer1.Enabled = False
                 ReportViewer1.PrintDialog()

@@ -28,8 +28,8 @@ Partial Class frmEditionCumulNombreActes
         Me.Button1 = New System.Windows.Forms.Button()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.DONNEESTableAdapter = New Valreren.Report.dtsCumulactesmoisTableAdapters.DONNEES()
-        Me.DONNEES = New Valreren.Report.dtsCumulactesmoisTableAdapters.DONNEES()
+        Me.DONNEESTableAdapter = New Valreren.Report.dtsCumulactesmoisTableAdapters.DONNEESTableAdapter()
+        Me.DONNEES = New Valreren.Report.dtsCumulactesmoisTableAdapters.DONNEESTableAdapter()
         CType(Me.DONNEESBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dtsCumulActesMois, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -110,6 +110,6 @@ Partial Class frmEditionCumulNombreActes
     Friend WithEvents Timer1 As Timer
     Friend WithEvents DONNEESBindingSource As BindingSource
     Friend WithEvents dtsCumulActesMois As dtsCumulactesmois
-    Friend WithEvents DONNEESTableAdapter As dtsCumulactesmoisTableAdapters.DONNEES
-    Friend WithEvents DONNEES As dtsCumulactesmoisTableAdapters.DONNEES
+    Friend WithEvents DONNEESTableAdapter As dtsCumulactesmoisTableAdapters.DONNEESTableAdapter
+    Friend WithEvents DONNEES As dtsCumulactesmoisTableAdapters.DONNEESTableAdapter
 End Class

@@ -68,7 +68,7 @@ Public Class frmEditionCumulNombreActes
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.modeImpression Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()

@@ -56,7 +56,7 @@ Public Class frmEditionEcrituresType
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If (m_ModeImpression = OutilsReport.eModeImpression.DirectPrevisu) Then
+        If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
                 ' Disabled first to prevent re-entry during the dialog, and re-enabled to retry if
                 ' printing throws.

@@ -62,7 +62,7 @@ Public Class frmEditionJournalDeCloture
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         'Si l'impression est immédiate, on imprime puis on ferme
-        If m_ModeImpression = OutilsReport.eModeImpression.ImpressionImmédiate Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped first so no tick fires while the print dialog is open. On
                 ' failure it is restarted, which retries 300 ms later.

@@ -69,7 +69,7 @@ Public Class frmEditionMotifsImportation
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = eModeImpression.DirectImpression Then
+        If m_ModeImpression = eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the dialog so the tick cannot fire again. If
                 ' printing throws, the timer is re-enabled and the next tick retries.

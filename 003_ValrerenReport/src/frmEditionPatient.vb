@@ -97,7 +97,7 @@ Public Class frmEditionPatient
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
         'Si mode d'impression direct
-        If m_ModeImpression = OutilsReport.eModeImpression.ModeImpressionDirecte Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' Stop the timer before the modal print dialog. Otherwise a tick during the dialog
                 ' could open a second one.

@@ -167,7 +167,7 @@ Public Class frmEditionTiersPayants
     Private Sub ChargementDonnees()
         ' Only used for its columns: it gives the AGFBRO shape the report expects, and the real
         ' rows are merged into it below. Any rows with id 0 would also be reported.
-        Dim da As New Data.OleDb.OleDbDataAdapter("select * from agfbro where id=0", Params.iUtilisateur.Base)
+        Dim da As New OleDb.OleDbDataAdapter("select * from agfbro where id=0", Params.iUtilisateur.Base)
         Dim dt As New Data.DataTable
         da.Fill(dt)
         Dim Lstet As String = ""
@@ -182,7 +182,7 @@ Public Class frmEditionTiersPayants
                                           & OutilsConv.Date2DateSQL(m_dateDebut) & " and DAT <= " & OutilsConv.Date2DateSQL(m_datefin) _
                                           & " and TYP='A' AND TIE='" & m_selectionTP.Replace("'", "''") & "'"
             End If
-            Dim daet As New Data.OleDb.OleDbDataAdapter(Lstet, Params.iUtilisateur.Base)
+            Dim daet As New OleDb.OleDbDataAdapter(Lstet, Params.iUtilisateur.Base)
             Dim dtet As New Data.DataTable
             daet.Fill(dtet)
             ' An empty result is not merged, so the AGFBRO column set is kept and the count stays
@@ -212,7 +212,7 @@ Public Class frmEditionTiersPayants
                                           & OutilsConv.Date2DateSQL(m_dateDebut) & " and DAT <= " & OutilsConv.Date2DateSQL(m_datefin) _
                                           & " and TYP='A' AND TIE='" & m_selectionTP.Replace("'", "''") & "'" & SstRLV
             End If
-            Dim daet As New Data.OleDb.OleDbDataAdapter(Lstet, Params.iUtilisateur.Base)
+            Dim daet As New OleDb.OleDbDataAdapter(Lstet, Params.iUtilisateur.Base)
             Dim dtet As New Data.DataTable
             daet.Fill(dtet)
             If dtet.Rows.Count > 0 Then

@@ -102,7 +102,7 @@ Public Class frmEditionTotaux
         ' The timer is enabled only after a completed render, so printing waits for a rendered
         ' report. If PrintDialog throws, the timer is re-enabled and printing is retried 300 ms
         ' later.
-        If m_ModeImpression = OutilsReport.eModeImpression.DirectImpression Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()

@@ -24,6 +24,29 @@ Public Class frmFicheImmo
         OutilsEcran.FermerFenetreAttente(f)
     End Sub
 
+    Private Sub ChargementDonnees()
+        ' Fiches non supprimées acquises au plus tard en fin d'exercice ; une seule si m_nofiche est donné.
+        Dim da As New OleDb.OleDbDataAdapter("select * from AGFAMO where supprime = false and DAT <= ?" & IIf(m_nofiche <> 0, " and NUM = ?", "") & " order by NUM", Params.iUtilisateur.Base)
+        da.SelectCommand.Parameters.AddWithValue("?", New Date(m_exercice.Year, 12, 31))
+        If m_nofiche <> 0 Then da.SelectCommand.Parameters.AddWithValue("?", m_nofiche)
+        Dim dt As New DataTable
+        da.Fill(dt)
+
+        If dt.Rows.Count = 0 Then
+            OutilsEcran.MessageErreur("MsgAttention", "ErrRptNoRecord", "", "", Nothing, Nothing)
+            NoRecord = True
+            Exit Sub
+        End If
+
+        ' Conversion en euros des montants (PRI/MON1, AMO/MON2, VTE/MON3)
+        OutilsBD.ConvertirEnEuros(dt, 6, {5})
+        OutilsBD.ConvertirEnEuros(dt, 8, {7})
+        OutilsBD.ConvertirEnEuros(dt, 15, {14})
+
+        ReportViewer1.LocalReport.DataSources.Clear()
+        ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("dtslisteimmos_DONNEES", dt))
+    End Sub
+
     Private Sub frmFicheImmo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ReportViewer1.CancelRendering(-1)
         OutilsReport.EnregistrerParametresReportviewer(ReportViewer1)
@@ -60,7 +83,7 @@ Public Class frmFicheImmo
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
-        If m_ModeImpression = OutilsReport.eModeImpression.Imprimer Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
 
                 ' Stopped before the modal print dialog so further ticks cannot open a second one;

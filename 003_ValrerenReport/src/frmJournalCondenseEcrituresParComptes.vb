@@ -69,9 +69,9 @@ Public Class frmJournalCondenseEcrituresParComptes
 
         Dim Titre As String = ""
         Select Case m_Ecritures
-            Case OutilsCompta.eEcritures.Ecritures
+            Case OutilsCompta.eEcritures.EcrituresValidees
                 Titre = Ressources.LireChaine("rptValidation1", False)
-            Case OutilsCompta.eEcritures.Mixte
+            Case OutilsCompta.eEcritures.Toutes
                 Titre = Ressources.LireChaine("rptValidation2", False)
             Case OutilsCompta.eEcritures.Brouillard
                 Titre = Ressources.LireChaine("rptValidation3", False)
@@ -82,11 +82,11 @@ Public Class frmJournalCondenseEcrituresParComptes
         Titre += " - "
 
         Select Case m_Pointage
-            Case OutilsCompta.ePointage.PasPointage
+            Case OutilsCompta.ePointage.Pointees
                 Titre &= Ressources.LireChaine("rptPointage1", False)
-            Case OutilsCompta.ePointage.ArretDePointage
+            Case OutilsCompta.ePointage.NonPointees
                 Titre &= Ressources.LireChaine("rptPointage2", False) & m_DatePointage.ToShortDateString
-            Case OutilsCompta.ePointage.PointageEncours
+            Case OutilsCompta.ePointage.Toutes
                 Titre &= Ressources.LireChaine("rptPointage3", False)
             Case Else
 
@@ -104,7 +104,7 @@ Public Class frmJournalCondenseEcrituresParComptes
         Parametres(3) = New Microsoft.Reporting.WinForms.ReportParameter("TITRE1", "Période du " & m_DateDebut.ToShortDateString & " au " & m_DateFin.ToShortDateString & " - Comptabilité tenue en Euros")
         Parametres(4) = New Microsoft.Reporting.WinForms.ReportParameter("TITRE2", Titre)
         Parametres(5) = New Microsoft.Reporting.WinForms.ReportParameter("LIBTOTAL", Libtotal)
-        If m_Ecritures = OutilsCompta.eEcritures.Ecritures Then
+        If m_Ecritures = OutilsCompta.eEcritures.EcrituresValidees Then
             Parametres(6) = New Microsoft.Reporting.WinForms.ReportParameter("TITRE0", Ressources.LireChaine("rptTitre00004", False))
         Else
             Parametres(6) = New Microsoft.Reporting.WinForms.ReportParameter("TITRE0", Ressources.LireChaine("rptTitre00003", False))
@@ -175,15 +175,15 @@ Public Class frmJournalCondenseEcrituresParComptes
         Criteres &= ")"
 
         Dim CriteresPointage As String = ""
-        If m_Pointage = Valreren.Kernel.OutilsCompta.ePointage.PasPointage Then
+        If m_Pointage = Valreren.Kernel.OutilsCompta.ePointage.Pointees Then
             CriteresPointage = " and PNT = '#'"
-        ElseIf m_Pointage = Valreren.Kernel.OutilsCompta.ePointage.ArretDePointage Then
+        ElseIf m_Pointage = Valreren.Kernel.OutilsCompta.ePointage.NonPointees Then
             ' Keeps unmarked rows, plus rows marked '#' whose RLV falls after the pointage date.
             CriteresPointage = " and (PNT <> '#' or (PNT = '#' and RLV > " & Valreren.Kernel.OutilsConv.Date2DateSQL(m_DatePointage) & "))"
         Else
 
         End If
-        If m_Ecritures = OutilsCompta.eEcritures.Ecritures Or m_Ecritures = Kernel.OutilsCompta.eEcritures.Mixte Then
+        If m_Ecritures = OutilsCompta.eEcritures.Brouillard Or m_Ecritures = Kernel.OutilsCompta.eEcritures.Toutes Then
             da = New OleDb.OleDbDataAdapter("SELECT agfbro.CTP, agfbro.DAT, agfbro.ID, agfbro.TYP, agfbro.MTE, agfbro.MON, agfsys.LIBELLE AS LIBCTP FROM agfbro LEFT JOIN agfsys ON agfbro.CTP = agfsys.CODE WHERE agfsys.CLE='MOD' and agfbro.DAT >= " & OutilsConv.Date2DateSQL(m_DateDebut) & " and agfbro.DAT <= " & OutilsConv.Date2DateSQL(m_DateFin) & Criteres & CriteresPointage & ";", Params.iUtilisateur.Base)
             ' Parameter names are ignored by OLE DB; only the order of these calls matters.
             For Each Element In m_ComptesTresorerie
@@ -200,7 +200,7 @@ Public Class frmJournalCondenseEcrituresParComptes
         Next
 
         'Grille écriture
-        If m_Ecritures = OutilsCompta.eEcritures.Brouillard Or m_Ecritures = OutilsCompta.eEcritures.Mixte Then
+        If m_Ecritures = OutilsCompta.eEcritures.EcrituresValidees Or m_Ecritures = OutilsCompta.eEcritures.Toutes Then
 
             da = New OleDb.OleDbDataAdapter("SELECT agfecr.CTP, agfecr.DAT, agfecr.ID, agfecr.TYP, agfecr.MTE, agfecr.MON, agfsys.LIBELLE AS LIBCTP FROM agfecr LEFT JOIN agfsys ON agfecr.CTP = agfsys.CODE WHERE agfsys.CLE='MOD' and agfecr.DAT >= " & OutilsConv.Date2DateSQL(m_DateDebut) & " and agfecr.DAT <= " & OutilsConv.Date2DateSQL(m_DateFin) & Criteres & CriteresPointage & " AND (agfecr.TIE = '' or agfecr.TIE is null);", Params.iUtilisateur.Base)
             For Each Element In m_ComptesTresorerie
@@ -257,7 +257,7 @@ Public Class frmJournalCondenseEcrituresParComptes
             If row!CTP <> CompteTreso Then
                 ' In Ecritures mode the brought-forward balance starts at zero. The other modes
                 ' start from OutilsCompta.SoldeDebut at the period start date.
-                If m_Ecritures = OutilsCompta.eEcritures.Ecritures Then
+                If m_Ecritures = OutilsCompta.eEcritures.EcrituresValidees Then
                     Soldereporte = 0
                 Else
                     Soldereporte = OutilsCompta.SoldeDebut(row!CTP, m_Ecritures, m_DateDebut)

@@ -1,5 +1,5 @@
 Imports Microsoft.Reporting.WinForms
-Imports System.Data.OleDb
+Imports OleDb
 Imports Valreren.Kernel
 Imports Valreren.Kernel.OutilsCompta
 Imports Valreren.Kernel.OutilsConv
@@ -66,25 +66,25 @@ Public Class frmJournalDetailleEcrituresParComptes
         ' ChargerParametresStandard.
         Dim lstParaReport(6) As ReportParameter
 
-        InitialiserReportViewer(ReportViewer1)
+        OutilsReport.InitialiserReportViewer(ReportViewer1)
         ChargerParametresStandard(lstParaReport)
 
         Dim TexteTitreEtat As String = ""
         Select Case m_Ecritures
-            Case eEcritures.Validee
+            Case eEcritures.EcrituresValidees
                 TexteTitreEtat = Ressources.LireChaine("rptValidation1", False)
-            Case eEcritures.Provisoire
+            Case eEcritures.Brouillard
                 TexteTitreEtat = Ressources.LireChaine("rptValidation3", False)
             Case eEcritures.Toutes
                 TexteTitreEtat = Ressources.LireChaine("rptValidation2", False)
         End Select
         TexteTitreEtat += " - "
         Select Case m_Pointage
-            Case ePointage.Pointées
+            Case ePointage.Pointees
                 TexteTitreEtat += Ressources.LireChaine("rptPointage1", False)
-            Case ePointage.PointéesAvant
+            Case ePointage.NonPointees
                 TexteTitreEtat += Ressources.LireChaine("rptPointage2", False) & m_DatePointage.ToShortDateString
-            Case ePointage.NonPointées
+            Case ePointage.Toutes
                 TexteTitreEtat += Ressources.LireChaine("rptPointage3", False)
         End Select
 
@@ -102,7 +102,7 @@ Public Class frmJournalDetailleEcrituresParComptes
         lstParaReport(4) = New ReportParameter("TITRE2", TexteTitreEtat)
         lstParaReport(5) = New ReportParameter("LIBTOTAL", TexteLibelleTotal)
 
-        If m_Ecritures = eEcritures.Validee Then
+        If m_Ecritures = eEcritures.EcrituresValidees Then
             lstParaReport(6) = New ReportParameter("TITRE0", Ressources.LireChaine("rptTitre00002", False))
         Else
             lstParaReport(6) = New ReportParameter("TITRE0", Ressources.LireChaine("rptTitre00001", False))
@@ -116,7 +116,7 @@ Public Class frmJournalDetailleEcrituresParComptes
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' The timer prints only in SansApercu mode. If the print dialog throws, the timer is
         ' turned back on and printing is retried every 300 ms.
-        If m_ModeImpression <> eModeImpression.SansApercu Then
+        If m_ModeImpression <> eModeImpression.Impression Then
             Exit Sub
         End If
         Try
@@ -161,9 +161,9 @@ Public Class frmJournalDetailleEcrituresParComptes
         Next
         TexteComptesTresorerie &= ")"
 
-        If m_Pointage = ePointage.Pointées Then
+        If m_Pointage = ePointage.Pointees Then
             TexteEcritures &= " and PNT = '#'"
-        ElseIf m_Pointage = ePointage.PointéesAvant Then
+        ElseIf m_Pointage = ePointage.NonPointees Then
             ' Keeps entries that are not reconciled, plus those reconciled with RLV after
             ' m_DatePointage.
             TexteEcritures &= " and (PNT <> '#' or (PNT = '#' and RLV > " & OutilsConv.Date2DateSQL(m_DatePointage) & "))"
@@ -172,7 +172,7 @@ Public Class frmJournalDetailleEcrituresParComptes
 
         ' With Toutes, both queries fill the same table, so the report shows agfbro and agfecr
         ' rows together.
-        If m_Ecritures = eEcritures.Validee Or m_Ecritures = eEcritures.Toutes Then
+        If m_Ecritures = eEcritures.Brouillard Or m_Ecritures = eEcritures.Toutes Then
             da = New OleDbDataAdapter("SELECT agfbro.CTP, agfbro.DAT, agfbro.ID, agfbro.TYP, agfbro.LIB, agfbro.REF, agfbro.PNT, agfbro.MTE, agfbro.MON, agfbro.CPT, agfsys.LIBELLE AS LIBCTP" & _
                                       " FROM agfbro LEFT JOIN agfsys ON agfbro.CTP = agfsys.CODE" & _
                                       " WHERE agfsys.CLE='MOD' and agfbro.DAT >= " & Date2DateSQL(m_DateDebut) & _
@@ -196,7 +196,7 @@ Public Class frmJournalDetailleEcrituresParComptes
             dr("BROUILLARD") = True
         Next
 
-        If m_Ecritures = eEcritures.Provisoire Or m_Ecritures = eEcritures.Toutes Then
+        If m_Ecritures = eEcritures.EcrituresValidees Or m_Ecritures = eEcritures.Toutes Then
             da = New OleDbDataAdapter("SELECT agfecr.CTP, agfecr.DAT, agfecr.ID, agfecr.TYP, agfecr.LIB, agfecr.REF, agfecr.PNT, agfecr.MTE, agfecr.MON, agfecr.CPT, agfsys.LIBELLE AS LIBCTP" & _
                                       " FROM agfecr LEFT JOIN agfsys ON agfecr.CTP = agfsys.CODE" & _
                                       " WHERE agfsys.CLE='MOD' and agfecr.DAT >= " & Date2DateSQL(m_DateDebut) & _

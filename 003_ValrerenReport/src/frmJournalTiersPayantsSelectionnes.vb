@@ -127,7 +127,7 @@ Public Class frmJournalTiersPayantsSelectionnes
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' If printing throws, the timer is re-enabled and the dialog is retried after 300 ms.
-        If m_ModeImpression = Kernel.OutilsReport.eModeImpression.Impression_Directe Then
+        If m_ModeImpression = Kernel.OutilsReport.eModeImpression.Impression Then
             Try
                 ' On arrete le timer
                 Timer1.Enabled = False

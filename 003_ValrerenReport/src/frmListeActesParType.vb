@@ -85,7 +85,7 @@ Public Class frmListeActesParType
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Outside print mode each tick does nothing.
-        If m_ModeImpression <> OutilsReport.eModeImpression.ModeImpression Then Exit Sub
+        If m_ModeImpression <> OutilsReport.eModeImpression.Impression Then Exit Sub
         Try
             ' The timer is stopped before the dialog opens so that no further tick fires while it
             ' is shown.

@@ -4,7 +4,6 @@ Imports Valreren.Kernel.OutilsEcran
 Imports Valreren.Kernel.OutilsConv
 Imports Valreren.Kernel.Params
 Imports Valreren.Kernel.OutilsCompta
-Imports Valreren.Kernel.OutilsDico
 Imports Valreren.Kernel.OutilsBD
 Imports Valreren.Kernel
 
@@ -144,7 +143,7 @@ Public Class frmListeEcrituresParCompte
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = eModeImpression.ImpressionDirecte Then
+        If m_ModeImpression = eModeImpression.Impression Then
             Try
                 ' Disabled first so no tick fires while the modal print dialog is open.
                 Timer1.Enabled = False

@@ -1,7 +1,7 @@
 Imports Valreren.Kernel
 Imports Valreren.Kernel.OutilsReport
 Imports Valreren.Kernel.OutilsCompta
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.Data.SqlClient
 Imports System.ComponentModel
 
@@ -49,7 +49,7 @@ Public Class frmListeEcrituresParDate
 
         ' Grouped layouts exist only for receipts or expenses; any other value keeps the default
         ' report.
-        If m_depensesrecettes = eDepensesRecettes.R Or m_depensesrecettes = eDepensesRecettes.D Then
+        If m_depensesrecettes = eDepensesRecettes.Recettes Or m_depensesrecettes = eDepensesRecettes.Depenses Then
             Select Case m_regroupement
 
                 Case eRegroupement.Aucun
@@ -105,19 +105,19 @@ Public Class frmListeEcrituresParDate
         Dim Titre3 As String
 
         Select Case m_typebrouillard
-            Case eEcritures.A
+            Case eEcritures.Brouillard
                 Select Case m_depensesrecettes
-                    Case eDepensesRecettes.D ' DEPENSES
+                    Case eDepensesRecettes.Depenses ' DEPENSES
                         Titre = Ressources.LireChaine("rptTitre00030", False)
-                    Case eDepensesRecettes.R ' RECETTES
+                    Case eDepensesRecettes.Recettes ' RECETTES
                         Titre = Ressources.LireChaine("rptTitre00031", False)
                 End Select
 
             Case Else
                 Select Case m_depensesrecettes
-                    Case eDepensesRecettes.D ' DEPENSES
+                    Case eDepensesRecettes.Depenses ' DEPENSES
                         Titre = Ressources.LireChaine("rptTitre00032", False)
-                    Case eDepensesRecettes.R ' RECETTES
+                    Case eDepensesRecettes.Recettes ' RECETTES
                         Titre = Ressources.LireChaine("rptTitre00033", False)
                 End Select
 
@@ -129,13 +129,13 @@ Public Class frmListeEcrituresParDate
 
         Titre3 = ""
         ' TITRE3 stays empty unless this is receipts and Protection.Version is above 70.
-        If m_depensesrecettes = eDepensesRecettes.R And Protection.Version > 70 Then
+        If m_depensesrecettes = eDepensesRecettes.Recettes And Protection.Version > 70 Then
             Select Case m_typebrouillard
-                Case eEcritures.A
+                Case eEcritures.EcrituresValidees
                     Titre3 = Ressources.LireChaine("rptValidation1", False)
-                Case eEcritures.DEFSANSA
+                Case eEcritures.Toutes
                     Titre3 = Ressources.LireChaine("rptValidation2", False)
-                Case eEcritures.DEF
+                Case eEcritures.Brouillard
                     Titre3 = Ressources.LireChaine("rptValidation3", False)
             End Select
 
@@ -171,7 +171,7 @@ Public Class frmListeEcrituresParDate
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = eModeImpression.InstantanePrinter Then
+        If m_ModeImpression = eModeImpression.Impression Then
             Try
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
@@ -205,11 +205,11 @@ Public Class frmListeEcrituresParDate
         Dim dtb As New DataTable
         Dim cptExclu As String = Nothing
 
-        If m_typebrouillard = eEcritures.DEF Then
+        If m_typebrouillard = eEcritures.EcrituresValidees Then
             ' The ID = 0 filter reads no draft rows but still gives dtb the AGFBRO columns, so the
             ' validated rows merged below have a table to land in.
             req = "SELECT * from agfbro where agfbro.ID = 0" 'On ne lit pas le brouillard
-        ElseIf m_depensesrecettes = eDepensesRecettes.D Then
+        ElseIf m_depensesrecettes = eDepensesRecettes.Depenses Then
             req = "SELECT * from AGFBRO" & _
                " where TYP='D'" & _
                " and DAT >= " & Date2DateSQL(m_dateDebut) & _
@@ -237,14 +237,14 @@ Public Class frmListeEcrituresParDate
         ' the two apart in the report and in the sort.
         dtb.Columns.Add(New DataColumn("VAL", GetType(String)))
 
-        If m_typebrouillard = eEcritures.DEF Or m_typebrouillard = eEcritures.DEFSANSA Then
+        If m_typebrouillard = eEcritures.EcrituresValidees Or m_typebrouillard = eEcritures.Toutes Then
 
             Dim req2 As String
             Dim dta2 As OleDbDataAdapter
             Dim dtb2 As DataTable
             Dim cptExclu2 As String
 
-            If m_depensesrecettes = eDepensesRecettes.D Then
+            If m_depensesrecettes = eDepensesRecettes.Depenses Then
                 req2 = "SELECT * from AGFECR" & _
                    " where TYP='D'" & _
                    " and DAT >= " & Date2DateSQL(m_dateDebut) & _

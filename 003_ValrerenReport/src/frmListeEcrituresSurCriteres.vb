@@ -132,7 +132,7 @@ Public Class frmListeEcrituresSurCriteres
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If (m_ModeImpression = OutilsReport.eModeImpression.impression) Then
+        If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
                 ' Disabled before the modal dialog so the next 300 ms tick cannot open a second
                 ' one. On failure it is re-enabled to retry.

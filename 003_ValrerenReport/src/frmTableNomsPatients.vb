@@ -78,7 +78,7 @@ Public Class frmTableNomsPatients
 
     Private Sub ChargementDonnees()
         ' Excludes rows flagged as deleted.
-        Dim DA As New System.Data.OleDb.OleDbDataAdapter("select * from agfnom where supprime = false order by nom", Params.iUtilisateur.Base)
+        Dim DA As New OleDb.OleDbDataAdapter("select * from agfnom where supprime = false order by nom", Params.iUtilisateur.Base)
         Dim DT As New DataTable
         DA.Fill(DT)
         If DT.Rows.Count = 0 Then

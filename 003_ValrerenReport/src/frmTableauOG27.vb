@@ -50,7 +50,7 @@ Public Class frmTableauOG27
     Private Sub InitialiserReportViewer()
         Dim pa(4) As ReportParameter
         Dim exercice As String, validation As String
-        InitialiserReportViewer(ReportViewer1)
+        OutilsReport.InitialiserReportViewer(ReportViewer1)
         ChargerParametresStandard(pa)
         'L'Exercice
         exercice = Kernel.Ressources.LireChaine("rptLib00012", False)
@@ -69,7 +69,7 @@ Public Class frmTableauOG27
         Me.Close()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = eModeImpression.ToutDirect Then
+        If m_ModeImpression = eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the print dialog so ticks cannot reopen it. On
                 ' failure it is restarted, and printing is tried again on the next tick.

@@ -60,7 +60,7 @@ Public Class frmTableauOG31
 
         Dim ReportParameters(0 To 4) As ReportParameter
 
-        InitialiserReportViewer(ReportViewer1)
+        Kernel.OutilsReport.InitialiserReportViewer(ReportViewer1)
 
         ChargerParametresStandard(ReportParameters)
 
@@ -83,7 +83,7 @@ Public Class frmTableauOG31
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If Me.m_ModeImpression = eModeImpression.ModeImprimer Then
+        If Me.m_ModeImpression = eModeImpression.Impression Then
             Try
                 ' Disabled first so no further tick fires while the dialog is open.
                 Me.Timer1.Enabled = False

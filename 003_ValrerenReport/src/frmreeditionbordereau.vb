@@ -145,7 +145,7 @@ Public Class Frmreeditionbordereau
         ReDim index(0)
         index(0) = OutilsBD.IndexColTableDecim.mnt
         ' Only the amount column is converted, and this runs before the report sees the table.
-        OutilsBD.ConvertirEnEuros(dt, OutilsBD.IndexColTableRef.rubri, index)
+        OutilsBD.ConvertirEnEuros(dt, OutilsBD.IndexColTableRef.mon, index)
         'Création des colonnes supplémentaires 
         dt.Columns.Add(New DataColumn("LIBCPT", Type.GetType("System.String")))
         dt.Columns.Add(New DataColumn("VAL", Type.GetType("System.Boolean")))
@@ -176,7 +176,7 @@ Public Class Frmreeditionbordereau
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If m_ModeImpression = OutilsReport.eModeImpression.DirectWithUserEntry Then
+        If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()

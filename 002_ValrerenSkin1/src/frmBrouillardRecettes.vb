@@ -1,0 +1,8 @@
+' DECLARATION PROVISOIRE (compilation) - remplacée par la classe réelle
+Imports Valreren.Kernel
+
+Public Class frmBrouillardRecettes
+    Inherits Form
+    Public Sub New(ByVal Mode As OutilsCompta.eEcritures)
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Public Class myCheckBox
+    Inherits CheckBox
+End Class

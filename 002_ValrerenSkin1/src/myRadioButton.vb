@@ -1,0 +1,3 @@
+Public Class myRadioButton
+    Inherits RadioButton
+End Class
