@@ -267,7 +267,7 @@ CREATE TABLE aguout (
 -- Astuces « Le saviez-vous ? » (lues par frmLSV)
 CREATE TABLE agflsv (
   ID    INTEGER PRIMARY KEY AUTOINCREMENT,
-  TEXTE MEMO COLLATE NOCASE
+  TEXTE MEMO TEXT COLLATE NOCASE
 );
 INSERT INTO agflsv (TEXTE) VALUES
   ('Les dépenses et recettes qui reviennent chaque mois, comme le loyer du cabinet, peuvent être enregistrées une fois pour toutes comme écritures types.'),

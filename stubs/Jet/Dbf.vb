@@ -4,6 +4,7 @@
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Friend NotInheritable Class Dbf
@@ -28,7 +29,13 @@ Friend NotInheritable Class Dbf
         For Each f As String In Directory.GetFiles(dossier)
             If Path.GetExtension(f).Equals(".dbf", StringComparison.OrdinalIgnoreCase) Then Charger(f)
         Next
-        AddHandler cnx.Update, Sub(s, e) m_modifiees.Add(e.Table)
+    End Sub
+
+    ''' <summary>Note les tables qu'une requête action modifie, à réécrire à la fermeture.</summary>
+    Public Sub Marquer(ByVal sql As String)
+        For Each m As Match In Regex.Matches(sql, "\b(?:FROM|INTO|UPDATE)\s*\[?(\w+)", RegexOptions.IgnoreCase)
+            m_modifiees.Add(m.Groups(1).Value)
+        Next
     End Sub
 
     Private Shared Function Encodage(ByVal marque As Byte) As Encoding

@@ -124,6 +124,7 @@ Namespace OleDb
 
         Public Overrides Sub Open()
             If m_etat = ConnectionState.Open Then Throw New InvalidOperationException("La connexion n'est pas fermée. L'état actuel de la connexion est Open.")
+            If m_chaine = "" Then Throw New InvalidOperationException("La propriété ConnectionString n'a pas été initialisée.")
             Dim chemin As String = DataSource
             SqlJet.Enregistrer()
             If Provider.StartsWith("vfpoledb", StringComparison.OrdinalIgnoreCase) Then
@@ -525,6 +526,7 @@ Namespace OleDb
         Public Overrides Function ExecuteNonQuery() As Integer
             Using c = Creer("ExecuteNonQuery")
                 Try
+                    If m_cnx.Fox IsNot Nothing Then m_cnx.Fox.Marquer(CommandText)
                     Return c.ExecuteNonQuery()
                 Catch ex As SqliteException
                     Throw SqlJet.Erreur(ex, CommandText, m_cnx)

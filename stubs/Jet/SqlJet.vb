@@ -13,14 +13,15 @@ Friend Module SqlJet
     Friend Const FormatDate As String = "yyyy-MM-dd HH:mm:ss"
     Private s_fonctions As Boolean
     ' Marque (PRAGMA user_version) d'une base dont les index NOCASE suivent la collation ci-dessous.
-    Private Const MarqueIndex As Integer = &H4A4554
+    Private Const MarqueIndex As Integer = &H4A4555
 
-    ''' <summary>Comparaison de texte de Jet : sans casse, accents en second rang (é après e, avant f).</summary>
+    ''' <summary>Comparaison de texte de Jet : sans casse, selon l'ordre alphabétique (accents en second
+    ''' rang), le même que le tri d'une DataView ; culture fixe pour que les index restent valables.</summary>
     <SqliteFunction(Name:="NOCASE", FuncType:=FunctionType.Collation)>
     Private Class CollationJet
         Inherits SqliteFunction
         Public Overrides Function Compare(ByVal a As String, ByVal b As String) As Integer
-            Dim c As Integer = String.CompareOrdinal(Cle(a), Cle(b))
+            Dim c As Integer = Inv.CompareInfo.Compare(a, b, CompareOptions.IgnoreCase Or CompareOptions.IgnoreKanaType Or CompareOptions.IgnoreWidth)
             If c <> 0 Then Return c
             Return String.CompareOrdinal(a.ToLowerInvariant, b.ToLowerInvariant)
         End Function
@@ -49,14 +50,6 @@ Friend Module SqlJet
         End Function
     End Class
 
-    Private Function Cle(ByVal s As String) As String
-        Dim d As String = s.Normalize(NormalizationForm.FormD)
-        Dim sb As New StringBuilder(d.Length)
-        For Each ch As Char In d
-            If CharUnicodeInfo.GetUnicodeCategory(ch) <> UnicodeCategory.NonSpacingMark Then sb.Append(ch)
-        Next
-        Return sb.ToString.ToLowerInvariant
-    End Function
 
     ''' <summary>Enregistre (une fois, avant toute ouverture) la collation NOCASE et le LIKE de Jet.</summary>
     Friend Sub Enregistrer()
@@ -199,7 +192,7 @@ Friend Module SqlJet
     End Function
 
     Private Function FormatStrftime(ByVal f As String) As String
-        If f.IndexOfAny({"h"c, "H"c, "n"c, "s"c}) < 0 Then Return "'%Y-%m-%d 00:00:00'"
+        If f.IndexOfAny({"h"c, "H"c, "n"c, "s"c}) < 0 AndAlso f.Contains("d") AndAlso f.Contains("M") AndAlso f.Contains("y") Then Return "'%Y-%m-%d 00:00:00'"
         Dim r As String = Regex.Replace(f, "yyyy|dd|hh|HH|nn|mm|MM|ss", Function(m As Match)
                                                                          Select Case m.Value
                                                                              Case "yyyy" : Return "%Y"
@@ -514,7 +507,7 @@ Friend Module SqlJet
                 If msg.Contains("NOT NULL") Then Return New OleDbException("3314", "The field cannot contain a Null value because the Required property for this field is set to True.  Enter a value in this field.", ex)
                 Return New OleDbException("3022", "The changes you requested to the table were not successful because they would create duplicate values in the index, primary key, or relationship.  Change the data in the field or fields that contain duplicate data, remove the index, or redefine the index to permit duplicate entries and try again.", ex)
         End Select
-        If msg.Contains("no such column") Then Return New OleDbException("3061", "No value given for one or more required parameters.", ex)
+        If msg.Contains("no such column") OrElse msg.Contains("Insufficient parameters") Then Return New OleDbException("3061", "No value given for one or more required parameters.", ex)
         If msg.Contains("syntax error") Then Return New OleDbException("3075", "Syntax error in query expression '" & sql & "'.", ex)
         Return New OleDbException("3000", msg, ex)
     End Function

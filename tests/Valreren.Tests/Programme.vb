@@ -1,0 +1,75 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Valreren.Kernel
+
+' Les tests partagent l'état global du programme (Params) : ils ne tournent pas en parallèle.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+<CollectionDefinition("Programme")>
+Public Class CollectionProgramme
+    Implements ICollectionFixture(Of Programme)
+End Class
+
+''' <summary>
+''' Démarre le programme comme frmMain le fait (paramètres système, chaînes, bases système, utilisateur 0)
+''' sur une copie fraîche des bases livrées, dans le dossier des tests (la configuration de test est celle
+''' du programme, %APPPATH% désignant ce dossier).
+''' </summary>
+Public Class Programme
+    Public Shared ReadOnly Dossier As String = Path.GetDirectoryName(New Uri(GetType(Programme).Assembly.CodeBase).LocalPath)
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
+        RecopierBases()
+        Params.iSysteme.ExecutableAg = Path.Combine(Dossier, "Valreren.exe")
+        Params.iSysteme.CheminApplication = Dossier & "\"
+        Dim messages = Dialogues.Pendant(Sub()
+                                             Assert.True(Params.ChargerParametresSysteme())
+                                             ' le dossier du programme est celui des tests (hors Application.StartupPath)
+                                             Params.iSysteme.FichierTraduction = Path.Combine(Dossier, "traduction.xml")
+                                             Assert.True(Ressources.ChargerChaines())
+                                             Assert.True(Params.OuvrirBasesSysteme())
+                                             Assert.True(Params.ChargerParametresUtilisateur(0))
+                                         End Sub)
+        If messages.Count > 0 Then Throw New Exception(String.Join(" | ", messages))
+    End Sub
+
+    ''' <summary>Remet les bases livrées (système, modèles, référence, utilisateur 0) dans le dossier des tests.</summary>
+    Public Shared Sub RecopierBases()
+        For Each f In Directory.GetFiles(Path.Combine(Dossier, "livre"))
+            File.Copy(f, Path.Combine(Dossier, Path.GetFileName(f)), True)
+        Next
+        If Directory.Exists(Path.Combine(Dossier, "00")) Then Directory.Delete(Path.Combine(Dossier, "00"), True)
+        Directory.CreateDirectory(Path.Combine(Dossier, "00"))
+        File.Copy(Path.Combine(Dossier, "livre", "valreren.mdb"), Path.Combine(Dossier, "00", "valreren.mdb"))
+    End Sub
+End Class
+
+''' <summary>
+''' Ferme les boîtes de message que le programme affiche pendant une action, en notant leur texte et en
+''' donnant les réponses prévues (Oui par défaut).
+''' </summary>
+Public Class Dialogues
+    Public Shared ReadOnly Messages As New List(Of String)
+
+    Public Shared Function Pendant(ByVal Action As Action, ParamArray Reponses() As DialogResult) As List(Of String)
+        Messages.Clear()
+        Dim aDonner As New Queue(Of DialogResult)(Reponses)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                   Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                   f.DialogResult = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Action()
+        Finally
+            t.Stop()
+        End Try
+        Return Messages
+    End Function
+End Class
