@@ -305,6 +305,8 @@ Partial Public Class frmMain
   End Sub
 
   Private Sub AllFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    ' once the closed screen has left MdiChildren
+    BeginInvoke(New MethodInvoker(AddressOf PositionnerMenusEtOutils))
     RepositionnerSurMenu()
   End Sub
 
