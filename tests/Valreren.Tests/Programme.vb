@@ -1,7 +1,5 @@
-Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
-Imports System.Threading
 Imports Valreren.Kernel
 
 ' Les tests partagent l'état global du programme (Params) : ils ne tournent pas en parallèle.
@@ -21,7 +19,6 @@ Public Class Programme
     Public Shared ReadOnly Dossier As String = Path.GetDirectoryName(New Uri(GetType(Programme).Assembly.CodeBase).LocalPath)
 
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("fr-FR")
         RecopierBases()
         Params.iSysteme.ExecutableAg = Path.Combine(Dossier, "Valreren.exe")
         Params.iSysteme.CheminApplication = Dossier & "\"

@@ -1,0 +1,52 @@
+Imports Valreren.Kernel
+
+<Collection("Programme")>
+Public Class DemarrageTests
+
+    <Fact>
+    Public Sub Aucun_code_n_est_reconnu_et_le_programme_tourne_en_demonstration()
+        Assert.Equal(typeDeVersion.tvNonAutoriseNonSaisi, Protection.TypeDeVersion("Dupont", "ABC123", ""))
+        Assert.Equal(Protection.eVersion.Demo, Protection.DeterminerVersion("Dupont", "ABC123").TypeVersion)
+        ' au démarrage, l'utilisateur de démonstration a été créé ; seuls 0 et 1 s'ouvrent
+        Assert.Equal(1, OutilsBD.CompterElements("select * from agfuser where num = 1", Params.iSysteme.Base))
+        Assert.True(Protection.VerifierUtilisateur(1))
+        Dim Messages = Dialogues.Pendant(Sub() Assert.False(Protection.VerifierUtilisateur(2)))
+        Assert.Equal({Ressources.LireChaine("Err00082")}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub La_demonstration_s_arrete_apres_six_mois_et_avant_les_ecritures_de_fin_d_annee()
+        Assert.False(Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082"))
+        Assert.False(Protection.VerifierLimite(Protection.eTypeLimite.NbEcrituresGenerees, "Err00082"))
+        Dim Juillet As New OleDb.OleDbCommand("insert into agfbro (DAT, TYP, MTE, MON, CTP) values (?, 'D', 10, '2', '1')", Params.iUtilisateur.Base)
+        Juillet.Parameters.AddWithValue("?", New Date(2026, 7, 15))
+        Juillet.ExecuteNonQuery()
+        Try
+            Dim Messages = Dialogues.Pendant(Sub()
+                                                 Assert.True(Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082"))
+                                                 Assert.True(Protection.VerifierLimite(Protection.eTypeLimite.ecrituresDansPeriode, "Err00082"))
+                                             End Sub)
+            Assert.Equal(2, Messages.Count)
+        Finally
+            Call New OleDb.OleDbCommand("delete from agfbro where DAT > #06/30/2026#", Params.iUtilisateur.Base).ExecuteNonQuery()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Le_demarrage_suivant_propose_le_dernier_utilisateur_ouvert()
+        Try
+            OutilsUtilisateur.CreerBaseUtilisateur(1)
+            Assert.True(Params.ChargerParametresUtilisateur(1))
+            OutilsEcran.SauverDernierUtilisateurOuvert()
+            ' au démarrage aucun utilisateur n'est chargé : tous sont proposés
+            Params.iUtilisateur = New Params.ParametresUtilisateur
+            Dim Liste As New ListBox
+            uiChoixUtilisateur.ChargerUtilisateurs(Liste)
+            Assert.StartsWith("01 ", CStr(Liste.SelectedItem))
+        Finally
+            Params.ChargerParametresUtilisateur(0)
+            OutilsEcran.SauverDernierUtilisateurOuvert()
+        End Try
+    End Sub
+
+End Class
