@@ -460,7 +460,7 @@ L0:
         buffer = New String(" "c, 1024)
         ' GetTempPath returns the path length without its terminator, which is used to cut the
         ' padded buffer.
-        res = GetTempPath(1024, buffer)
+        buffer = IO.Path.GetTempPath() : res = buffer.Length
 
         retour = Microsoft.VisualBasic.Left(buffer, res)
         Return retour

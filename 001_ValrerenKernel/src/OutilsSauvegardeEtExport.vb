@@ -221,6 +221,127 @@ Public Module OutilsSauvegardeEtExport
 
 #End Region
 
+#Region "Import des écritures"
+
+    ''' <summary>
+    ''' Champs d'un fichier d'écritures, dans l'ordre et la largeur où frmExportation les écrit (nom, genre, largeur) :
+    ''' D date, M montant, L oui/non, T texte.
+    ''' </summary>
+    Private ReadOnly mChampsEcritures() As String = ("DAT D 8,RUB T 2,CTP T 1,MTE M 11,PCT M 3,LIB T 36,REF T 8,TYP T 1,ACT T 8,AUT M 9," &
+                                                     "CPT T 6,TIE T 8,COE M 6,FLA T 1,BQE T 8,GRP L 1,PNT T 1,ENC D 8,MON M 1,RLV D 8").Split(","c)
+
+    ''' <summary>
+    ''' Lit un fichier écrit par l'exportation des écritures : une colonne texte par champ, dans l'ordre du fichier (MON
+    ''' est la 19e, MTE la 4e, AUT la 10e, comme frmImportationAffichage et l'état des écritures refusées l'attendent),
+    ''' puis ID (numéro de ligne) et MOTIF. Dates et montants sont rendus dans la culture courante ; une valeur illisible
+    ''' est gardée telle quelle pour que le contrôle la refuse.
+    ''' </summary>
+    Public Function LireFichierEcritures(ByVal Chemin As String, ByVal TypeFichier As TypeFichierImportExport) As DataTable
+        Dim dt As New DataTable("ECRITURES")
+        For Each c As String In mChampsEcritures
+            dt.Columns.Add(c.Split(" "c)(0), GetType(String))
+        Next
+        dt.Columns.Add("ID", GetType(Integer))
+        dt.Columns.Add("MOTIF", GetType(String))
+        Dim Delimite As Boolean = (TypeFichier = TypeFichierImportExport.AvecDelimiteurs)
+        For Each ligne As String In File.ReadAllLines(Chemin, System.Text.Encoding.Default)
+            If ligne.Trim = "" Then Continue For
+            ' Les virgules d'un texte entre guillemets deviennent des points, comme à l'exportation.
+            Dim valeurs() As String = TraiterSeparateursDansChaines(ligne, """"c, ","c, "."c).Split(","c)
+            Dim r As DataRow = dt.NewRow
+            Dim position As Integer = 1
+            For i As Integer = 0 To mChampsEcritures.Length - 1
+                Dim champ() As String = mChampsEcritures(i).Split(" "c)
+                Dim v As String
+                If Delimite Then
+                    v = If(i < valeurs.Length, valeurs(i).Trim.Trim(""""c).Trim, "")
+                Else
+                    v = Mid(ligne, position, CInt(champ(2))).Trim
+                    position += CInt(champ(2))
+                End If
+                Dim d As Date, n As Double
+                If champ(1) = "D" Then
+                    If Date.TryParseExact(v, If(Delimite, "dd/MM/yyyy", "yyyyMMdd"), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then
+                        v = CStr(d)
+                    ElseIf v = "/  /" Then
+                        v = ""
+                    End If
+                ElseIf champ(1) = "M" Then
+                    If Double.TryParse(v, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n) Then
+                        v = CStr(n)
+                    ElseIf v = "" Then
+                        v = "0"
+                    End If
+                End If
+                r(i) = v
+            Next
+            r("ID") = dt.Rows.Count + 1
+            r("MOTIF") = ""
+            dt.Rows.Add(r)
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Enregistre les écritures lues par LireFichierEcritures : dans le brouillard, ou dans les écritures validées quand
+    ''' FLA vaut "~". Rend les écritures refusées, chacune avec ses motifs dans MOTIF (A date, B rubrique 2035,
+    ''' C compte de trésorerie, D montant, E compte de la nomenclature, F type d'écriture).
+    ''' </summary>
+    Public Function ImporterEcritures(ByVal Ecritures As DataTable) As DataTable
+        Dim Refusees As DataTable = Ecritures.Clone
+        Dim dtRub As DataTable = Nothing
+        Dim daBro As New OleDbDataAdapter("select * from AGFBRO where ID = 0", Params.iUtilisateur.Base)
+        Dim daEcr As New OleDbDataAdapter("select * from AGFECR where ID = 0", Params.iUtilisateur.Base)
+        Dim cbBro As New OleDbCommandBuilder(daBro), cbEcr As New OleDbCommandBuilder(daEcr)
+        Dim Bro As New DataTable, Ecr As New DataTable
+        daBro.Fill(Bro)
+        daEcr.Fill(Ecr)
+        For Each e As DataRow In Ecritures.Rows
+            Dim Motif As String = ""
+            If Not IsDate(e("DAT")) Then Motif &= "A"
+            If OutilsCompta.LireLibelleRubrique(CStr(e("RUB")).Replace("'", "''"), dtRub) = "" Then Motif &= "B"
+            If Len(e("CTP")) <> 1 OrElse Not Char.IsDigit(CStr(e("CTP")), 0) Then Motif &= "C"
+            If Not IsNumeric(e("MTE")) Then Motif &= "D"
+            If Not OutilsCompta.EstUnCompteDeNomenclature(e("CPT")) Then Motif &= "E"
+            If Len(e("TYP")) <> 1 OrElse InStr("DRA", UCase(e("TYP"))) = 0 Then Motif &= "F"
+            If Motif <> "" Then
+                Refusees.ImportRow(e)
+                Refusees.Rows(Refusees.Rows.Count - 1)("MOTIF") = Motif
+                Continue For
+            End If
+            Dim r As DataRow = Bro.NewRow
+            For Each c As DataColumn In Bro.Columns
+                If c.ColumnName.ToUpper = "ID" Then Continue For
+                Dim v As String = e(c.ColumnName)
+                If c.DataType Is GetType(Date) Then
+                    If IsDate(v) Then r(c) = CDate(v) Else r(c) = DBNull.Value
+                ElseIf c.DataType Is GetType(Boolean) Then
+                    r(c) = (v = "T")
+                ElseIf c.DataType Is GetType(String) Then
+                    r(c) = VideDonneDBnull(v)
+                Else
+                    If IsNumeric(v) Then r(c) = CDbl(v) Else r(c) = 0
+                End If
+            Next
+            If e("FLA") = "~" Then
+                ' une écriture validée ne garde pas la marque "~" de l'exportation
+                r("FLA") = ""
+                Dim Validee As DataRow = Ecr.NewRow
+                OutilsCompta.TransfererEcriture(r, Validee)
+                Ecr.Rows.Add(Validee)
+            Else
+                Bro.Rows.Add(r)
+            End If
+            If e("TYP") = "A" Then OutilsCompta.CreerActeImporte(e("ACT"), CDbl(e("MTE")))
+            OutilsCompta.CreertypeTPImporte(e("TIE"))
+        Next
+        daBro.Update(Bro)
+        daEcr.Update(Ecr)
+        Return Refusees
+    End Function
+
+#End Region
+
 #Region "Export/Import des tables VALREREN sous forme de fichiers XML"
     Public Function LireDernierCheminExportationTables() As String
         ' One per-user workstation parameter, shared by table export and import.

@@ -345,8 +345,9 @@ Public Module Reprise
         Dim BaseFoxPro As New OleDbConnection
 
 
-        ' The folder is fixed: user 7 gives C:\WAG2035\07\.
-        Dim dossier_foxpro As String = "C:\WAG2035\" & Format(utilisateur, "00") & "\"
+        ' The folder is fixed: user 7 gives C:\WAG2035\07\. Sous Mono "C:\..." n'est pas un chemin : la clé
+        ' AncienneVersion de la section Fichiers de la configuration donne alors le dossier à la place de C:\WAG2035.
+        Dim dossier_foxpro As String = TraiterVariables(If(CStr(CType(System.Configuration.ConfigurationManager.GetSection("Fichiers"), Hashtable)("AncienneVersion")), "C:\WAG2035")) & "\" & Format(utilisateur, "00") & "\"
         Dim listetable() As String = {"agfsys", "agfadm", "agfamo", "agfbro", "agfecr", "agflex", "agflib", "agfnom", "agfout", "agfpar", "agfplc", "agfprm", "agfrub", "agfrap"}
         Dim msg As String = Ressources.LireChaine("Msg000117", False)
         msg = msg.Replace("%1", dossier_foxpro)

@@ -28,8 +28,8 @@ Public Class uiSauvegardeRestauration
     Private Shared Function GetShell32NameSpaceFolder(namespaceStr As String) As Shell32.Folder
         ' Late-bound Shell.Application. If NameSpace cannot resolve the path it returns Nothing,
         ' and the caller's Items() call then falls into its generic exception handler.
-        Dim shellAppType = Type.GetTypeFromProgID("Shell.Application")
-        Dim shellApp = Activator.CreateInstance(shellAppType)
+        Dim shellApp = CreateObject("Shell.Application")
+        Dim shellAppType = shellApp.GetType()
         Return CType(shellAppType.InvokeMember("NameSpace", System.Reflection.BindingFlags.InvokeMethod, Nothing, shellApp, New Object() {namespaceStr}), Shell32.Folder)
     End Function
 
@@ -127,7 +127,7 @@ Public Class uiSauvegardeRestauration
                 ' names starting with REFUS. And binds tighter than Or in this test.
                 If Len(FI.Name) > 2 Then ' modif après 31/12/99 : les fichiers dont les 2 premiers caractères sont des chiffres ne sont pas remontées
                     ' Ajout du Or de façon à bien translater les exercices 20xx après 2019
-                    If Mid(UCase$(FI.Name), 1, 2) = "AG" Or Len(FI.Name) = 4 And (Mid(UCase$(FI.Name), 1, 2) = "19" _
+                    If Mid(UCase$(FI.Name), 1, 2) = "AG" Or UCase$(FI.Name) = "VALREREN.MDB" Or Len(FI.Name) = 4 And (Mid(UCase$(FI.Name), 1, 2) = "19" _
                                                         Or Mid$(UCase$(FI.Name), 1, 2) = "20") _
                                                         Or Mid(FI.Name, 1, 4) = "2035" And UCase$(Mid(FI.Name, Len(FI.Name) - 2, 3)) = "INI" _
                                                         Or InStr(UCase$(FI.Name), "TDFC") <> 0 _

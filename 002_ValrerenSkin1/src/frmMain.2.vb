@@ -119,6 +119,65 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Sauvegarde et échanges"
+
+    Private Sub SauvegardeDesDonnéesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SauvegardeDesDonnéesToolStripMenuItem.Click
+        Sauvegarder()
+    End Sub
+
+    Private Sub RestaurationDesDonnéesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RestaurationDesDonnéesToolStripMenuItem.Click
+        Restaurer()
+    End Sub
+
+    Private Sub ExportationDesTablesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportationDesTablesToolStripMenuItem.Click
+        OutilsSauvegardeEtExport.ExportationDesTables()
+    End Sub
+
+    Private Sub ImportationDesTablesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImportationDesTablesToolStripMenuItem.Click
+        ' les paramètres de l'utilisateur viennent des tables importées
+        If OutilsSauvegardeEtExport.ImportationDesTables() Then RechargerUtilisateur()
+    End Sub
+
+    Private Sub ExportationDesÉcrituresToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportationDesÉcrituresToolStripMenuItem.Click
+        OuvrirEcranEchange(New frmExportation)
+    End Sub
+
+    Private Sub ImportationDesÉcrituresToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImportationDesÉcrituresToolStripMenuItem.Click
+        If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") Then Exit Sub
+        OuvrirEcranEchange(New frmImportation)
+    End Sub
+
+    Private Sub OuvrirEcranEchange(ByVal Frm As Form)
+        Try
+            Frm.MdiParent = Me
+            AddHandler Frm.FormClosed, AddressOf AllFormClosed
+            Frm.Show()
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+        End Try
+    End Sub
+
+    Private Sub ChargementDuneBaseUTILISATEURValreren5xToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChargementDuneBaseUTILISATEURValreren5xToolStripMenuItem.Click
+        ChargerBaseFoxpro(frmChargementFoxpro.MODE.BaseUtilisateur)
+    End Sub
+
+    Private Sub ChargementDuneBaseSYSTEMEValreren5xToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChargementDuneBaseSYSTEMEValreren5xToolStripMenuItem.Click
+        ChargerBaseFoxpro(frmChargementFoxpro.MODE.BaseSysteme)
+    End Sub
+
+    Private Sub ChargementDuneBaseTEMPORAIREValreren5xToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChargementDuneBaseTEMPORAIREValreren5xToolStripMenuItem.Click
+        ChargerBaseFoxpro(frmChargementFoxpro.MODE.BaseTemporaire)
+    End Sub
+
+    ''' <summary>Charge les tables .DBF de l'ancienne version dans une base ; l'utilisateur est rechargé après sa base.</summary>
+    Private Sub ChargerBaseFoxpro(ByVal Mode As frmChargementFoxpro.MODE)
+        Using Frm As New frmChargementFoxpro(Mode)
+            If Frm.ShowDialog(Me) = DialogResult.OK And Mode = frmChargementFoxpro.MODE.BaseUtilisateur Then RechargerUtilisateur()
+        End Using
+    End Sub
+
+#End Region
+
     ' DECLARATIONS PROVISOIRES (compilation)
     Public Function ChercherDataGridView() As Control
         Return Nothing
