@@ -11,6 +11,7 @@ Public Class frmImportation
     Inherits modTooltipAide
 
     Private m_Ecritures As DataTable
+    Private m_Importer As Boolean
 
     Private Sub frmImportation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitialiserModele(ToolTip1, HelpProvider1)
@@ -67,14 +68,16 @@ Public Class frmImportation
             Exit Sub
         End Try
         Dim frm As New frmImportationAffichage(IO.Path.GetFileName(Chemin), m_Ecritures)
-        AddHandler frm.agSaisieTerminee, AddressOf Importer
+        AddHandler frm.agSaisieTerminee, Sub(Continuer As Boolean) m_Importer = Continuer
         frm.ShowDialog()
+        ' l'importation suit la fermeture de l'affichage : sous Mono, une fenêtre d'attente ouverte pendant une boîte
+        ' modale ne se ferme plus
+        If m_Importer Then Importer()
         Close()
     End Sub
 
-    ''' <summary>Enregistre les écritures affichées quand l'utilisateur les accepte, puis propose l'édition des refus.</summary>
-    Private Sub Importer(ByVal ContinuerImportation As Boolean)
-        If Not ContinuerImportation Then Exit Sub
+    ''' <summary>Enregistre les écritures affichées, puis propose l'édition des refus.</summary>
+    Private Sub Importer()
         Dim Refusees As DataTable
         Journal("Importation des ecritures de '" & ctrlFichier.agCheminFichier & "'", True)
         Dim Fenetre As frmAttendre = OuvrirFenetreAttente("", "Titre00085")

@@ -131,11 +131,14 @@ Partial Public Class frmMain
 
     Private Sub ExportationDesTablesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportationDesTablesToolStripMenuItem.Click
         OutilsSauvegardeEtExport.ExportationDesTables()
+        ' la fenêtre d'attente fermée, les menus sont rendus
+        PositionnerMenusEtOutils()
     End Sub
 
     Private Sub ImportationDesTablesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImportationDesTablesToolStripMenuItem.Click
         ' les paramètres de l'utilisateur viennent des tables importées
         If OutilsSauvegardeEtExport.ImportationDesTables() Then RechargerUtilisateur()
+        PositionnerMenusEtOutils()
     End Sub
 
     Private Sub ExportationDesÉcrituresToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExportationDesÉcrituresToolStripMenuItem.Click
