@@ -848,6 +848,8 @@ Public Module OutilsEcran
          f.Cursor = Cursors.Default
          f.MdiParent.Cursor = Cursors.Default
          f.Close()
+         ' under Mono, Close alone leaves a window opened during a modal dialog on screen
+         f.Dispose()
          Application.DoEvents()
       Catch ex As Exception
       End Try
