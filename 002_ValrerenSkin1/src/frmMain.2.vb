@@ -119,6 +119,77 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Editions"
+
+    ' Les éditions dont l'écran de sélection ou l'état existe ; « Cumul des actes par type d'acte »
+    ' n'a pas d'état dans le programme (README).
+
+    Private Sub BalanceDetrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BalanceDetrésorerieToolStripMenuItem.Click
+        SaisieMdpPersonnel(Ressources.LireChaine("Titre00097", False))
+        If Params.iUtilisateur.MdpPersoOK Then OuvrirEcran(New frmBalanceDeTresorerie)
+    End Sub
+
+    Private Sub DescomptesNomenclatureToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DescomptesNomenclatureToolStripMenuItem.Click
+        SaisieMdpPersonnel(Ressources.LireChaine("rptTitre00010", False))
+        If Params.iUtilisateur.MdpPersoOK Then OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.AnalyseComptes, "rptTitre00010"))
+    End Sub
+
+    Private Sub Desrubriques2035ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Desrubriques2035ToolStripMenuItem.Click
+        SaisieMdpPersonnel(Ressources.LireChaine("rptTitre00011", False))
+        If Params.iUtilisateur.MdpPersoOK Then OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.AnalyseRubriques, "rptTitre00011"))
+    End Sub
+
+    Private Sub CumulDesActesParCompteDeTrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CumulDesActesParCompteDeTrésorerieToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.CumulActesParCompte, "rptTitre00014"))
+    End Sub
+
+    Private Sub ListeDesActesParTypeDacteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ListeDesActesParTypeDacteToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ListeActesParType, "rptTitre00026"))
+    End Sub
+
+    Private Sub TableauAnnuelParCompteDeTrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TableauAnnuelParCompteDeTrésorerieToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionAnnee(frmEditionSelectionAnnee.eMode.TableauAnnuelParCompte, "Titre00112", frmEditionSelectionAnnee.eModeDate.ExEnCoursEtExArchives))
+    End Sub
+
+    Private Sub TableauAnnuelDesCumulsDactesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TableauAnnuelDesCumulsDactesToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionAnnee(frmEditionSelectionAnnee.eMode.TableauAnnuelCumulsActes, "Titre00113", frmEditionSelectionAnnee.eModeDate.ExEnCoursEtExArchives))
+    End Sub
+
+    Private Sub TableauAnnuelDesCumulsDecoefficientsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TableauAnnuelDesCumulsDecoefficientsToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionAnnee(frmEditionSelectionAnnee.eMode.TableauAnnuelCumulsCoeff, "Titre00114", frmEditionSelectionAnnee.eModeDate.ExEnCoursEtExArchives))
+    End Sub
+
+    Private Sub ListeDesImmobilisationsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ListeDesImmobilisationsToolStripMenuItem.Click
+        Dim frm As New frmEdition(frmEdition.eMode.ListeFichesImmo, Nothing)
+        AddHandler frm.FormClosed, AddressOf AllFormClosed
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub DesdépensesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DesdépensesToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ControleDepenses, "rptLib00003"))
+    End Sub
+
+    Private Sub DesAutresrecettesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DesAutresrecettesToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ControleRecettes, "rptLib00004"))
+    End Sub
+
+    Private Sub DesactesMédicauxToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DesactesMédicauxToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ControleActes, "rptLib00006"))
+    End Sub
+
+    ''' <summary>Ouvre un écran de sélection dans la fenêtre principale, comme les autres éditions.</summary>
+    Private Sub OuvrirEcran(ByVal frm As Form)
+        Try
+            AddHandler frm.FormClosed, AddressOf AllFormClosed
+            frm.MdiParent = Me
+            frm.Show()
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+        End Try
+    End Sub
+
+#End Region
+
     ' DECLARATIONS PROVISOIRES (compilation)
     Public Function ChercherDataGridView() As Control
         Return Nothing

@@ -9,6 +9,8 @@ Public Class frmFicheImmo
     Public NoRecord As Boolean = False
     Private m_exercice As DateTime
     Private m_nofiche As Long
+    ' Titre de l'état (la liste des fiches, frmListeFichesImmo, a le sien)
+    Protected m_titre As String = "rptTitre00023"
 
     Private m_nbreg, m_nbpatients, m_compterubrique As Integer
 
@@ -42,9 +44,39 @@ Public Class frmFicheImmo
         OutilsBD.ConvertirEnEuros(dt, 6, {5})
         OutilsBD.ConvertirEnEuros(dt, 8, {7})
         OutilsBD.ConvertirEnEuros(dt, 15, {14})
+        AjouterAmortissements(dt, m_exercice.Year)
 
         ReportViewer1.LocalReport.DataSources.Clear()
         ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("dtslisteimmos_DONNEES", dt))
+    End Sub
+
+    ''' <summary>
+    ''' Montants de l'exercice de chaque fiche, comme le tableau annuel des amortissements : cumul
+    ''' antérieur, annuité, valeur résiduelle, part à réintégrer et nombre d'années du plan.
+    ''' </summary>
+    Private Shared Sub AjouterAmortissements(dt As DataTable, Exercice As Integer)
+        For Each c In {"ANNUITE", "CUMUL", "VALRES", "DAR"}
+            dt.Columns.Add(c, GetType(Double))
+        Next
+        dt.Columns.Add("NBREANN", GetType(Short))
+        For Each r As DataRow In dt.Rows
+            Dim f As New Amortissements.FicheImmobilisation With {.nofiche = CLng(r("NUM")), .mode = CStr(r("MOD6")), .duree = CLng(r("DUR")),
+                .prix = CDbl(r("PRI")), .pourcentage = CDbl(r("POU")), .dateachat = CDate(r("DAT")), .amortissable = CDbl(r("AMO")),
+                .coefficient = CDbl(r("COE")), .montantcession = CDbl(r("VTE")), .datecession = IIf(IsDate(r("CES")), r("CES"), ""), .libelle = CStr(r("MAT"))}
+            Amortissements.CalculTableauAmortissement(f, Exercice)
+            r("NBREANN") = f.nombreannees
+            With f.amortissementannee(1)
+                r("CUMUL") = OutilsCompta.Arrondi(.cumulanterieur, 2)
+                r("ANNUITE") = OutilsCompta.Arrondi(.amortissement, 2)
+                r("VALRES") = OutilsCompta.Arrondi(.residuelle, 2)
+                r("DAR") = OutilsCompta.Arrondi(.divers, 2)
+            End With
+            ' Hors plan : amortie en totalité (L, D) ou non amortissable
+            If f.nombreannees = 0 Then
+                r("CUMUL") = IIf(f.mode = "L" Or f.mode = "D", r("PRI"), 0)
+                r("VALRES") = IIf(f.mode = "L" Or f.mode = "D", 0, r("PRI"))
+            End If
+        Next
     End Sub
 
     Private Sub frmFicheImmo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
@@ -68,7 +100,7 @@ Public Class frmFicheImmo
         OutilsReport.InitialiserReportViewer(ReportViewer1)
         OutilsReport.ChargerParametresStandard(tabParametre)
 
-        Dim str As String = Ressources.LireChaine("rptTitre00023", False)
+        Dim str As String = Ressources.LireChaine(m_titre, False)
         tabParametre(3) = New ReportParameter("TITRE", str)
 
         tabParametre(4) = New ReportParameter("TITRE2", Ressources.LireChaine("rptLib00017", False))

@@ -34,6 +34,11 @@ Namespace Microsoft.Reporting.WinForms
             Next
         End Sub
 
+        ' The parameters the definition declares, each with the value set (none when unset).
+        Public Function GetParameters() As ReportParameterInfoCollection
+            Return New ReportParameterInfoCollection(ParametresDeclares().Select(Function(n) New ReportParameterInfo(n, If(m_Valeurs.ContainsKey(n), {m_Valeurs(n)}, New String() {}))).ToList())
+        End Function
+
         ' The report definition, read once from the assembly that embeds it.
         Private Function Definition() As XmlDocument
             If m_Definition IsNot Nothing AndAlso m_NomCharge = ReportEmbeddedResource Then Return m_Definition

@@ -1,6 +1,6 @@
 ' Stand-in for the small types of Microsoft.Reporting.WinForms (Microsoft ReportViewer):
-' ReportDataSource, ReportDataSourceCollection, ReportParameter, ZoomMode, DisplayMode and
-' RenderingCompleteEventArgs, holding only what the Valreren code uses.
+' ReportDataSource, ReportDataSourceCollection, ReportParameter, ReportParameterInfo(Collection),
+' ZoomMode, DisplayMode and RenderingCompleteEventArgs, holding only what the Valreren code uses.
 Imports System.Collections.ObjectModel
 
 Namespace Microsoft.Reporting.WinForms
@@ -43,6 +43,31 @@ Namespace Microsoft.Reporting.WinForms
             Me.Name = name
             Me.Value = value
         End Sub
+    End Class
+
+    ' A parameter the report declares and the values it was given (LocalReport.GetParameters).
+    Public Class ReportParameterInfo
+        Public ReadOnly Property Name As String
+        Public ReadOnly Property Values As IList(Of String)
+
+        Friend Sub New(name As String, values As IList(Of String))
+            Me.Name = name
+            Me.Values = values
+        End Sub
+    End Class
+
+    Public Class ReportParameterInfoCollection
+        Inherits ReadOnlyCollection(Of ReportParameterInfo)
+
+        Friend Sub New(liste As IList(Of ReportParameterInfo))
+            MyBase.New(liste)
+        End Sub
+
+        Default Public Overloads ReadOnly Property Item(name As String) As ReportParameterInfo
+            Get
+                Return Items.FirstOrDefault(Function(p) p.Name = name)
+            End Get
+        End Property
     End Class
 
     Public Class RenderingCompleteEventArgs
