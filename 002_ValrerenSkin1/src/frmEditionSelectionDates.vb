@@ -110,12 +110,21 @@ Public Class frmEditionSelectionDates
         ElseIf ErrorProvider1.GetError(DateDeb) = msg Then
             ErrorProvider1.SetError(DateDeb, "")
         End If
-        Dim ok As Boolean = Not OutilsEcran.EnErreur(Me, ErrorProvider1)
+        Dim ok As Boolean = Not EnErreur()
         CtrlPreviewPrint1.agPreviewActif = ok
         CtrlPreviewPrint1.agPrintActif = ok
 
         bEnCours = False
     End Sub
+
+    ''' <summary>
+    ''' Une saisie en erreur ; seuls les contrôles saisis en portent (OutilsEcran.EnErreur, qui lit
+    ''' l'erreur de chaque contrôle de l'écran, boucle sous Mono : l'ErrorProvider y ajoute une fenêtre
+    ''' par contrôle lu).
+    ''' </summary>
+    Private Function EnErreur() As Boolean
+        Return New Control() {DateDeb, DateFin}.Any(Function(c) ErrorProvider1.GetError(c) <> "")
+    End Function
 #End Region
 
 #Region "Preview Print"
@@ -134,7 +143,7 @@ Public Class frmEditionSelectionDates
         DateFin.agVerifierSaisie(True, True)
         Application.DoEvents()
         VerifierSaisie()
-        If OutilsEcran.EnErreur(Me, ErrorProvider1) Then Exit Sub
+        If EnErreur() Then Exit Sub
 
         Dim d1 As Date = DateDeb.agDateValue.Date, d2 As Date = DateFin.agDateValue.Date
         Try

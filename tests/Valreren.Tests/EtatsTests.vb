@@ -1,0 +1,164 @@
+Imports Microsoft.Reporting.WinForms
+Imports Valreren.Kernel
+Imports Valreren.Report
+Imports Valreren.Skin1
+
+''' <summary>
+''' Les états chargés par leur propre code sur le jeu d'essai : ce qu'ils donnent au ReportViewer
+''' (lignes et paramètres), atteints par leur écran de sélection quand il existe.
+''' </summary>
+<Collection("Programme")>
+Public Class EtatsTests
+
+    Public Sub New()
+        ' Les états ouvrent leur fenêtre d'attente dans la fenêtre principale, en prennent l'icône et la
+        ' hauteur de sa zone (ce que frmMain règle au démarrage)
+        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
+        OutilsEcran.iParametresUI.TailleZonePrincipale = New Drawing.Size(1000, 700)
+    End Sub
+
+    ''' <summary>Affiche l'état (son Load règle les paramètres) et rend ce qu'il a donné au viewer.</summary>
+    Private Shared Function Rapport(ByVal Etat As Form) As LocalReport
+        Etat.Show()
+        Dim lr = Etat.Controls.OfType(Of ReportViewer)().First().LocalReport
+        Etat.Close()
+        Return lr
+    End Function
+
+    ''' <summary>Lance l'aperçu d'un écran de sélection ; l'état qu'il ouvre en modal est lu puis fermé.</summary>
+    Private Shared Function Apercu(ByVal Ecran As Form) As LocalReport
+        Dim lr As LocalReport = Nothing
+        Ecran.Show()
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
+                                   If rv IsNot Nothing Then lr = rv.LocalReport : f.DialogResult = DialogResult.Cancel
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Controle(Of ctrlPreviewPrint)(Ecran).agRaisePreview()
+        Finally
+            t.Stop()
+            Ecran.Close()
+        End Try
+        Return lr
+    End Function
+
+    Private Shared Function Controle(Of T As Control)(ByVal c As Control) As T
+        For Each e As Control In c.Controls
+            If TypeOf e Is T Then Return e
+            Dim r = Controle(Of T)(e)
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Les lignes d'une source de données (table ou vue) dans l'ordre où l'état les reçoit.</summary>
+    Private Shared Function LignesDe(ByVal lr As LocalReport, ByVal Source As String) As List(Of DataRowView)
+        Return CType(ListBindingHelper.GetList(lr.DataSources.First(Function(d) d.Name = Source).Value), IList).Cast(Of DataRowView)().ToList()
+    End Function
+
+    <Fact>
+    Public Sub La_balance_des_comptes_donne_les_soldes_du_jeu_d_essai()
+        Dim d1 As New Date(2026, 1, 1), d2 As New Date(2026, 12, 31)
+        Balances.EdiBac(d1, d2, True)
+        Dim lr = Rapport(New Report.frmBalanceDesComptes(OutilsReport.eModeImpression.Apercu, Nothing, d1, d2, True, Balances.wfbac))
+
+        Dim loyer = LignesDe(lr, "dtsBalanceDesComptes_DONNEES").Single(Function(r) r("cpt") = "613200")
+        Assert.Equal(-850.0, CDbl(loyer("mvt")), 2)
+        Assert.Equal("Période du 01/01/2026 au 31/12/2026", lr.GetParameters()("TITRE2").Values(0))
+        Assert.Equal(Ressources.LireChaine("rptValidation4"), lr.GetParameters()("TITRE3").Values(0))
+    End Sub
+
+    <Fact>
+    Public Sub Le_brouillon_2035_est_calcule_sur_l_exercice_en_cours()
+        Dim ecran As New frmBrouillon2035
+        Dim lr = Apercu(ecran)
+
+        Dim ligne = LignesDe(lr, "dtsed2035_DONNEES").Single()
+        ' recettes (ligne 7) : 280 d'honoraires et 45 de gains divers ; dépenses (ligne 33) arrondies à
+        ' l'euro : 850 + 96 + 320 + 1 250 + 19 (part professionnelle de 23,50) = 2 535
+        Assert.Equal(280.0, CDbl(ligne("MT01")))
+        Assert.Equal(325.0, CDbl(ligne("MT07")))
+        Assert.Equal(2535.0, CDbl(ligne("MT33")))
+        Assert.Equal(-2210.0, CDbl(ligne("RESULTAT")))
+        Assert.Equal("2026", lr.GetParameters()("Exercice").Values(0))
+        Assert.Equal(Ressources.LireChaine("rptLib00040"), lr.GetParameters()("TITRE2").Values(0))
+    End Sub
+
+    <Fact>
+    Public Sub Le_chiffre_d_affaires_journalier_reprend_actes_et_recettes_de_la_periode()
+        Dim lr = Apercu(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ChiffreAffaireJournalier, "Aide00021"))
+
+        Dim lignes = LignesDe(lr, "dtsCAJournalier_DONNEES")
+        ' ni l'apport personnel (rubrique 70) ni les dépenses ; triées par jour
+        Assert.Equal(355.0, lignes.Sum(Function(r) CDbl(r("MTE"))), 2)
+        Assert.DoesNotContain(lignes, Function(r) r("TYP") = "D" Or r("RUB") = "70")
+        Assert.Equal(lignes.OrderBy(Function(r) CDate(r("DAT"))).Select(Function(r) r("ID")), lignes.Select(Function(r) r("ID")))
+        Assert.Equal("Période du 01/01/2026 au 31/12/2026", lr.GetParameters()("TITRE2").Values(0))
+    End Sub
+
+    <Fact>
+    Public Sub Une_periode_sans_ecriture_donne_le_message_aucune_donnee()
+        Dim etat As frmEditionCAJournalier = Nothing
+        Dim messages = Dialogues.Pendant(Sub() etat = New frmEditionCAJournalier(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2020, 1, 1), New Date(2020, 1, 31), False))
+        Assert.True(etat.NoRecord)
+        Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, messages)
+
+        ' aucun tiers payant traité dans le jeu d'essai : l'écran ne montre que le message
+        Dim lr As LocalReport = Nothing
+        messages = Dialogues.Pendant(Sub() lr = Apercu(New frmEditionTP(frmEditionTP.eMode.Traites)))
+        Assert.Null(lr)
+        Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, messages)
+    End Sub
+
+    <Fact>
+    Public Sub La_reedition_d_une_remise_reprend_les_seules_pieces_remises()
+        ' Une remise validée telle que la remise en banque l'écrit : retrait du compte des chèques,
+        ' dépôt en banque, puis la pièce remise (pointée, relevé à la date de remise)
+        Dim remise As New Date(2026, 2, 2)
+        Dim ecritures = {({"61", "6", "D", Params.iCompta.DefVirInterneRetrait, "#"}), ({"71", "1", "R", Params.iCompta.DefVirInterneApport, ""}), ({"01", "6", "A", "700000", "#"})}
+        Try
+            For Each l In ecritures
+                Dim cmd As New OleDb.OleDbCommand("insert into AGFECR (DAT, RUB, CTP, MTE, LIB, TYP, CPT, PNT, MON, RLV) values (?, ?, ?, 25, 'Remise test', ?, ?, ?, '2', ?)", Params.iUtilisateur.Base)
+                For Each v As Object In {remise, l(0), l(1), l(2), l(3), l(4), If(l(2) = "R", CObj(DBNull.Value), remise)}
+                    cmd.Parameters.AddWithValue("?", v)
+                Next
+                cmd.ExecuteNonQuery()
+            Next
+            Dim lr = Apercu(New Valreren.Skin1.Frmreeditionbordereau(Valreren.Skin1.Frmreeditionbordereau.eMODE.Depuismenusaisie))
+
+            Dim pieces = LignesDe(lr, "dtsToutesEcritures_DONNEES")
+            Assert.Equal("A", pieces.Single()("TYP"))
+            Assert.Equal(Ressources.LireChaine("rptLib00025").Replace("%1", "02/02/2026"), lr.GetParameters()("TITRE3").Values(0))
+        Finally
+            Call New OleDb.OleDbCommand("delete from AGFECR where LIB = 'Remise test'", Params.iUtilisateur.Base).ExecuteNonQuery()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Le_detail_de_la_balance_de_cloture_groupe_les_ecritures_par_compte()
+        TableauxOG.CalculerBalanceDeCloture(New Date(2026, 1, 1), True)
+        Dim lr = Rapport(New frmBalanceDeClotureDetail(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), True, TableauxOG.EcrituresBalanceDeCloture))
+
+        Dim comptes = LignesDe(lr, "dtsBalanceDeClotureDetail_DONNEES").Select(Function(r) CStr(r("COMPTE"))).ToList()
+        Assert.Equal(TableauxOG.EcrituresBalanceDeCloture.Rows.Count, comptes.Count)
+        Assert.Equal(comptes.OrderBy(Function(c) c, StringComparer.Ordinal), comptes)
+        Assert.StartsWith("Exercice 2026", lr.GetParameters()("TITRE1").Values(0))
+    End Sub
+
+    <Fact>
+    Public Sub La_liste_des_immobilisations_donne_les_amortissements_de_l_exercice()
+        Dim lr = Rapport(New frmListeFichesImmo(OutilsReport.eModeImpression.Apercu, Nothing))
+
+        ' ordinateur de 1 200 € acquis le 15/03/2025, linéaire sur 3 ans : 2025 au prorata
+        Dim fiche = LignesDe(lr, "dtslisteimmos_DONNEES").First(Function(r) r("NUM") = "001")
+        Assert.Equal(400.0, CDbl(fiche("ANNUITE")), 2)
+        Assert.Equal(317.78, CDbl(fiche("CUMUL")), 2)
+        Assert.Equal(482.22, CDbl(fiche("VALRES")), 2)
+        Assert.Equal(Ressources.LireChaine("Titre00087"), lr.GetParameters()("TITRE").Values(0))
+    End Sub
+
+End Class
