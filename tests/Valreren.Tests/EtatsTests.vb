@@ -10,13 +10,6 @@ Imports Valreren.Skin1
 <Collection("Programme")>
 Public Class EtatsTests
 
-    Public Sub New()
-        ' Les états ouvrent leur fenêtre d'attente dans la fenêtre principale, en prennent l'icône et la
-        ' hauteur de sa zone (ce que frmMain règle au démarrage)
-        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
-        OutilsEcran.iParametresUI.TailleZonePrincipale = New Drawing.Size(1000, 700)
-    End Sub
-
     ''' <summary>Affiche l'état (son Load règle les paramètres) et rend ce qu'il a donné au viewer.</summary>
     Private Shared Function Rapport(ByVal Etat As Form) As LocalReport
         Etat.Show()
@@ -90,7 +83,7 @@ Public Class EtatsTests
 
     <Fact>
     Public Sub Le_chiffre_d_affaires_journalier_reprend_actes_et_recettes_de_la_periode()
-        Dim lr = Apercu(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ChiffreAffaireJournalier, "Aide00021"))
+        Dim lr = Rapport(New frmEditionCAJournalier(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), New Date(2026, 12, 31), False))
 
         Dim lignes = LignesDe(lr, "dtsCAJournalier_DONNEES")
         ' ni l'apport personnel (rubrique 70) ni les dépenses ; triées par jour

@@ -22,6 +22,14 @@ Public Class Programme
         RecopierBases()
         Params.iSysteme.ExecutableAg = Path.Combine(Dossier, "Valreren.exe")
         Params.iSysteme.CheminApplication = Dossier & "\"
+        ' la fenêtre principale (conteneur des écrans, barre d'état), comme frmMain_Load la déclare ; sa zone de travail
+        Dim Principale As New Form With {.IsMdiContainer = True}
+        OutilsEcran.iParametresUI.BarreDeStatus = New StatusBar
+        OutilsEcran.iParametresUI.BarreDeStatus.Panels.Add("")
+        Principale.Controls.Add(OutilsEcran.iParametresUI.BarreDeStatus)
+        Params.iSysteme.MainForm = Principale
+        OutilsEcran.iParametresUI.FenetrePrincipale = Principale
+        OutilsEcran.iParametresUI.TailleZonePrincipale = New Drawing.Size(1000, 700)
         Dim messages = Dialogues.Pendant(Sub()
                                              Assert.True(Params.ChargerParametresSysteme())
                                              ' le dossier du programme est celui des tests (hors Application.StartupPath)
@@ -58,7 +66,11 @@ Public Class Dialogues
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                   f.DialogResult = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
+                                   Dim r = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
+                                   ' le bouton de la réponse, ou le premier (OK d'une simple information)
+                                   Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = r)
+                                   If b Is Nothing Then b = f.Controls.OfType(Of Button).First()
+                                   b.PerformClick()
                                Next
                            End Sub
         t.Start()

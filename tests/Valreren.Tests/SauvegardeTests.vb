@@ -78,10 +78,8 @@ Public Class SauvegardeTests
             Assert.Equal({New Date(2026, 2, 5), 850.0, "Loyer du cabinet - fevrier", "613200"}, {Loyer("DAT"), Loyer("MTE"), Loyer("LIB"), Loyer("CPT")})
             Dim Acte As DataRow = OutilsBD.LireLigne("select * from agfecr where LIB = 'Martin Paul'", Params.iUtilisateur.Base)
             Assert.Equal({New Date(2026, 2, 6), 60.0, 2.0, "C", "A", ""}, {Acte("DAT"), Acte("MTE"), Acte("COE"), Acte("ACT"), Acte("TYP"), Acte("FLA")})
-            ' l'écriture refusée porte ses motifs et passe dans les deux états des refus (leur fenêtre d'attente veut la
-            ' fenêtre principale)
+            ' l'écriture refusée porte ses motifs et passe dans les deux états des refus
             Assert.Equal("AE", Refusees.Rows.Cast(Of DataRow).Single()("MOTIF"))
-            Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
             Using Etat As New Valreren.Report.frmEditionEcrituresRefuseesImportation(OutilsReport.eModeImpression.Apercu, Nothing, Refusees.Copy)
                 Assert.False(Etat.NoRecord)
                 ' MON (19e colonne) est remplacé par la marque des francs : "" pour un montant en euros, non converti
@@ -91,7 +89,6 @@ Public Class SauvegardeTests
                 Assert.False(Motifs.NoRecord)
             End Using
         Finally
-            Params.iSysteme.MainForm = Nothing
             Executer("delete from agfbro where REF = '1234502'")
             Executer("delete from agfecr where LIB = 'Martin Paul'")
         End Try
