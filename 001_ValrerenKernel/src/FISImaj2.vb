@@ -48,7 +48,8 @@ Public Module FISImaj2
 								OutilsDev.Journal("Demarrage de la mise a jour de l'application avec le fichier " & nomFichierMAJ, True)
 								Dim psi As New ProcessStartInfo()
 								psi.FileName = cheminFISImaj2
-								psi.WorkingDirectory = iSysteme.CheminApplication
+								' Mono ne démarre pas un programme dans un dossier écrit avec "\" final
+								psi.WorkingDirectory = iSysteme.CheminApplication.Replace("\"c, Path.DirectorySeparatorChar)
 								psi.Arguments = nomFichierMAJ
 								Process.Start(psi)
 								Return True
@@ -83,7 +84,7 @@ Public Module FISImaj2
 			If Not Directory.Exists(workdir) Then
 				Directory.CreateDirectory(workdir)
 			End If
-			url = "http://www.editeur.example/majlogiciel/" & produit & ".txt"
+			url = iSysteme.SiteWebDALNERIA & "/majlogiciel/" & produit & ".txt"
 			Dim fic = workdir & produit & ".txt"
 
 			Dim wc As New WebClient()

@@ -11,19 +11,52 @@ Public Module Outils
        ByVal nDefault As Integer, _
        ByVal lpFileName As String) As Integer
 
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" _
-      (ByVal lpApplicationName As String, _
-       ByVal lpKeyName As String, _
-       ByVal lpDefault As String, _
-       ByVal lpReturnedString As String, _
-       ByVal nSize As Integer, _
-       ByVal lpFileName As String) As Integer
+    ' Fichiers INI lus et écrits ici (kernel32 n'existe pas sous Mono) : [section] puis clé=valeur,
+    ' sections et clés sans distinction de casse ; la valeur lue est rendue dans lpReturnedString.
+    Public Function GetPrivateProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String,
+                                            ByRef lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+        Dim lignes As List(Of String) = LireIni(lpFileName)
+        Dim i As Integer = ChercherCleIni(lignes, lpApplicationName, lpKeyName)
+        lpReturnedString = Left(If(i < 0, lpDefault, lignes(i).Substring(lignes(i).IndexOf("=") + 1).Trim), nSize - 1)
+        Return lpReturnedString.Length
+    End Function
 
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" _
-      (ByVal lpApplicationName As String, _
-       ByVal lpKeyName As String, _
-       ByVal lpString As String, _
-       ByVal lpFileName As String) As Integer
+    Public Function WritePrivateProfileString(ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+        Dim lignes As List(Of String) = LireIni(lpFileName)
+        Dim i As Integer = ChercherCleIni(lignes, lpApplicationName, lpKeyName)
+        If i >= 0 Then
+            lignes(i) = lpKeyName & "=" & lpString
+        Else
+            i = lignes.FindIndex(Function(l) String.Compare(l.Trim, "[" & lpApplicationName & "]", True) = 0)
+            If i < 0 Then lignes.Add("[" & lpApplicationName & "]") : i = lignes.Count - 1
+            ' la clé s'ajoute à la fin de la section
+            Do
+                i += 1
+            Loop While i < lignes.Count AndAlso Not lignes(i).Trim.StartsWith("[")
+            lignes.Insert(i, lpKeyName & "=" & lpString)
+        End If
+        File.WriteAllLines(lpFileName, lignes, System.Text.Encoding.Default)
+        Return 1
+    End Function
+
+    Private Function LireIni(ByVal Fichier As String) As List(Of String)
+        If Not File.Exists(Fichier) Then Return New List(Of String)
+        Return New List(Of String)(File.ReadAllLines(Fichier, System.Text.Encoding.Default))
+    End Function
+
+    ' Index de la ligne clé=valeur de la section, -1 si elle n'y est pas.
+    Private Function ChercherCleIni(ByVal Lignes As List(Of String), ByVal Section As String, ByVal Cle As String) As Integer
+        Dim dansSection As Boolean = False
+        For i As Integer = 0 To Lignes.Count - 1
+            Dim l As String = Lignes(i).Trim
+            If l.StartsWith("[") Then
+                dansSection = String.Compare(l, "[" & Section & "]", True) = 0
+            ElseIf dansSection AndAlso l.Contains("=") AndAlso String.Compare(l.Substring(0, l.IndexOf("=")).Trim, Cle, True) = 0 Then
+                Return i
+            End If
+        Next
+        Return -1
+    End Function
 
     Public Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
 
@@ -188,8 +221,8 @@ Public Module Outils
     End Function
 
     Public Sub OuvrirURL(ByVal URL As String)
-        Process.Start(URL)
-        Process.Start(URL)
+        ' Là où le système n'ouvre pas lui-même une adresse ou un dossier (Mono), le programme OuvrirExe le fait.
+        If NothingDonneVide(Params.iSysteme.OuvrirExe) = "" Then Process.Start(URL) Else Process.Start(Params.iSysteme.OuvrirExe, """" & URL.Replace("\"c, Path.DirectorySeparatorChar) & """")
     End Sub
 
     Public Sub OuvrirCMD()
@@ -307,11 +340,11 @@ Public Module Outils
         End If
 
         Try
-            LormeniaDdeApplication = Application.StartupPath
+            LormeniaDdeApplication = Params.iSysteme.CheminApplication
             OutilsConv.AjouterAntislash(LormeniaDdeApplication)
             LormeniaDdeApplication = LormeniaDdeApplication + "DDEclient.exe"
 
-            LormeniaDdeFile = Application.StartupPath
+            LormeniaDdeFile = Params.iSysteme.CheminApplication
             OutilsConv.AjouterAntislash(LormeniaDdeFile)
             LormeniaDdeFile = LormeniaDdeFile + "DDEclient.ini"
 

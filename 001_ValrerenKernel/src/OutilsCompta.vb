@@ -444,7 +444,7 @@ Public Module OutilsCompta
         ' Boucle sur une et deux annees precedentes
         For Compteur = 0 To 1
 
-            Dim url As String = "https://www.telechargement.example/download/df" & Annee - Compteur & ".exe"
+            Dim url As String = Params.iSysteme.SiteTelechargement & "/download/df" & Annee - Compteur & ".exe"
             Dim fichierlocal As String = Application.StartupPath & "\df" & Annee - Compteur & ".exe"
 
             Dim wc As New WebClient()

@@ -48,6 +48,8 @@ Public Module Params
         Public DossierFISImaj As String
 
         Public SiteWebDGFIP As String
+        Public SiteTelechargement As String
+        Public OuvrirExe As String
 
 
 #Region "implémentation IClonable"
@@ -307,9 +309,12 @@ Public Module Params
             'automatisation test fichiers FEC
             iSysteme.SiteWebDGFIP = CStr(gen.Item("SiteWebDGFIP"))
             If iSysteme.SiteWebDGFIP Is Nothing Then iSysteme.SiteWebDGFIP = "http://www.economie.gouv.fr/dgfip/outil-test-des-fichiers-des-ecritures-comptables-fec"
+            iSysteme.SiteTelechargement = CStr(gen.Item("SiteTelechargement"))
+            If iSysteme.SiteTelechargement Is Nothing Then iSysteme.SiteTelechargement = "https://www.telechargement.example"
 
             iSysteme.CmdExe = CStr(gen.Item("CmdExe"))
             iSysteme.ControlExe = CStr(gen.Item("ControlExe"))
+            iSysteme.OuvrirExe = CStr(gen.Item("OuvrirExe"))
             iSysteme.NotepadExe = CStr(gen.Item("NotepadExe"))
             If NothingDonneVide(iSysteme.NotepadExe) = "" Then
                 iSysteme.NotepadExe = "notepad.exe"

@@ -39,6 +39,7 @@ Partial Public Class frmMain
             Bounds = New Rectangle(Params.iEcran.PositionPrincipal, Params.iEcran.TaillePrincipal)
         End If
         ActualiserEcran()
+        If FISImaj2.VerifierEtInstallerMAJ() Then Close()
     End Sub
 
     ''' <summary>
@@ -115,6 +116,45 @@ Partial Public Class frmMain
     Private Sub LeSaviezvousToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeSaviezvousToolStripMenuItem.Click
         Dim frm As New frmLSV(frmLSV.MODE.ModeAvecCheckbox)
         frm.ShowDialog(Me)
+    End Sub
+
+#End Region
+
+#Region "Programmes extérieurs"
+
+    Private Sub TéléchargementFormulaire2035DesRevenus2004ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TéléchargementFormulaire2035DesRevenus2004ToolStripMenuItem.Click
+        OutilsCompta.TelechargementDeclaration2035()
+        ' la fenêtre d'attente fermée, les menus sont rendus
+        PositionnerMenusEtOutils()
+    End Sub
+
+    Private Sub ImpressionDéclaration2035DesRevenus2004ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ImpressionDéclaration2035DesRevenus2004ToolStripMenuItem.Click
+        OutilsCompta.EditionDeclaration2035()
+    End Sub
+
+    Private Sub PanneauDeConfigurationToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PanneauDeConfigurationToolStripMenuItem.Click
+        Outils.OuvrirControlPanel()
+    End Sub
+
+    Private Sub CommandesMSDOSToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CommandesMSDOSToolStripMenuItem.Click
+        Outils.OuvrirCMD()
+    End Sub
+
+    Private Sub AccèsAuSiteWebAg2035ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AccèsAuSiteWebAg2035ToolStripMenuItem.Click
+        Try
+            'lancement du browser
+            Outils.OuvrirURL(Params.iSysteme.SiteWeb)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>Aide ▸ Index : le fichier d'aide nommé par Fichiers.Aide ; s'il manque, le message le nomme.</summary>
+    Private Sub IndexToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles IndexToolStripMenuItem.Click
+        If IO.File.Exists(Params.iSysteme.FichierAide) Then
+            Help.ShowHelp(Me, Params.iSysteme.FichierAide)
+        Else
+            OutilsEcran.MessageErreur("MsgErreur", "", "", Ressources.LireChaine("Err00091", False).Replace("%FILE%", Params.iSysteme.FichierAide))
+        End If
     End Sub
 
 #End Region
