@@ -119,6 +119,59 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Tables"
+
+    Private Sub ReconstitutionDuFichierpatientToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ReconstitutionDuFichierpatientToolStripMenuItem.Click
+        If OutilsEcran.Confirmer("", "MsgAttention", "Le fichier des patients va être reconstitué à partir des noms portés par les actes." & vbCrLf & "Voulez-vous continuer ?", "") <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Dim n As Integer = frmListePatients.ReconstituerFichier()
+            OutilsEcran.MessageInformation("Titre00080", "", "", "Reconstitution terminée : " & n & " patient(s) ajouté(s) au fichier.")
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+        End Try
+    End Sub
+
+    Private Sub FichesDimmobilisationsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FichesDimmobilisationsToolStripMenuItem.Click
+        OuvrirEcran(New frmFichesImmobilisations)
+    End Sub
+
+    Private Sub ComptesDeTrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ComptesDeTrésorerieToolStripMenuItem.Click
+        OuvrirEcran(New frmCompteTresorerie)
+    End Sub
+
+    Private Sub EcriturestypesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles EcriturestypesToolStripMenuItem.Click
+        OuvrirEcran(New frmEcritureType)
+    End Sub
+
+    ''' <summary>
+    ''' Tables sans écran propre : l'éditeur de tables du programme sur la table de l'utilisateur (le plan comptable
+    ''' AGFPLC, les formats AGFPAR ; les codes des actes, des tiers payants, des références et des banques sont des
+    ''' lignes de la table des paramètres AGFSYS), après l'avertissement qui le précède ailleurs.
+    ''' </summary>
+    Private Sub TablesParEditeur_Click(ByVal sender As Object, ByVal e As EventArgs) Handles NomenclaturecomptableToolStripMenuItem.Click, CodesactesMédicauxToolStripMenuItem.Click,
+        TypesDeTierspayantToolStripMenuItem.Click, CodesréférencesToolStripMenuItem.Click, CodesbanquesÉmettricesToolStripMenuItem.Click, FichiersDimportExportToolStripMenuItem.Click
+        Dim table As String = "AGFSYS"
+        If sender Is NomenclaturecomptableToolStripMenuItem Then table = "AGFPLC"
+        If sender Is FichiersDimportExportToolStripMenuItem Then table = "AGFPAR"
+        If OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000127", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        Dim frm As New frmMaintenanceModifTable(Params.iUtilisateur.Base, Params.iUtilisateur.CheminBase, table)
+        ' les comptes de trésorerie (lignes MOD) ont pu changer
+        AddHandler frm.FormClosed, Sub() Params.ChargerComptesTresorerieUtilisateur(Params.iUtilisateur.Base)
+        OuvrirEcran(frm)
+    End Sub
+
+    Private Sub OuvrirEcran(ByVal frm As Form)
+        Try
+            AddHandler frm.FormClosed, AddressOf AllFormClosed
+            frm.MdiParent = Me
+            frm.Show()
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+        End Try
+    End Sub
+
+#End Region
+
     ' DECLARATIONS PROVISOIRES (compilation)
     Public Function ChercherDataGridView() As Control
         Return Nothing

@@ -1,0 +1,196 @@
+Imports System.IO
+Imports Valreren.Kernel
+Imports Valreren.Skin1
+
+''' <summary>
+''' Les écrans du fichier des patients, des emprunts, véhicules et frais de repas, des fiches d'immobilisations, du
+''' choix de l'exercice et de la réorganisation : les règles qu'ils appliquent quand ils écrivent. Chaque test part
+''' de la base livrée de l'utilisateur 0 et la remet en place à la fin.
+''' </summary>
+<Collection("Programme")>
+Public Class EcransTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Mars As New Date(2026, 3, 5)
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        RemettreBaseLivree()
+        ' les fenêtres d'attente du programme s'ouvrent dans la fenêtre principale
+        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
+        If OutilsEcran.iParametresUI.FenetrePrincipale Is Nothing Then OutilsEcran.iParametresUI.FenetrePrincipale = Params.iSysteme.MainForm
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemettreBaseLivree()
+    End Sub
+
+    Private Shared Sub RemettreBaseLivree()
+        Params.FermerBaseUtilisateur()
+        Dim archive As String = Path.Combine(Programme.Dossier, "00", "2025")
+        If Directory.Exists(archive) Then Directory.Delete(archive, True)
+        File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "valreren.mdb"), True)
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+    End Sub
+
+    Private Shared Function Compter(ByVal sql As String) As Integer
+        Return OutilsBD.CompterElements(sql, Params.iUtilisateur.Base)
+    End Function
+
+    <Fact>
+    Public Sub Un_patient_ajoute_se_retrouve_dans_la_liste_et_sa_suppression_le_marque()
+        Assert.Equal("", frmListePatients.AjouterPatient("  dupont marc "))
+        Assert.Equal(1, Compter("select * from agfnom where NOM = 'Dupont marc' and SUPPRIME = false"))
+        Assert.Equal("ErrAjoutPatient3", frmListePatients.AjouterPatient("Dupont marc"))
+        Assert.Equal("ErrAjoutPatient1", frmListePatients.AjouterPatient("2 Dupont"))
+        Assert.Equal("ErrAjoutPatient2", frmListePatients.AjouterPatient("D"))
+
+        Dim f As New frmListePatients(450, "du", frmListePatients.eMode.FichierPatients)
+        f.Show()
+        Dim liste = CType(f.Controls.Find("liste", True)(0), DataGridView)
+        Assert.Equal(New String() {"Dupont marc", "Durand Paul"}, liste.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("colNOM").Value)).OrderBy(Function(s) s).ToArray())
+        f.Close()
+
+        Dim id As Integer = OutilsBD.LireElement("select ID from agfnom where NOM = 'Dupont marc'", Params.iUtilisateur.Base)
+        frmListePatients.SupprimerPatient(id)
+        Assert.Equal(1, Compter("select * from agfnom where ID = " & id & " and SUPPRIME = true"))
+        ' un nom supprimé que l'on ajoute de nouveau est rétabli
+        Assert.Equal("", frmListePatients.AjouterPatient("Dupont marc"))
+        Assert.Equal(1, Compter("select * from agfnom where NOM = 'Dupont marc' and SUPPRIME = false"))
+    End Sub
+
+    <Fact>
+    Public Sub La_reconstitution_reprend_les_noms_des_actes_et_efface_les_fiches_sans_nom()
+        Dim cmd As New OleDb.OleDbCommand("insert into agfbro (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, MON) values (#03/02/2026#, '01', '0', 30, 100, 'Leroy Anne', 'A', '700000', '2')", Params.iUtilisateur.Base)
+        cmd.ExecuteNonQuery()
+        frmListePatients.SupprimerPatient(OutilsBD.LireElement("select ID from agfnom where NOM = 'Durand Paul'", Params.iUtilisateur.Base))
+        ' Durand Paul, supprimé, a un acte : il revient ; Leroy Anne n'avait pas de fiche
+        Assert.Equal(2, frmListePatients.ReconstituerFichier())
+        Assert.Equal(1, Compter("select * from agfnom where NOM = 'Leroy Anne' and SUPPRIME = false"))
+        Assert.Equal(5, Compter("select * from agfnom"))
+        Assert.Equal(2, Compter("select * from agfadm"))
+
+        frmListePatients.SupprimerPatient(OutilsBD.LireElement("select ID from agfnom where NOM = 'Martin Jeanne'", Params.iUtilisateur.Base))
+        cmd = New OleDb.OleDbCommand("delete from agfbro where LIB = 'Martin Jeanne'", Params.iUtilisateur.Base)
+        cmd.ExecuteNonQuery()
+        ' Martin Jeanne, supprimée, n'a plus d'acte : elle n'est pas reprise et sa fiche administrative est effacée
+        Assert.Equal(0, frmListePatients.ReconstituerFichier())
+        Assert.Equal(0, Compter("select * from agfnom where NOM = 'Martin Jeanne'"))
+        Assert.Equal(1, Compter("select * from agfadm"))
+    End Sub
+
+    <Fact>
+    Public Sub Une_echeance_d_emprunt_donne_deux_depenses_du_brouillard()
+        Dim avant As Integer = Compter("select * from agfbro")
+        Assert.Equal("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt du cabinet", 400, "850200", 52.3, "627000"))
+        Assert.Equal(avant + 2, Compter("select * from agfbro"))
+        ' rubrique et pourcentage viennent du compte ; même date, même compte de trésorerie
+        Assert.Equal(1, Compter("select * from agfbro where CPT = '850200' and RUB = '62' and PCT = 0 and MTE = 400 and TYP = 'D' and CTP = '1' and LIB = 'Prêt du cabinet' and DAT = #03/05/2026#"))
+        Assert.Equal(1, Compter("select * from agfbro where CPT = '627000' and RUB = '31' and PCT = 100 and MTE = 52.3 and TYP = 'D' and CTP = '1'"))
+
+        ' une part nulle n'écrit rien ; une échéance refusée n'écrit rien du tout
+        Assert.Equal("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt du cabinet", 400, "850200", 0, ""))
+        Assert.Equal(avant + 3, Compter("select * from agfbro"))
+        Assert.Contains("démonstration", Frmsaisieemprunts.EnregistrerRemboursement(New Date(2026, 7, 1), "1", "Prêt", 400, "850200", 50, "627000"))
+        Assert.Contains("exercice 2026", Frmsaisieemprunts.EnregistrerRemboursement(New Date(2025, 12, 5), "1", "Prêt", 400, "850200", 50, "627000"))
+        Assert.Contains("compte de dépenses", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "850200", 50, "700000"))
+        Assert.Contains("inconnu", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "999999", 50, "627000"))
+        Assert.Contains("trésorerie", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "3", "Prêt", 400, "850200", 50, "627000"))
+        Assert.NotEqual("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 0, "850200", 0, "627000"))
+        Assert.Equal(avant + 3, Compter("select * from agfbro"))
+    End Sub
+
+    <Fact>
+    Public Sub Les_kilometres_d_un_vehicule_deviennent_une_depense_au_tarif_de_sa_fiche()
+        Assert.Equal("", Frmsaisievehicules.EnregistrerVehicule("Clio AB-123-CD", 5, 0.636, "625100"))
+        Assert.Equal("", Frmsaisievehicules.EnregistrerVehicule("Clio AB-123-CD", 6, 0.665, "625100"))
+        Assert.Equal(1, Frmsaisievehicules.LireVehicules().Rows.Count)
+        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("", 5, 0.6, "625100"))
+        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0, "625100"))
+        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0.6, "700000"))
+
+        Assert.Equal("", Frmsaisievehicules.EnregistrerFraisKilometriques("Clio AB-123-CD", Mars, 1000, "9"))
+        Assert.Equal(1, Compter("select * from agfbro where CPT = '625100' and RUB = '23' and PCT = 100 and MTE = 665 and CTP = '9' and TYP = 'D' and REF = 'KM'"))
+        Assert.NotEqual("", Frmsaisievehicules.EnregistrerFraisKilometriques("Kangoo", Mars, 1000, "9"))
+        Assert.NotEqual("", Frmsaisievehicules.EnregistrerFraisKilometriques("Clio AB-123-CD", Mars, 0, "9"))
+
+        Frmsaisievehicules.SupprimerVehicule("Clio AB-123-CD")
+        Assert.Equal(0, Frmsaisievehicules.LireVehicules().Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Un_repas_est_une_depense_a_zero_pour_cent_sur_le_compte_des_repas()
+        Assert.Equal("", Frmsaisiefraisrepas.EnregistrerRepas(Mars, 17.5, "1", "Repas", "601000", "615000"))
+        Assert.Equal(1, Compter("select * from agfbro where CPT = '601000' and PCT = 0 and MTE = 17.5 and TYP = 'D' and RUB = '08'"))
+        Dim total As Double
+        Assert.Equal(1, Frmsaisiefraisrepas.CumulRepas("601000", total))
+        Assert.Equal(17.5, total)
+        ' les comptes choisis sont gardés pour la génération de fin d'exercice
+        Assert.Equal("615000", Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "REPAS100", Params.TypeParametre.Texte))
+
+        Assert.NotEqual("", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "601000"))
+        Assert.NotEqual("", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "700000"))
+        Assert.NotEqual("", Frmsaisiefraisrepas.EnregistrerRepas(Mars, 0, "1", "Repas", "601000", "615000"))
+    End Sub
+
+    <Fact>
+    Public Sub Une_fiche_d_immobilisation_compte_dans_le_tableau_des_amortissements()
+        Dim dotation = Function() New Report.frmTableauAnnuelDesAmortissements(OutilsReport.eModeImpression.Apercu, Nothing, 2026).MtDotation
+        Dim avant As Double = dotation()
+        Dim num As String = ""
+        Assert.Equal("", frmFichesImmobilisations.EnregistrerFiche(num, "Échographe", "Medi", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 3, Nothing, 0))
+        Assert.Equal("003", num)
+        Assert.Equal(1, Compter("select * from agfamo where NUM = '003' and AMO = 3000 and COE = 1 and MOD6 = 'L' and CES is null and SUPPRIME = false"))
+        ' linéaire sur 5 ans, prorata de 330 jours sur 360 la première année
+        Assert.Equal(avant + 550, dotation(), 2)
+
+        Assert.Equal("", frmFichesImmobilisations.EnregistrerFiche(num, "Échographe", "Medi", New Date(2026, 2, 1), 3000, 2000, 100, 5, "L", 1, Nothing, 0))
+        Assert.Equal(1, Compter("select * from agfamo where NUM = '003' and AMO = 2000"))
+        frmFichesImmobilisations.SupprimerFiche(num)
+        Assert.Equal(avant, dotation(), 2)
+        Assert.Equal("004", frmFichesImmobilisations.ProchainNumero())
+
+        num = ""
+        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 0))
+        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 4000, 100, 5, "L", 1, Nothing, 0))
+        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "D", 1, Nothing, 0))
+        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, New Date(2026, 1, 1), 0))
+        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 500))
+        Assert.Equal("", num)
+    End Sub
+
+    <Fact>
+    Public Sub Le_choix_de_l_exercice_ouvre_l_archive_et_revient_a_l_exercice_en_cours()
+        Directory.CreateDirectory(Path.Combine(Programme.Dossier, "00", "2025"))
+        File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "2025", "valreren.mdb"))
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+        Assert.Equal(New String() {"2025"}, Params.iUtilisateur.ExercicesArchives.Cast(Of String).ToArray())
+
+        Assert.True(frmChangementExercice.ChangerExercice(2025))
+        Assert.True(Params.iUtilisateur.ModeArchive)
+        Assert.Equal(2025, Params.iUtilisateur.ExerciceArchiveEC)
+        Assert.True(frmChangementExercice.ChangerExercice(0))
+        Assert.False(Params.iUtilisateur.ModeArchive)
+
+        ' un exercice sans base : message, et l'exercice en cours reste ouvert
+        Dim ok As Boolean = True
+        Dim messages = Dialogues.Pendant(Sub() ok = frmChangementExercice.ChangerExercice(2019))
+        Assert.False(ok)
+        Assert.NotEmpty(messages)
+        Assert.False(Params.iUtilisateur.ModeArchive)
+        Assert.Equal(2026, Params.iUtilisateur.ExerciceEC)
+    End Sub
+
+    <Fact>
+    Public Sub La_reorganisation_supprime_les_ecritures_sans_date_et_montre_son_journal()
+        Dim cmd As New OleDb.OleDbCommand("insert into agfbro (RUB, CTP, MTE, PCT, LIB, TYP, CPT, MON) values ('08', '1', 10, 100, 'Sans date', 'D', '601000', '2')", Params.iUtilisateur.Base)
+        cmd.ExecuteNonQuery()
+        Dim journal As String = ""
+        Dialogues.Pendant(Sub() journal = frmReorganisationFichiers.Reorganiser())
+        Assert.Contains("Suppression des ecritures sans date de agfbro", journal)
+        Assert.Contains("Compactage", journal)
+        Assert.Equal(0, Compter("select * from agfbro where DAT is null"))
+        Assert.Equal(8, Compter("select * from agfbro"))
+    End Sub
+
+End Class
