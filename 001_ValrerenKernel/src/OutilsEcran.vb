@@ -613,7 +613,7 @@ Public Module OutilsEcran
 
       ' The search is depth-first and stops at the first child carrying an error. The error of
       ' ctrl itself is not checked.
-      For Each control As Control In ctrl.Controls
+      For Each control As Control In ctrl.Controls.Cast(Of Control).Where(Function(c) c.GetType().DeclaringType IsNot GetType(ErrorProvider)).ToArray()
          If control.Controls.Count > 0 Then
             'Le contrôle est un container
             If EnErreur(control, ep) Then
@@ -621,7 +621,7 @@ Public Module OutilsEcran
                Return True
             End If
          End If
-         If ep.GetError(control) <> "" Then
+         If Not TypeOf control Is TabPage AndAlso ep.GetError(control) <> "" Then
             Return True
          End If
       Next
@@ -848,6 +848,8 @@ Public Module OutilsEcran
          f.Cursor = Cursors.Default
          f.MdiParent.Cursor = Cursors.Default
          f.Close()
+         ' Mono ignore Close pour une fenêtre fille quand une boîte modale est ouverte : Dispose la retire.
+         f.Dispose()
          Application.DoEvents()
       Catch ex As Exception
       End Try

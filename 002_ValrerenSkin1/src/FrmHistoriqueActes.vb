@@ -53,7 +53,7 @@ Public Class frmHistoriqueActes
         FuturColor = Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "HISTOCOULEURTP", Nothing)
 
         FermerFenetreAttente(fAt)
-        Dim dgvStyle As New DataGridViewCellStyle
+        Dim dgvStyle As New DataGridViewCellStyle With {.Font = dgv.Font, .ForeColor = dgv.ForeColor}
         dgvStyle.SelectionBackColor = dgvStyle.BackColor
 
         dgv.DefaultCellStyle = dgvStyle

@@ -127,6 +127,7 @@ Public Class frmFichesImmobilisations
             lstFiches.Items.Add(r("NUM") & "  " & OutilsConv.DBnullDonneVide(r("MAT")))
             If r("NUM") = NumChoisi Then lstFiches.SelectedIndex = lstFiches.Items.Count - 1
         Next
+        If lstFiches.SelectedIndex < 0 And lstFiches.Items.Count > 0 Then lstFiches.SelectedIndex = 0
         If lstFiches.SelectedIndex < 0 Then AfficherFiche()
     End Sub
 

@@ -484,7 +484,7 @@ Public Class frmficheAdministrative
             i = i - 2
         Loop Until i < 8
         'la police de la zoned de saise prend la taille 
-        tbTaillePolice.Text = CStr(iEcran.TaillePoliceMemoFiche)
+        tbTaillePolice.Text = CStr(IIf(iEcran.TaillePoliceMemoFiche >= 8, iEcran.TaillePoliceMemoFiche, 10))
         ChangerTaillePolice(eDirection.Idem)
 
     End Sub

@@ -60,6 +60,23 @@ Public Class EcransTests
     End Sub
 
     <Fact>
+    Public Sub La_fiche_administrative_d_un_nouveau_patient_s_enregistre_et_l_historique_montre_ses_actes()
+        Assert.Equal("", frmListePatients.AjouterPatient("Leroy Anne"))
+        Dim fiche As New frmficheAdministrative("Leroy Anne")
+        fiche.Show()
+        CType(fiche.Controls.Find("cADR1", True)(0), ctrlSaisie).agValue = "5 rue Pasteur"
+        CType(fiche.Controls.Find("cRECTO", True)(0), TextBox).Text = "Allergie"
+        Dialogues.Pendant(Sub() CType(fiche.Controls.Find("btn1", True)(0), Button).PerformClick())
+        Assert.Equal(1, Compter("select * from agfadm where NOM = 'Leroy Anne' and ADR1 = '5 rue Pasteur' and RECTO = 'Allergie'"))
+
+        Dim histo As New frmHistoriqueActes("Bernard Luc")
+        histo.Show()
+        histo.Refresh()
+        Assert.Equal(2, CType(histo.Controls.Find("dgv", True)(0), DataGridView).Rows.Count)
+        histo.Close()
+    End Sub
+
+    <Fact>
     Public Sub La_reconstitution_reprend_les_noms_des_actes_et_efface_les_fiches_sans_nom()
         Dim cmd As New OleDb.OleDbCommand("insert into agfbro (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, MON) values (#03/02/2026#, '01', '0', 30, 100, 'Leroy Anne', 'A', '700000', '2')", Params.iUtilisateur.Base)
         cmd.ExecuteNonQuery()
