@@ -144,6 +144,9 @@ Partial Class frmFichesImmobilisations
         Me.txtMAT.MaxLength = 30
         Me.txtFOU.MaxLength = 30
         Me.cPOU.agFormatValeur = "0.00"
+        ' pourcentage et coefficient : sans libellé de monnaie
+        Me.cPOU.agXlibelle = 200
+        Me.cCOE.agXlibelle = 200
         Me.nudDUR.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nudDUR.Maximum = New Decimal(New Integer() {50, 0, 0, 0})
         Me.nudDUR.Value = New Decimal(New Integer() {5, 0, 0, 0})
