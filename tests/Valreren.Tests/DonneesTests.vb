@@ -51,18 +51,22 @@ Public Class DonneesTests
     <Fact>
     Public Sub La_verification_de_structure_rajoute_une_colonne_et_la_base_se_compacte()
         Dim Chemin = CopieBaseUtilisateur(7)
-        Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Chemin)
+        Try
+            Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Chemin)
             cn.Open()
             Call New OleDb.OleDbCommand("alter table agfnom drop column SUPPRIME", cn).ExecuteNonQuery()
         End Using
         StructureBase.VerifierStructureBase(Params.iSysteme.CheminBaseReference, Chemin, False, False)
         Assert.True(OutilsBD.CompacterMDB(Chemin, False))
-        Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Chemin)
+            Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Chemin)
             cn.Open()
             Dim Patients = OutilsBD.LireTable("select * from agfnom", cn)
             Assert.Contains("SUPPRIME", Patients.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName.ToUpper))
             Assert.True(Patients.Rows.Count > 0)
         End Using
+        Finally
+            Directory.Delete(Path.GetDirectoryName(Chemin), True)
+        End Try
     End Sub
 
     <Fact>
@@ -75,6 +79,7 @@ Public Class DonneesTests
                                              Assert.False(OutilsBD.CompacterMDB(Chemin, False))
                                          End Sub)
         Assert.Empty(Messages)
+        Directory.Delete(Path.GetDirectoryName(Chemin), True)
     End Sub
 
 End Class
