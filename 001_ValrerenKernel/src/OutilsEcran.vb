@@ -613,7 +613,9 @@ Public Module OutilsEcran
 
       ' The search is depth-first and stops at the first child carrying an error. The error of
       ' ctrl itself is not checked.
-      For Each control As Control In ctrl.Controls
+      ' Sous Mono, GetError ajoute au parent une fenêtre d'icône par contrôle lu : la liste est donc parcourue
+      ' sur une copie, sans quoi chaque fenêtre ajoutée serait lue à son tour, sans fin.
+      For Each control As Control In ctrl.Controls.Cast(Of Control).ToArray()
          If control.Controls.Count > 0 Then
             'Le contrôle est un container
             If EnErreur(control, ep) Then
