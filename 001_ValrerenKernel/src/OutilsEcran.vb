@@ -613,6 +613,8 @@ Public Module OutilsEcran
 
       ' The search is depth-first and stops at the first child carrying an error. The error of
       ' ctrl itself is not checked.
+      ' Sous Mono, GetError ajoute au parent une fenêtre d'icône par contrôle lu : la liste est parcourue sur une
+      ' copie, sans ces fenêtres.
       For Each control As Control In ctrl.Controls.Cast(Of Control).Where(Function(c) c.GetType().DeclaringType IsNot GetType(ErrorProvider)).ToArray()
          If control.Controls.Count > 0 Then
             'Le contrôle est un container
