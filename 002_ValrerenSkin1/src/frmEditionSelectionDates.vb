@@ -110,21 +110,13 @@ Public Class frmEditionSelectionDates
         ElseIf ErrorProvider1.GetError(DateDeb) = msg Then
             ErrorProvider1.SetError(DateDeb, "")
         End If
-        Dim ok As Boolean = Not EnErreur()
+        Dim ok As Boolean = Not OutilsEcran.EnErreur(Me, ErrorProvider1)
         CtrlPreviewPrint1.agPreviewActif = ok
         CtrlPreviewPrint1.agPrintActif = ok
 
         bEnCours = False
     End Sub
 
-    ''' <summary>
-    ''' Une saisie en erreur ; seuls les contrôles saisis en portent (OutilsEcran.EnErreur, qui lit
-    ''' l'erreur de chaque contrôle de l'écran, boucle sous Mono : l'ErrorProvider y ajoute une fenêtre
-    ''' par contrôle lu).
-    ''' </summary>
-    Private Function EnErreur() As Boolean
-        Return New Control() {DateDeb, DateFin}.Any(Function(c) ErrorProvider1.GetError(c) <> "")
-    End Function
 #End Region
 
 #Region "Preview Print"
@@ -143,7 +135,7 @@ Public Class frmEditionSelectionDates
         DateFin.agVerifierSaisie(True, True)
         Application.DoEvents()
         VerifierSaisie()
-        If EnErreur() Then Exit Sub
+        If OutilsEcran.EnErreur(Me, ErrorProvider1) Then Exit Sub
 
         Dim d1 As Date = DateDeb.agDateValue.Date, d2 As Date = DateFin.agDateValue.Date
         Try

@@ -96,7 +96,7 @@ Public Class frmEditionTP
 
         VerifierOrdre(DateDeb, DateFin, True)
         VerifierOrdre(RlvDeb, RlvFin, IsDate(RlvDeb.agTextValue) And IsDate(RlvFin.agTextValue))
-        Dim ok As Boolean = Not EnErreur()
+        Dim ok As Boolean = Not OutilsEcran.EnErreur(Me, ErrorProvider1)
         CtrlPreviewPrint1.agPreviewActif = ok
         CtrlPreviewPrint1.agPrintActif = ok
 
@@ -113,14 +113,6 @@ Public Class frmEditionTP
         End If
     End Sub
 
-    ''' <summary>
-    ''' Une saisie en erreur ; seuls les contrôles saisis en portent (OutilsEcran.EnErreur, qui lit
-    ''' l'erreur de chaque contrôle de l'écran, boucle sous Mono : l'ErrorProvider y ajoute une fenêtre
-    ''' par contrôle lu).
-    ''' </summary>
-    Private Function EnErreur() As Boolean
-        Return New Control() {DateDeb, DateFin, RlvDeb, RlvFin, cTIE}.Any(Function(c) ErrorProvider1.GetError(c) <> "")
-    End Function
 #End Region
 
 #Region "Preview Print"
@@ -139,7 +131,7 @@ Public Class frmEditionTP
         Next
         Application.DoEvents()
         VerifierSaisie()
-        If EnErreur() Then Exit Sub
+        If OutilsEcran.EnErreur(Me, ErrorProvider1) Then Exit Sub
 
         Try
             ' Une date de règlement laissée vide n'est pas une borne (Date.MinValue pour l'état)
