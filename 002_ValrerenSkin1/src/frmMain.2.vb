@@ -88,6 +88,10 @@ Partial Public Class frmMain
     ''' <summary>Titre, fond d'écran, menus et barre d'outils selon l'utilisateur et l'exercice chargés.</summary>
     Public Sub ActualiserEcran()
         Me.Text = uiMain.TitrePrincipal()
+        ' le texte des boutons de la barre d'outils selon le paramètre de l'utilisateur
+        For Each Bouton As ToolStripItem In ToolStrip1.Items
+            Bouton.DisplayStyle = IIf(Params.iEcran.TexteSurBarreOutils, ToolStripItemDisplayStyle.ImageAndText, ToolStripItemDisplayStyle.Image)
+        Next
         If m_Fond IsNot Nothing Then
             m_Fond.DefinirTaille()
             m_Fond.Rafraichir()
