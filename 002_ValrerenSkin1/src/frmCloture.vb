@@ -543,7 +543,7 @@ Public Class frmCloture
             DossierExercice = Valreren.Kernel.Params.iUtilisateur.DossierUtilisateur & "\" & iUtilisateur.ExerciceEC
             If Not System.IO.Directory.Exists(DossierExercice) Then System.IO.Directory.CreateDirectory(DossierExercice)
 
-            Dim nouveaunom As String = DossierExercice & "\Valreren.mdb"
+            Dim nouveaunom As String = DossierExercice & "\valreren.mdb"
 
             ' This overwrites any archive already in this year's folder.
             System.IO.File.Copy(iUtilisateur.CheminBase, nouveaunom, True)

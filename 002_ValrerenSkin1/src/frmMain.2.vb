@@ -39,6 +39,7 @@ Partial Public Class frmMain
             Bounds = New Rectangle(Params.iEcran.PositionPrincipal, Params.iEcran.TaillePrincipal)
         End If
         ActualiserEcran()
+        OutilsCompta.check_obligations_legales(False)
     End Sub
 
     ''' <summary>
@@ -119,11 +120,88 @@ Partial Public Class frmMain
 
 #End Region
 
-    ' DECLARATIONS PROVISOIRES (compilation)
+#Region "Clôture, paramètres, outils"
+
+    Private Sub ClôtureAnnuelleToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ClôtureAnnuelleToolStripMenuItem.Click
+        Try
+            Dim myF As New frmCloture
+            myF.MdiParent = Me
+            AddHandler myF.FormClosed, AddressOf AllFormClosed
+            ' la clôture change l'exercice en cours (titre, libellé) et la liste des archives
+            AddHandler myF.FormClosed, Sub() ActualiserEcran()
+            myF.Show()
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+        End Try
+    End Sub
+
+    ''' <summary>L'écran des paramètres montre les mots de passe : le mot de passe personnel le protège.</summary>
+    Private Sub ParamètresUtilisateurToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ParamètresUtilisateurToolStripMenuItem.Click
+        SaisieMdpPersonnel(ParamètresUtilisateurToolStripMenuItem.Text.Replace("&", ""))
+        If Not Params.iUtilisateur.MdpPersoOK Then Exit Sub
+        Dim myF As New frmParametres
+        AddHandler myF.FormClosed, AddressOf AllFormClosed
+        myF.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>Le code du technicien ouvre l'éditeur des tables de l'utilisateur ou débloque les soldes de trésorerie.</summary>
+    Private Sub TélémaintenanceToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TélémaintenanceToolStripMenuItem.Click
+        Dim myF As New frmMaintenance
+        myF.ShowDialog(Me)
+        Select Case myF.agResultat
+            Case frmMaintenance.eResult.ModificationTables
+                Dim f As New frmMaintenanceModifTable(Params.iUtilisateur.Base, IIf(Params.iUtilisateur.ModeArchive, Params.iUtilisateur.CheminBaseArchive, Params.iUtilisateur.CheminBase))
+                f.ShowDialog(Me)
+            Case frmMaintenance.eResult.DeblocageSoldes
+                OutilsCompta.DeblocageDesSoldes()
+        End Select
+    End Sub
+
+    ''' <summary>Couper, copier, coller dans la zone de saisie active de l'écran actif ; d'une grille, on copie les cellules choisies.</summary>
+    Private Sub CouperCopierColler_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CouperToolStripMenuItem.Click, CopierToolStripMenuItem.Click, CollerToolStripMenuItem.Click
+        Dim ctrl As Control = OutilsEcran.ChercherControlePourCopierCouperColler()
+        If TypeOf ctrl Is TextBox Then
+            With DirectCast(ctrl, TextBox)
+                If sender Is CouperToolStripMenuItem Then .Cut()
+                If sender Is CopierToolStripMenuItem Then .Copy()
+                If sender Is CollerToolStripMenuItem Then .Paste()
+            End With
+        ElseIf TypeOf ctrl Is DataGridView And sender Is CopierToolStripMenuItem Then
+            Dim contenu As DataObject = DirectCast(ctrl, DataGridView).GetClipboardContent()
+            If contenu IsNot Nothing Then Clipboard.SetDataObject(contenu)
+        End If
+    End Sub
+
+    ''' <summary>La grille de l'écran actif (Outils ▸ Grille de données) : celle qui a le focus, sinon la première affichée.</summary>
     Public Function ChercherDataGridView() As Control
+        If ActiveMdiChild Is Nothing Then Return Nothing
+        If TypeOf ActiveMdiChild.ActiveControl Is DataGridView Then Return ActiveMdiChild.ActiveControl
+        Return ChercherGrille(ActiveMdiChild)
+    End Function
+
+    Private Function ChercherGrille(ByVal conteneur As Control) As Control
+        For Each c As Control In conteneur.Controls
+            If TypeOf c Is DataGridView And c.Visible Then Return c
+            Dim g As Control = ChercherGrille(c)
+            If g IsNot Nothing Then Return g
+        Next
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Un écran ouvert désactive les menus (PositionnerMenusEtOutils), mais les commandes de la grille
+    ''' portent sur l'écran actif : elles sont activées dès qu'il affiche une grille.
+    ''' </summary>
+    Private Sub OutilsToolStripMenuItem_DropDownOpening(ByVal sender As Object, ByVal e As EventArgs) Handles OutilsToolStripMenuItem.DropDownOpening
+        If ChercherDataGridView() Is Nothing Then Exit Sub
+        GrilleDeDonnéesToolStripMenuItem.Enabled = True
+        EnregistrerLaTailleEtLaPositionDesColonnesToolStripMenuItem1.Enabled = True
+        RéinitialiserLaTailleEtLaPositionDesColonnesToolStripMenuItem1.Enabled = True
+    End Sub
+
+#End Region
+
+    ' DECLARATIONS PROVISOIRES (compilation)
     Public Sub ExecuterBarreOutils(ByVal Action As String, ByVal frm As Form)
     End Sub
 

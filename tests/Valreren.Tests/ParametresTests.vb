@@ -1,0 +1,97 @@
+Imports System.IO
+Imports Valreren.Kernel
+Imports Valreren.Skin1
+
+''' <summary>
+''' L'écran des paramètres utilisateur : ce qu'il enregistre est relu par Params au chargement suivant.
+''' Chaque test part de la base livrée de l'utilisateur 0 et la remet en place à la fin.
+''' </summary>
+<Collection("Programme")>
+Public Class ParametresTests
+    Implements IDisposable
+
+    Public Sub New()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        FenetrePrincipale()
+        RemettreBaseLivree()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim cmd As New OleDb.OleDbCommand("update agfuser set mot = null, med = null where num = 0", Params.iSysteme.Base)
+        cmd.ExecuteNonQuery()
+        RemettreBaseLivree()
+    End Sub
+
+    ''' <summary>Les fenêtres d'attente et la barre d'état du programme sont celles de la fenêtre principale.</summary>
+    Friend Shared Sub FenetrePrincipale()
+        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
+        If OutilsEcran.iParametresUI.FenetrePrincipale Is Nothing Then OutilsEcran.iParametresUI.FenetrePrincipale = Params.iSysteme.MainForm
+        If OutilsEcran.iParametresUI.BarreDeStatus Is Nothing Then
+            OutilsEcran.iParametresUI.BarreDeStatus = New StatusBar
+            OutilsEcran.iParametresUI.BarreDeStatus.Panels.Add("")
+        End If
+    End Sub
+
+    Friend Shared Sub RemettreBaseLivree()
+        Params.FermerBaseUtilisateur()
+        Dim archive As String = Path.Combine(Programme.Dossier, "00", "2026")
+        If Directory.Exists(archive) Then Directory.Delete(archive, True)
+        File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "valreren.mdb"), True)
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+    End Sub
+
+    Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
+        Return CType(f.Controls.Find(nom, True)(0), T)
+    End Function
+
+    ''' <summary>Ouvre l'écran, applique les changements et clique sur OK ; rend les messages affichés.</summary>
+    Private Shared Function Enregistrer(ByVal changer As Action(Of frmParametres)) As List(Of String)
+        Dim f As New frmParametres
+        f.Show()
+        changer(f)
+        Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(f, "btn1").PerformClick())
+        f.Close()
+        Return messages
+    End Function
+
+    <Fact>
+    Public Sub Les_parametres_enregistres_sont_relus_au_chargement_et_les_mots_de_passe_chiffres()
+        Dim couleur As Drawing.Color = Drawing.Color.FromArgb(255, 10, 120, 200)
+        Assert.Empty(Enregistrer(Sub(f)
+                                     Zone(Of CheckBox)(f, "cbESCQ").Checked = False
+                                     Zone(Of CheckBox)(f, "edchq").Checked = True
+                                     Zone(Of ctrlCpteTres)(f, "CtrlCpteTres1").agValue = "2"
+                                     Zone(Of ctrlListe)(f, "ctrlAPPEXP").agValue = "851800"
+                                     Zone(Of ctrlMontant)(f, "cCOE").agValue = 1.5
+                                     Zone(Of RadioButton)(f, "rbREFN").Checked = True
+                                     Zone(Of TextBox)(f, "tbMDPG").Text = "SECRET"
+                                     f.GetType().GetField("m_couleurEcrans", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, couleur)
+                                 End Sub))
+        ' en mémoire tout de suite, là où les écrans les lisent
+        Assert.False(Params.iEcran.QuitterSurEsc)
+        Assert.Equal("851800", Params.iCompta.DefExploitantApport)
+        Dim mot As String = OutilsBD.LireElement("select mot from agfuser where num = 0", Params.iSysteme.Base, Nothing)
+        Assert.NotEqual("SECRET", mot)
+        Assert.Equal("SECRET", Protection.DeCrypter(mot, True))
+
+        ' et relus par Params au chargement suivant
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+        Assert.False(Params.iEcran.QuitterSurEsc)
+        Assert.Equal(couleur.ToArgb(), Params.iEcran.CouleurEcrans.ToArgb())
+        Assert.Equal("851800", Params.iCompta.DefExploitantApport)
+        Assert.Equal(1.5, Params.iCompta.DefCoef)
+        Assert.False(Params.iCompta.SaisieRef)
+        Assert.Equal("SECRET", Protection.DeCrypter(Params.iUtilisateur.MdpGeneral, True))
+        Assert.Equal("2", Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "DEFCOMPTETRESORERIECHQ", Params.TypeParametre.Texte))
+        Assert.Equal(1, Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "PASBORDEREAUCHQ"))
+
+        ' l'écran rouvert les affiche
+        Dim f2 As New frmParametres
+        f2.Show()
+        Assert.False(Zone(Of CheckBox)(f2, "cbESCQ").Checked)
+        Assert.Equal("851800", Zone(Of ctrlListe)(f2, "ctrlAPPEXP").agValue)
+        Assert.Equal("SECRET", Zone(Of TextBox)(f2, "tbMDPG").Text)
+        f2.Close()
+    End Sub
+
+End Class
