@@ -93,7 +93,7 @@ Public Class frmMaintenance
     End Function
 
     Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.LostFocus
-        If TextBox1.Text.Trim <> "" Then ControleCode()
+        If TextBox1.Text.Trim <> "" AndAlso agResultat = eResult.CodeInvalide Then ControleCode()
     End Sub
 
 #End Region

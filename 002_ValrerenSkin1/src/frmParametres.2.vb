@@ -44,7 +44,8 @@ Partial Public Class frmParametres
                 ctrlACHIMO.agSaisieTerminee, ctrlCESIMO.agSaisieTerminee, ctrlDOTAMO.agSaisieTerminee, ctrlREIAMO.agSaisieTerminee,
                 CtrlCpteTres1.agSaisieTerminee, CtrlCpteTres2.agSaisieTerminee, CtrlCpteTres3.agSaisieTerminee, CtrlCpteTres4.agSaisieTerminee,
                 cTIE.agSaisieTerminee, cACT.agSaisieTerminee, cCOE.agSaisieTerminee, cCPT.agSaisieTerminee, cCPTTIE.agSaisieTerminee, cCTP.agSaisieTerminee
-        OutilsEcran.Erreur(Erreur, ErrorProvider1.GetError(Ctrl), ErrorProvider1, Ctrl)
+        ' seule une zone modifiée est jugée : une valeur déjà enregistrée ne bloque pas l'enregistrement des autres
+        If ValeurModifiee Then OutilsEcran.Erreur(Erreur, ErrorProvider1.GetError(Ctrl), ErrorProvider1, Ctrl)
     End Sub
 
     ''' <summary>"Désactiver l'ensemble des avertissements" rend les choix de détail sans objet.</summary>
@@ -93,12 +94,12 @@ Partial Public Class frmParametres
     End Sub
 
     Private Sub CtrlDeuxBoutons1_agBouton1Click() Handles CtrlDeuxBoutons1.agBouton1Click
-        ' la zone active termine sa saisie, puis chaque zone est vérifiée : une erreur garde l'écran ouvert
+        ' la zone active termine sa saisie, puis chaque zone modifiée est vérifiée : une erreur garde l'écran ouvert
         Me.ActiveControl = Nothing
         Dim zones() As Control = {ctrlAPPEXP, ctrlRETEXP, ctrlVIRAPP, ctrlVIRRET, ctrlACHIMO, ctrlCESIMO, ctrlDOTAMO, ctrlREIAMO,
                                   CtrlCpteTres1, CtrlCpteTres2, CtrlCpteTres3, CtrlCpteTres4, cTIE, cACT, cCOE, cCPT, cCPTTIE, cCTP}
         For Each c As Control In zones
-            DirectCast(c, OutilsEcran.IControleAg).agVerifierSaisie(True, True)
+            DirectCast(c, OutilsEcran.IControleAg).agVerifierSaisie(True)
         Next
         If zones.Any(Function(c) ErrorProvider1.GetError(c) <> "") Then Exit Sub
         EnregistrerParametres()
@@ -233,18 +234,18 @@ Partial Public Class frmParametres
             cmd.ExecuteNonQuery()
         End With
         With iCompta
-            .DefExploitantApport = SauverCompte("VCD", "APPEXPL", ctrlAPPEXP.agValue)
-            .DefExploitantRetrait = SauverCompte("VCD", "RETEXPL", ctrlRETEXP.agValue)
-            .DefVirInterneApport = SauverCompte("VCD", "VIRAPP", ctrlVIRAPP.agValue)
-            .DefVirInterneRetrait = SauverCompte("VCD", "VIRRET", ctrlVIRRET.agValue)
-            .DefImmoAchat = SauverCompte("VCD", "IMMACH", ctrlACHIMO.agValue)
-            .DefImmoCession = SauverCompte("VCD", "IMMCES", ctrlCESIMO.agValue)
-            .DefAmortDotation = SauverCompte("VCD", "AMOGENE", ctrlDOTAMO.agValue)
-            .DefAmortReinteg = SauverCompte("VCD", "AMOREIN", ctrlREIAMO.agValue)
-            SauverCompte("VAF", "DEFCOMPTETRESORERIECHQ", CtrlCpteTres1.agValue)
-            SauverCompte("VAF", "DEFCOMPTETRESORERIECB", CtrlCpteTres2.agValue)
-            .DefCompteTresorerieTP = SauverCompte("VAF", "DEFCOMPTETRESORERIETP", CtrlCpteTres3.agValue)
-            .DefCompteTresorerieTPDIF = SauverCompte("VAF", "DEFCOMPTETRESORERIETPDIF", CtrlCpteTres4.agValue)
+            .DefExploitantApport = SauverCompte("VCD", "APPEXPL", ctrlAPPEXP.agValue, Label5.Text)
+            .DefExploitantRetrait = SauverCompte("VCD", "RETEXPL", ctrlRETEXP.agValue, Label6.Text)
+            .DefVirInterneApport = SauverCompte("VCD", "VIRAPP", ctrlVIRAPP.agValue, Label7.Text)
+            .DefVirInterneRetrait = SauverCompte("VCD", "VIRRET", ctrlVIRRET.agValue, Label8.Text)
+            .DefImmoAchat = SauverCompte("VCD", "IMMACH", ctrlACHIMO.agValue, Label9.Text)
+            .DefImmoCession = SauverCompte("VCD", "IMMCES", ctrlCESIMO.agValue, Label10.Text)
+            .DefAmortDotation = SauverCompte("VCD", "AMOGENE", ctrlDOTAMO.agValue, Label11.Text)
+            .DefAmortReinteg = SauverCompte("VCD", "AMOREIN", ctrlREIAMO.agValue, Label12.Text)
+            SauverCompte("VAF", "DEFCOMPTETRESORERIECHQ", CtrlCpteTres1.agValue, Label17.Text)
+            SauverCompte("VAF", "DEFCOMPTETRESORERIECB", CtrlCpteTres2.agValue, Label18.Text)
+            .DefCompteTresorerieTP = SauverCompte("VAF", "DEFCOMPTETRESORERIETP", CtrlCpteTres3.agValue, Label19.Text)
+            .DefCompteTresorerieTPDIF = SauverCompte("VAF", "DEFCOMPTETRESORERIETPDIF", CtrlCpteTres4.agValue, Label20.Text)
             ' valeurs par défaut de la saisie des actes : la ligne unique de agfprm
             .DefTP = cTIE.agValue : .DefActe = cACT.agValue : .DefCoef = cCOE.agValue
             .DefCompteRecette = cCPT.agValue : .DefCompteTP = cCPTTIE.agValue : .DefCompteTresorerie = cCTP.agValue
@@ -269,9 +270,9 @@ Partial Public Class frmParametres
         Return cb.Checked
     End Function
 
-    ''' <summary>Un compte par défaut (texte) : VCD dans agfsys, VAF dans agfsys6 ; rend le compte.</summary>
-    Private Function SauverCompte(ByVal cle As String, ByVal code As String, ByVal compte As String) As String
-        SauverParametre(iUtilisateur.Base, IIf(cle = "VCD", "agfsys", "agfsys6"), cle, code, texte:=compte)
+    ''' <summary>Un compte par défaut (texte, libellé de sa zone) : VCD dans agfsys, VAF dans agfsys6 ; rend le compte.</summary>
+    Private Function SauverCompte(ByVal cle As String, ByVal code As String, ByVal compte As String, ByVal libelle As String) As String
+        SauverParametre(iUtilisateur.Base, IIf(cle = "VCD", "agfsys", "agfsys6"), cle, code, texte:=compte, libelle:=libelle)
         Return compte
     End Function
 
