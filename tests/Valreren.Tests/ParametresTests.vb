@@ -91,7 +91,21 @@ Public Class ParametresTests
         Assert.False(Zone(Of CheckBox)(f2, "cbESCQ").Checked)
         Assert.Equal("851800", Zone(Of ctrlListe)(f2, "ctrlAPPEXP").agValue)
         Assert.Equal("SECRET", Zone(Of TextBox)(f2, "tbMDPG").Text)
+        Assert.Equal("1,5", Zone(Of TextBox)(Zone(Of ctrlMontant)(f2, "cCOE"), "Saisie").Text)
         f2.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Un_compte_saisi_inconnu_garde_l_ecran_ouvert_et_n_enregistre_rien()
+        Dim f As New frmParametres
+        f.Show()
+        Zone(Of TextBox)(Zone(Of ctrlListe)(f, "ctrlAPPEXP"), "Saisie").Text = "999999"
+        Zone(Of CheckBox)(f, "cbESCQ").Checked = False
+        Dialogues.Pendant(Sub() Zone(Of Button)(f, "btn1").PerformClick())
+        Assert.True(f.Visible)
+        Assert.Equal("851100", Params.iCompta.DefExploitantApport)
+        Assert.True(Params.iEcran.QuitterSurEsc)
+        f.Close()
     End Sub
 
 End Class
