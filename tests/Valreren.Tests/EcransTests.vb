@@ -14,23 +14,11 @@ Public Class EcransTests
     Private Shared ReadOnly Mars As New Date(2026, 3, 5)
 
     Public Sub New()
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
-        RemettreBaseLivree()
-        ' les fenêtres d'attente du programme s'ouvrent dans la fenêtre principale
-        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
-        If OutilsEcran.iParametresUI.FenetrePrincipale Is Nothing Then OutilsEcran.iParametresUI.FenetrePrincipale = Params.iSysteme.MainForm
+        Programme.RemettreBaseLivree()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemettreBaseLivree()
-    End Sub
-
-    Private Shared Sub RemettreBaseLivree()
-        Params.FermerBaseUtilisateur()
-        Dim archive As String = Path.Combine(Programme.Dossier, "00", "2025")
-        If Directory.Exists(archive) Then Directory.Delete(archive, True)
-        File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "valreren.mdb"), True)
-        Assert.True(Params.ChargerParametresUtilisateur(0))
+        Programme.RemettreBaseLivree()
     End Sub
 
     Private Shared Function Compter(ByVal sql As String) As Integer

@@ -10,10 +10,6 @@ Public Class OutilsTests
     Private Const PORT As String = "8036"
     Private Shared ReadOnly Scratch As String = Path.Combine(Path.GetTempPath(), "valreren_outils_tests")
 
-    Public Sub New()
-        If Params.iSysteme.MainForm Is Nothing Then Params.iSysteme.MainForm = New Form With {.IsMdiContainer = True}
-    End Sub
-
     ''' <summary>Le stand-in des serveurs web, sur le dossier Racine, répondant déjà.</summary>
     Private Shared Function DemarrerServeur(ByVal Racine As String) As Process
         Dim exe = Path.Combine(Programme.Dossier.Replace(Path.Combine("tests", "Valreren.Tests"), Path.Combine("stubs", "ServeurWeb")), "ServeurWeb.exe")

@@ -41,6 +41,16 @@ Public Class Programme
         If messages.Count > 0 Then Throw New Exception(String.Join(" | ", messages))
     End Sub
 
+    ''' <summary>Remet la base livrée de l'utilisateur 0 (sans exercice archivé) et le recharge.</summary>
+    Public Shared Sub RemettreBaseLivree()
+        Params.FermerBaseUtilisateur()
+        For Each Archive In Directory.GetDirectories(Path.Combine(Dossier, "00"))
+            Directory.Delete(Archive, True)
+        Next
+        File.Copy(Path.Combine(Dossier, "livre", "valreren.mdb"), Path.Combine(Dossier, "00", "valreren.mdb"), True)
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+    End Sub
+
     ''' <summary>Remet les bases livrées (système, modèles, référence, utilisateur 0) dans le dossier des tests.</summary>
     Public Shared Sub RecopierBases()
         For Each f In Directory.GetFiles(Path.Combine(Dossier, "livre"))
@@ -66,11 +76,7 @@ Public Class Dialogues
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                   Dim r = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
-                                   ' le bouton de la réponse, ou le premier (OK d'une simple information)
-                                   Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = r)
-                                   If b Is Nothing Then b = f.Controls.OfType(Of Button).First()
-                                   b.PerformClick()
+                                   f.DialogResult = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
                                Next
                            End Sub
         t.Start()
