@@ -1,8 +1,10 @@
-' DECLARATION PROVISOIRE (compilation) - remplacée par la classe réelle
 Imports Valreren.Kernel
 
+''' <summary>Dépenses du brouillard, ou dépenses comptabilisées (voir frmBrouillard).</summary>
 Public Class frmBrouillardDepenses
-    Inherits Form
+    Inherits frmBrouillard
+
     Public Sub New(ByVal Mode As OutilsCompta.eEcritures)
+        MyBase.New(Mode, "D", "Brouillard de saisie des dépenses", "Titre00020")
     End Sub
 End Class

@@ -119,12 +119,65 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Barre d'outils"
+
+    ''' <summary>
+    ''' Travail d'un bouton de la barre d'outils ou d'une entrée de ses menus déroulants, désigné par
+    ''' son libellé : le menu qui fait ce travail est exécuté (mêmes contrôles, même écran), ou, pour les
+    ''' saisies d'une écriture qui n'ont pas de menu, l'écran de saisie est ouvert.
+    ''' </summary>
+    Public Sub ExecuterBarreOutils(ByVal Action As String, ByVal frm As Form)
+        Dim Menu As ToolStripMenuItem = Nothing
+        Select Case Action
+            Case "Dépenses", "Dép." : Menu = DépensesToolStripMenuItem
+            Case "Actes", "Act." : Menu = ActesMédicauxToolStripMenuItem
+            Case "Recettes", "Rec." : Menu = AutresrecettesToolStripMenuItem
+            Case "Vir." : Menu = VirementsinternesToolStripMenuItem
+            Case "Trans." : Menu = TransfertsDeCompteÀCompteToolStripMenuItem
+            Case "Rem." : Menu = ChèquesEtCartesBancairesToolStripMenuItem
+            Case "Dépots" : Menu = EspècesToolStripMenuItem
+            Case "T.P." : Menu = SuiviEttraitementToolStripMenuItem
+            Case SuiviEtTraitementNOEMIEToolStripMenuItem1.Text : Menu = SuiviEtTraitementNOEMIEToolStripMenuItem
+            Case "Valid." : Menu = ValidationDuBrouillardToolStripMenuItem
+            Case "Point." : Menu = PointageCaisseEtBanquesToolStripMenuItem
+            Case "Inter." : Menu = InterrogationParcompteToolStripMenuItem
+            Case "Rech." : Menu = RechercheDécrituresToolStripMenuItem
+            Case "Ed2035" : Menu = ImpressionDéclaration2035DesRevenus2004ToolStripMenuItem
+            Case "Pat." : Menu = FichierDesPatientsToolStripMenuItem
+            Case "Immos" : Menu = FichesDimmobilisationsToolStripMenuItem
+            Case "Util." : Menu = ChoixDeLutilisateurToolStripMenuItem
+            Case "Param." : Menu = ParamètresUtilisateurToolStripMenuItem
+            Case "Réorg." : Menu = RéorganisationDesfichiersToolStripMenuItem
+            Case "Sauv." : Menu = SauvegardeDesDonnéesToolStripMenuItem
+            Case "Rest." : Menu = RestaurationDesDonnéesToolStripMenuItem
+            Case "Imp." : Menu = ImportationDesÉcrituresToolStripMenuItem
+            Case "Exp." : Menu = ExportationDesÉcrituresToolStripMenuItem
+            Case "Aide" : Menu = IndexToolStripMenuItem
+            Case "Quitter" : Menu = QuitterAg2035ToolStripMenuItem
+            Case AjouterUneDépenseToolStripMenuItem.Text, SaisieDuneRecetteToolStripMenuItem.Text,
+                 AjouterUnActeMédicalToolStripMenuItem.Text, SaisieEnGrappeDesActesMédicauxToolStripMenuItem.Text
+                ' saisie d'une écriture, comme depuis les brouillards
+                If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") Then Exit Sub
+                Dim f As Form
+                If Action = AjouterUneDépenseToolStripMenuItem.Text Then
+                    f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, OutilsSaisie.DateParDefaut("D"), 0, -1)
+                ElseIf Action = SaisieDuneRecetteToolStripMenuItem.Text Then
+                    f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Recettes, OutilsSaisie.DateParDefaut("R"), 0, -1)
+                Else
+                    f = New frmSaisieActes(OutilsSaisie.DateParDefaut("A"), 0, -1, Action = SaisieEnGrappeDesActesMédicauxToolStripMenuItem.Text)
+                End If
+                f.MdiParent = Me
+                AddHandler f.FormClosed, AddressOf AllFormClosed
+                f.Show()
+        End Select
+        If Menu IsNot Nothing Then Menu.PerformClick()
+    End Sub
+
+#End Region
+
     ' DECLARATIONS PROVISOIRES (compilation)
     Public Function ChercherDataGridView() As Control
         Return Nothing
     End Function
-
-    Public Sub ExecuterBarreOutils(ByVal Action As String, ByVal frm As Form)
-    End Sub
 
 End Class
