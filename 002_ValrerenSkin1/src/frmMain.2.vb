@@ -170,7 +170,11 @@ Partial Public Class frmMain
                 AddHandler f.FormClosed, AddressOf AllFormClosed
                 f.Show()
         End Select
-        If Menu IsNot Nothing Then Menu.PerformClick()
+        If Menu IsNot Nothing Then
+            Menu.PerformClick()
+            ' un écran ouvert depuis la barre d'outils ne rouvre pas de menu en se fermant
+            SauverDernierMenu(Nothing)
+        End If
     End Sub
 
 #End Region
