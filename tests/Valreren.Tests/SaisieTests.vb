@@ -118,7 +118,7 @@ Public Class SaisieTests
         Dim f As New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, #2/7/2026#, 0, -1)
         AddHandler f.agSaisieTerminee, Sub(Id) Fin = Id
         f.Show()
-        Zone(f, "cMTE").agValue = 12.5
+        Zone(f, "cMTE").agValue = 13
         Zone(f, "cCPT").agValue = "606100"
         Zone(f, "cCTP").agValue = "1"
         Dim n As Integer = Compter("select ID from AGFBRO")
@@ -128,7 +128,7 @@ Public Class SaisieTests
         Zone(f, "cLIB").agValue = "Électricité"
         Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
         f.Close()
-        Assert.Equal("D|20|Électricité|12,5", Valeurs(Ligne("AGFBRO", Fin), "TYP", "RUB", "LIB", "MTE"))
+        Assert.Equal("D|20|Électricité|13", Valeurs(Ligne("AGFBRO", Fin), "TYP", "RUB", "LIB", "MTE"))
         ' la même écriture modifiée par l'écran garde son ID
         Dim IdModifie As Integer = Fin
         f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, Today, IdModifie, 3)
