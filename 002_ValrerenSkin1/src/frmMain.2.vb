@@ -177,6 +177,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Le fond reste derrière les écrans : sous Mono, l'écran qui se réaffiche à la fin d'une saisie
+    ''' (Visible = True) resterait caché par le fond, activé à la fermeture de l'écran de saisie.
+    ''' </summary>
+    Private Sub GarderFondDerriere(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MdiChildActivate
+        If m_Fond IsNot Nothing Then m_Fond.SendToBack()
+    End Sub
+
 #End Region
 
     ' DECLARATIONS PROVISOIRES (compilation)
