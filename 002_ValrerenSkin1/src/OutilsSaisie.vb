@@ -258,7 +258,7 @@ Public Module OutilsSaisie
         If Id = 0 Then Return 0
         Dim Total As New EcritureSaisie With {.Typ = "A", .Dat = Acte.Dat, .Reference = RefGrappe, .Compte = Acte.Compte,
             .Tresorerie = "9", .Tiers = TiersPayant, .Groupe = True,
-            .Libelle = DBnullDonneVide(LireValeur("select LIBELLE from agfsys where CLE = 'TIE' and CODE = ?", TiersPayant)) & " (" & RefGrappe & ")",
+            .Libelle = Left(DBnullDonneVide(LireValeur("select LIBELLE from agfsys where CLE = 'TIE' and CODE = ?", TiersPayant)), 26) & " (" & RefGrappe & ")",
             .Montant = DBnullDonneDoubleZero(LireValeur("select sum(MTE) from AGFECR where TIE = 'GRAP' and REF = ?", RefGrappe))}
         Total.Enregistrer(DBnullDonneZero(LireValeur("select ID from AGFBRO where GRP = True and REF = ?", RefGrappe)))
         Return Id
