@@ -412,8 +412,70 @@ Partial Public Class frmMain
 
 #End Region
 
-    ' DECLARATIONS PROVISOIRES (compilation)
+#Region "Barre d'outils"
+
+    ''' <summary>
+    ''' Travail d'un bouton de la barre d'outils ou d'une entrée de ses menus déroulants, désigné par
+    ''' son libellé : le menu qui fait ce travail est exécuté (mêmes contrôles, même écran), ou, pour les
+    ''' saisies d'une écriture qui n'ont pas de menu, l'écran de saisie est ouvert.
+    ''' </summary>
     Public Sub ExecuterBarreOutils(ByVal Action As String, ByVal frm As Form)
+        Dim Menu As ToolStripMenuItem = Nothing
+        Select Case Action
+            Case "Dépenses", "Dép." : Menu = DépensesToolStripMenuItem
+            Case "Actes", "Act." : Menu = ActesMédicauxToolStripMenuItem
+            Case "Recettes", "Rec." : Menu = AutresrecettesToolStripMenuItem
+            Case "Vir." : Menu = VirementsinternesToolStripMenuItem
+            Case "Trans." : Menu = TransfertsDeCompteÀCompteToolStripMenuItem
+            Case "Rem." : Menu = ChèquesEtCartesBancairesToolStripMenuItem
+            Case "Dépots" : Menu = EspècesToolStripMenuItem
+            Case "T.P." : Menu = SuiviEttraitementToolStripMenuItem
+            Case SuiviEtTraitementNOEMIEToolStripMenuItem1.Text : Menu = SuiviEtTraitementNOEMIEToolStripMenuItem
+            Case "Valid." : Menu = ValidationDuBrouillardToolStripMenuItem
+            Case "Point." : Menu = PointageCaisseEtBanquesToolStripMenuItem
+            Case "Inter." : Menu = InterrogationParcompteToolStripMenuItem
+            Case "Rech." : Menu = RechercheDécrituresToolStripMenuItem
+            Case "Ed2035" : Menu = ImpressionDéclaration2035DesRevenus2004ToolStripMenuItem
+            Case "Pat." : Menu = FichierDesPatientsToolStripMenuItem
+            Case "Immos" : Menu = FichesDimmobilisationsToolStripMenuItem
+            Case "Util." : Menu = ChoixDeLutilisateurToolStripMenuItem
+            Case "Param." : Menu = ParamètresUtilisateurToolStripMenuItem
+            Case "Réorg." : Menu = RéorganisationDesfichiersToolStripMenuItem
+            Case "Sauv." : Menu = SauvegardeDesDonnéesToolStripMenuItem
+            Case "Rest." : Menu = RestaurationDesDonnéesToolStripMenuItem
+            Case "Imp." : Menu = ImportationDesÉcrituresToolStripMenuItem
+            Case "Exp." : Menu = ExportationDesÉcrituresToolStripMenuItem
+            Case "Aide" : Menu = IndexToolStripMenuItem
+            Case "Quitter" : Menu = QuitterAg2035ToolStripMenuItem
+            Case AjouterUneDépenseToolStripMenuItem.Text, SaisieDuneRecetteToolStripMenuItem.Text,
+                 AjouterUnActeMédicalToolStripMenuItem.Text, SaisieEnGrappeDesActesMédicauxToolStripMenuItem.Text
+                ' saisie d'une écriture, comme depuis les brouillards
+                If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") Then Exit Sub
+                Dim f As Form
+                If Action = AjouterUneDépenseToolStripMenuItem.Text Then
+                    f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, OutilsSaisie.DateParDefaut("D"), 0, -1)
+                ElseIf Action = SaisieDuneRecetteToolStripMenuItem.Text Then
+                    f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Recettes, OutilsSaisie.DateParDefaut("R"), 0, -1)
+                Else
+                    f = New frmSaisieActes(OutilsSaisie.DateParDefaut("A"), 0, -1, Action = SaisieEnGrappeDesActesMédicauxToolStripMenuItem.Text)
+                End If
+                OuvrirEcran(f)
+        End Select
+        If Menu IsNot Nothing Then
+            Menu.PerformClick()
+            ' un écran ouvert depuis la barre d'outils ne rouvre pas de menu en se fermant
+            SauverDernierMenu(Nothing)
+        End If
     End Sub
+
+    ''' <summary>
+    ''' Le fond reste derrière les écrans : sous Mono, l'écran qui se réaffiche à la fin d'une saisie
+    ''' (Visible = True) resterait caché par le fond, activé à la fermeture de l'écran de saisie.
+    ''' </summary>
+    Private Sub GarderFondDerriere(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MdiChildActivate
+        If m_Fond IsNot Nothing Then m_Fond.SendToBack()
+    End Sub
+
+#End Region
 
 End Class
