@@ -48,38 +48,16 @@ Public Module OutilsSaisieBrouillard
     End Function
 
     ''' <summary>
-    ''' Crée une dépense (TYP 'D') dans le brouillard, déjà contrôlée par ControlerEcriture. Le pourcentage
-    ''' professionnel est celui du compte, sauf Pourcentage positif ou nul.
+    ''' Crée une dépense (TYP 'D') dans le brouillard, déjà contrôlée par ControlerEcriture, par les règles
+    ''' d'enregistrement des écrans de saisie (EcritureSaisie). Le pourcentage professionnel est celui du
+    ''' compte, sauf Pourcentage positif ou nul.
     ''' </summary>
     Public Sub CreerEcritureBrouillard(ByVal Dat As Date, ByVal Compte As String, ByVal CompteTresorerie As String, ByVal Montant As Double,
                                        ByVal Libelle As String, ByVal Reference As String, Optional ByVal Pourcentage As Double = -1)
-        Dim plc As DataRow = LireCompteNomenclature(Compte)
-        ' Le filtre ne ramène aucune ligne : Fill donne le schéma dont le CommandBuilder tire l'insertion.
-        Dim da As New OleDbDataAdapter("select * from agfbro where ID < 0", Params.iUtilisateur.Base)
-        Dim cb As New OleDbCommandBuilder(da)
-        Dim dt As New DataTable
-        da.Fill(dt)
-        Dim r As DataRow = dt.NewRow
-        r("DAT") = Dat.Date
-        r("RUB") = plc("RUB")
-        r("CTP") = CompteTresorerie
-        r("MTE") = Math.Round(Montant, 2)
-        r("PCT") = IIf(Pourcentage >= 0, Pourcentage, OutilsConv.DBnullDonneDoubleZero(plc("PCT")))
-        r("LIB") = Strings.Left(If(Libelle, "").Trim, 36)
-        r("REF") = Strings.Left(If(Reference, "").Trim, 8)
-        r("TYP") = "D"
-        r("ACT") = ""
-        r("AUT") = 0
-        r("CPT") = Compte
-        r("TIE") = ""
-        r("COE") = 1
-        r("FLA") = ""
-        r("BQE") = ""
-        r("GRP") = False
-        r("PNT") = ""
-        r("MON") = "2"
-        dt.Rows.Add(r)
-        da.Update(dt)
+        Dim Ecriture As New EcritureSaisie With {.Typ = "D", .Dat = Dat, .Compte = Compte, .Tresorerie = CompteTresorerie,
+            .Montant = Math.Round(Montant, 2), .Pourcentage = Pourcentage,
+            .Libelle = If(Libelle, "").Trim, .Reference = If(Reference, "").Trim}
+        Ecriture.Enregistrer(0)
     End Sub
 
     ''' <summary>Le message d'une saisie refusée, sur le contrôle en cause.</summary>
