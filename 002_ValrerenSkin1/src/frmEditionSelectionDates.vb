@@ -4,7 +4,7 @@ Imports Valreren.Report
 ''' <summary>
 ''' Choix de la période d'une édition (journal d'activité médicale, chiffre d'affaires journalier,
 ''' statistiques des actes, éditions de contrôle du brouillard, analyses annuelles), puis aperçu
-''' ou impression de l'état.
+''' ou impression de l'état ; le cumul des actes par type d'acte est montré par la fenêtre des totaux.
 ''' </summary>
 Public Class frmEditionSelectionDates
     Inherits modTooltipAide
@@ -19,13 +19,14 @@ Public Class frmEditionSelectionDates
         ControleActes = 7
         AnalyseComptes = 8
         AnalyseRubriques = 9
+        CumulActesParType = 10
     End Enum
 #End Region
 
 #Region "Variables"
     Private m_mode As eMode
     ' Titre de l'écran pour chaque mode (le titre de son état)
-    Private Shared ReadOnly m_titres() As String = {"", "Titre00117", "Titre00118", "rptTitre00014", "rptTitre00026", "rptLib00003", "rptLib00004", "rptLib00006", "rptTitre00010", "rptTitre00011"}
+    Private Shared ReadOnly m_titres() As String = {"", "Titre00117", "Titre00118", "rptTitre00014", "rptTitre00026", "rptLib00003", "rptLib00004", "rptLib00006", "rptTitre00010", "rptTitre00011", "rptTitre00013"}
 #End Region
 
 #Region "Evènements propres au module"
@@ -139,6 +140,20 @@ Public Class frmEditionSelectionDates
 
         Dim d1 As Date = DateDeb.agDateValue.Date, d2 As Date = DateFin.agDateValue.Date
         Try
+            If m_mode = eMode.CumulActesParType Then
+                ' Nombre, coefficients et montant par type d'acte, imprimables depuis la fenêtre des totaux
+                Dim Actes As DataTable = Statistiques.ChargerActesPourCumuls(d1, d2)
+                If Actes.Rows.Count = 0 Then
+                    OutilsEcran.MessageErreur("MsgAttention", "ErrRptNoRecord", "", "", Nothing, Nothing)
+                Else
+                    Dim Colonne As Integer = Actes.Columns("ACT").Ordinal
+                    Dim Periode As String = Ressources.LireChaine("rptLib00005", False).Replace("%1", Format(d1, "dd/MM/yyyy")).Replace("%2", Format(d2, "dd/MM/yyyy"))
+                    Using Totaux As New frmTotaux(Ressources.LireChaine("rptTitre00013", False), Colonne, Colonne, Actes, "", Periode)
+                        Totaux.ShowDialog()
+                    End Using
+                End If
+                Exit Sub
+            End If
             ' Chaque état a son propre NoRecord : l'état est lu en liaison tardive
             Dim Etat As Object = Nothing
             Select Case m_mode

@@ -191,7 +191,7 @@ Partial Public Class frmMain
 #Region "Editions"
 
     ' Les éditions dont l'écran de sélection ou l'état existe ; « Cumul des actes par type d'acte »
-    ' n'a pas d'état dans le programme (README).
+    ' n'a pas d'état : la fenêtre des totaux le montre et l'imprime.
 
     Private Sub BalanceDetrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BalanceDetrésorerieToolStripMenuItem.Click
         SaisieMdpPersonnel(Ressources.LireChaine("Titre00097", False))
@@ -210,6 +210,10 @@ Partial Public Class frmMain
 
     Private Sub CumulDesActesParCompteDeTrésorerieToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CumulDesActesParCompteDeTrésorerieToolStripMenuItem.Click
         OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.CumulActesParCompte, "rptTitre00014"))
+    End Sub
+
+    Private Sub CumulDesActesPartypeDacteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CumulDesActesPartypeDacteToolStripMenuItem.Click
+        OuvrirEcran(New frmEditionSelectionDates(frmEditionSelectionDates.eMode.CumulActesParType, "rptTitre00013"))
     End Sub
 
     Private Sub ListeDesActesParTypeDacteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ListeDesActesParTypeDacteToolStripMenuItem.Click

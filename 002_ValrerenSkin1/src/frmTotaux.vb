@@ -20,12 +20,14 @@ Public Class frmTotaux
 
     ''' <summary>
     ''' Totaux d'une liste d'actes, par valeur de la colonne n° Colonne1 (l'acte) puis de la colonne
-    ''' n° Colonne2 (le tiers payant), et au total : nombre d'actes, coefficients et montant.
+    ''' n° Colonne2 (le tiers payant), et au total : nombre d'actes, coefficients et montant. La même
+    ''' colonne donnée deux fois ne regroupe qu'une fois.
     ''' </summary>
     ''' <param name="Source">la table de la grille (colonnes COE et MTE)</param>
     ''' <param name="LibelleVirements">libellé des virements internes de l'état imprimé</param>
-    Public Sub New(ByVal Titre As String, ByVal Colonne1 As Integer, ByVal Colonne2 As Integer, ByVal Source As Object, ByVal LibelleVirements As String)
-        Me.New(Titre, "", New String() {"Nombre", "Coefficients", "Montant"}, TotauxParColonnes(CType(Source, DataTable), Colonne1, Colonne2), LibelleVirements, "", "")
+    ''' <param name="Infos">ligne sous le titre (la période), reprise par l'état imprimé</param>
+    Public Sub New(ByVal Titre As String, ByVal Colonne1 As Integer, ByVal Colonne2 As Integer, ByVal Source As Object, ByVal LibelleVirements As String, Optional ByVal Infos As String = "")
+        Me.New(Titre, Infos, New String() {"Nombre", "Coefficients", "Montant"}, TotauxParColonnes(CType(Source, DataTable), Colonne1, Colonne2), LibelleVirements, "", "")
     End Sub
 
     Protected Sub New(ByVal Titre As String, ByVal Infos As String, ByVal Entetes() As String, ByVal Totaux As DataTable, ByVal LibelleVirements As String, ByVal ReportReel As String, ByVal ReportFiscal As String)
@@ -51,7 +53,7 @@ Public Class frmTotaux
 
     Private Shared Function TotauxParColonnes(ByVal Source As DataTable, ByVal Colonne1 As Integer, ByVal Colonne2 As Integer) As DataTable
         Dim dt As DataTable = TableTotaux()
-        For Each c As Integer In New Integer() {Colonne1, Colonne2}
+        For Each c As Integer In New Integer() {Colonne1, Colonne2}.Distinct()
             Dim Nom As String = Source.Columns(c).ColumnName
             Dim Lignes As New SortedDictionary(Of String, DataRow)
             For Each r As DataRow In Source.Rows
