@@ -46,7 +46,7 @@ Public Class frmLSV
     Private Sub frmLSV_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If cbNePasAfficher.Checked <> Params.iUtilisateur.NePasAfficherLSV Then
             Params.iUtilisateur.NePasAfficherLSV = cbNePasAfficher.Checked
-            Params.SauverParametre(Params.iUtilisateur.Base, "agfsys", "VAF", "NEPASAFFICHERLSV", CInt(cbNePasAfficher.Checked))
+            Params.SauverParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "NEPASAFFICHERLSV", CInt(cbNePasAfficher.Checked))
         End If
     End Sub
 

@@ -1,4 +1,5 @@
 Imports Valreren.Kernel
+Imports Valreren.Skin1
 
 <Collection("Programme")>
 Public Class DemarrageTests
@@ -12,6 +13,21 @@ Public Class DemarrageTests
         Assert.True(Protection.VerifierUtilisateur(1))
         Dim Messages = Dialogues.Pendant(Sub() Assert.False(Protection.VerifierUtilisateur(2)))
         Assert.Equal({Ressources.LireChaine("Err00082")}, Messages)
+    End Sub
+
+    ''' <summary>La case « Ne plus afficher ces astuces au démarrage » de l'astuce du jour vaut encore au démarrage suivant.</summary>
+    <Fact>
+    Public Sub Ne_plus_afficher_les_astuces_vaut_encore_au_demarrage_suivant()
+        Try
+            Dim f As New frmLSV(frmLSV.MODE.ModeAvecCheckbox)
+            f.Show()
+            CType(f.Controls.Find("cbNePasAfficher", True)(0), CheckBox).Checked = True
+            f.Close()
+            Assert.True(Params.ChargerParametresUtilisateur(0))
+            Assert.True(Params.iUtilisateur.NePasAfficherLSV)
+        Finally
+            Programme.RemettreBaseLivree()
+        End Try
     End Sub
 
     <Fact>
