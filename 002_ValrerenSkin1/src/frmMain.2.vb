@@ -36,6 +36,7 @@ Partial Public Class frmMain
         If Params.iEcran.EtatPrincipal = FormWindowState.Maximized Then
             WindowState = FormWindowState.Maximized
         ElseIf Params.iEcran.TaillePrincipal.Width >= MIN_WIDTH And Params.iEcran.TaillePrincipal.Height >= MIN_HEIGHT Then
+            StartPosition = FormStartPosition.Manual
             Bounds = New Rectangle(Params.iEcran.PositionPrincipal, Params.iEcran.TaillePrincipal)
         End If
         ActualiserEcran()
