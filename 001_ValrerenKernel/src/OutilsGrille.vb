@@ -152,7 +152,7 @@ Public Module OutilsGrille
         dtg.RowTemplate.DefaultCellStyle.SelectionForeColor = Color.Black
 
         ' Si un click BP sur la grille : afficher le recherche par grille
-        AddHandler dtg.CellMouseClick, AddressOf SearchForm_CellMouseClick
+        AddHandler dtg.ColumnHeaderMouseClick, AddressOf SearchForm_CellMouseClick
 
         ' Si le parent grille se détruit : détruire le recherche par grille
         AddHandler dtg.Disposed, AddressOf SearchForm_Disposed

@@ -47,6 +47,34 @@ Public Class EcransTests
         Assert.Equal(1, Compter("select * from agfnom where NOM = 'Dupont marc' and SUPPRIME = false"))
     End Sub
 
+    ''' <summary>Un clic droit sur l'en-tête d'une colonne d'une grille ouvre une fois la recherche sur cette colonne.</summary>
+    <Fact>
+    Public Sub Un_clic_droit_sur_l_en_tete_d_une_grille_ouvre_une_fois_sa_recherche()
+        Dim Ecran As New frmRechercheEcritures()
+        Ecran.Show()
+        CType(Ecran.Controls.Find("cLIB", True)(0), ctrlSaisie).agValue = "Bernard"
+        Ecran.GetType().GetMethod("TimerRecherche_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ecran, {Ecran, EventArgs.Empty})
+        Dim dg = CType(Ecran.Controls.Find("dg", True)(0), DataGridView)
+        Dim Colonnes = dg.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.Index).ToArray()
+        Dim ClicDroit = Sub(Colonne As Integer)
+                            Dim r = dg.GetCellDisplayRectangle(Colonne, -1, False)
+                            dg.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dg, {New MouseEventArgs(MouseButtons.Right, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
+                        End Sub
+        ClicDroit(Colonnes(0))
+        Dim Recherche = Params.iSysteme.SearchForm
+        Assert.True(Recherche IsNot Nothing AndAlso Recherche.Visible)
+        Dim Ouvertures As Integer = 0
+        Dim Compter As EventHandler = Sub() If Recherche.Visible Then Ouvertures += 1
+        AddHandler Recherche.VisibleChanged, Compter
+        ClicDroit(Colonnes(1))
+        RemoveHandler Recherche.VisibleChanged, Compter
+        Assert.Equal(1, Ouvertures)
+        Assert.Same(dg, Recherche.Grille)
+        Assert.Equal(Colonnes(1), Recherche.Colonne)
+        Recherche.Hide()
+        Ecran.Close()
+    End Sub
+
     <Fact>
     Public Sub La_fiche_administrative_d_un_nouveau_patient_s_enregistre_et_l_historique_montre_ses_actes()
         Assert.Equal("", frmListePatients.AjouterPatient("Leroy Anne"))
