@@ -632,6 +632,18 @@ Public Module OutilsEcran
 
    End Function
 
+   ''' <summary>
+   ''' Termine la saisie de la zone active de l'écran (Leave, Validating, LostFocus), comme
+   ''' frm.ActiveControl = Nothing sous .NET. Sous Mono ce setter ne fait rien pour Nothing : le focus passe
+   ''' alors à une zone vide de l'écran, sans taille ni tabulation, ajoutée au premier appel.
+   ''' </summary>
+   Public Sub TerminerSaisie(ByVal frm As ContainerControl)
+      frm.ActiveControl = Nothing
+      If frm.ActiveControl Is Nothing Then Exit Sub
+      If Not frm.Controls.ContainsKey("agFinSaisie") Then frm.Controls.Add(New Control With {.Name = "agFinSaisie", .Size = Size.Empty, .TabStop = False})
+      frm.ActiveControl = frm.Controls("agFinSaisie")
+   End Sub
+
 #End Region
 
 #Region "Gestion des touches"

@@ -313,7 +313,7 @@ Public Class frmEcritureType
 
         ' Clearing the focus makes the field being edited finish its entry, and DoEvents processes
         ' those events before the checks read the values.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         Application.DoEvents()
 
         ctrlLIB.agVerifierSaisie(True, True)

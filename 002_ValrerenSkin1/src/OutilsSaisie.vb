@@ -145,7 +145,7 @@ Public Module OutilsSaisie
     ''' la saisie est refusée (Vrai).
     ''' </summary>
     Public Function SaisieRefusee(ByVal frm As Form, ByVal ep As ErrorProvider, ByVal ParamArray Controles() As Control) As Boolean
-        frm.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(frm)
         Application.DoEvents()
         For Each c As Control In Controles
             If c.Enabled Then

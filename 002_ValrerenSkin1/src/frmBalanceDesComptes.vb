@@ -183,7 +183,7 @@ Public Class frmBalanceDesComptes
     Private Sub Zyva(ByVal mode As eModeImpression)
         ' Moving focus away and re-validating both dates, then letting pending events run, makes
         ' sure the last typed value is checked before the error test.
-        ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         Me.DateDeb.agVerifierSaisie(True, True)
         Me.DateFin.agVerifierSaisie(True, True)
         Application.DoEvents()

@@ -349,7 +349,7 @@ Public Class frmCompteTresorerie
     Private Function VerifierEtEnregistrer(ByVal ResterSurEnregistrement As Boolean) As Boolean
         ' Taking focus away makes the focused field finish its input. DoEvents lets those events
         ' run before the checks.
-        Me.ActiveControl = Nothing
+        Valreren.Kernel.OutilsEcran.TerminerSaisie(Me)
         Application.DoEvents()
         'Vérifier la saisie de ctrlLIB NON OBLIGATOIRE pour les comptes
         '2=Réserves d'argent, 3=Shunt et 4=Congés spectacle.

@@ -134,7 +134,7 @@ Public Class frmEditionSelectionAnnee
     Private Sub Edition(ByVal mode As OutilsReport.eModeImpression)
         ' Clearing the active control moves focus off the combo, so its LostFocus check runs
         ' before the error state is tested.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         If Not OutilsEcran.EnErreur(Me, Me.ErrorProvider1) Then
 
             Try

@@ -130,7 +130,7 @@ Public Class frmEditionSelectionDates
 
     Private Sub Edition(ByVal mode As OutilsReport.eModeImpression)
         ' La saisie en cours est vérifiée avant de lire les dates
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         DateDeb.agVerifierSaisie(True, True)
         DateFin.agVerifierSaisie(True, True)
         Application.DoEvents()

@@ -125,7 +125,7 @@ Public Class frmEditionTP
     End Sub
 
     Private Sub Edition(ByVal mode As OutilsReport.eModeImpression)
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         For Each c As OutilsEcran.IControleAg In New OutilsEcran.IControleAg() {DateDeb, DateFin, RlvDeb, RlvFin, cTIE}
             c.agVerifierSaisie(True, True)
         Next

@@ -146,7 +146,7 @@ Public Class frmExportBalance : Inherits modTooltipAide
     Private Sub cExportBC_agClick() Handles cExportBC.agClick
         ' Moving focus away and forcing both date checks, then letting pending events run, makes
         ' sure the error state is current before EnErreur decides.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         Me.DateDeb.agVerifierSaisie(True, True)
         Me.DateFin.agVerifierSaisie(True, True)
 
@@ -183,7 +183,7 @@ Public Class frmExportBalance : Inherits modTooltipAide
     End Sub
 
     Private Sub cExportBT_agClick() Handles cExportBT.agClick
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         Me.DateDeb.agVerifierSaisie(True, True)
         Me.DateFin.agVerifierSaisie(True, True)
 

@@ -253,7 +253,7 @@ Public Class frmJournalEcrituresParComptesNomenclature
         Dim frm As frmListeEcrituresParCompte
         ' Clearing the focus makes the field being edited finish its input before the checks
         ' below.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         DateDeb.agVerifierSaisie(True, True)
         DateFin.agVerifierSaisie(True, True)
         cCPT1.agVerifierSaisie(True, True)

@@ -351,7 +351,7 @@ Public Class frmJournalEcrituresParComptesTresorerie
     Private Sub Zyva(ByVal ApercuUniquement As Boolean)
 
         ' Clearing focus makes the control being edited leave before the check runs.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         VerifierSaisie()
 
         If EnErreur(Me, Me.ErrorProvider1) Then Exit Sub

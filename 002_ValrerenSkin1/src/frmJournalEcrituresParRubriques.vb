@@ -319,7 +319,7 @@ Public Class frmJournalEcrituresParRubriques
         ' Clearing the focus ends any pending edit. Each input is then checked again and pending
         ' messages are processed, so the final VerifierSaisie sees every error before the report
         ' is built.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         DateDeb.agVerifierSaisie(True, True)
         DateFin.agVerifierSaisie(True, True)
         cRUB1.agVerifierSaisie(True, True)

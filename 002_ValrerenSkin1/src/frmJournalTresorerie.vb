@@ -196,7 +196,7 @@ Public Class frmJournalTresorerie
 
     Private Sub Edition(ByVal mode As eModeImpression)
         ' Takes focus away from the control being edited before the dates are checked again.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
 
         DateDeb.agVerifierSaisie(True, True)
         DateFin.agVerifierSaisie(True, True)

@@ -95,7 +95,7 @@ Partial Public Class frmParametres
 
     Private Sub CtrlDeuxBoutons1_agBouton1Click() Handles CtrlDeuxBoutons1.agBouton1Click
         ' la zone active termine sa saisie, puis chaque zone modifiée est vérifiée : une erreur garde l'écran ouvert
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         Dim zones() As Control = {ctrlAPPEXP, ctrlRETEXP, ctrlVIRAPP, ctrlVIRRET, ctrlACHIMO, ctrlCESIMO, ctrlDOTAMO, ctrlREIAMO,
                                   CtrlCpteTres1, CtrlCpteTres2, CtrlCpteTres3, CtrlCpteTres4, cTIE, cACT, cCOE, cCPT, cCPTTIE, cCTP}
         For Each c As Control In zones

@@ -155,7 +155,7 @@ Public Class frmValidationEcritures
         ' Clearing the active control moves focus off any date field still being edited, so its
         ' pending entry is finished first. DoEvents then lets the resulting events run before the
         ' checks below.
-        Me.ActiveControl = Nothing
+        OutilsEcran.TerminerSaisie(Me)
         System.Windows.Forms.Application.DoEvents()
         Me.cDEP.agVerifierSaisie(True, True)
         Me.cREC.agVerifierSaisie(True, True)

@@ -112,6 +112,27 @@ Public Class SaisieTests
         Assert.Equal("ErrAjoutPatient1", OutilsSaisie.EnregistrerPatient("1x"))
     End Sub
 
+    ''' <summary>
+    ''' Un code d'acte tapé puis enregistré aussitôt (Alt+E sans quitter la zone) : l'enregistrement termine d'abord
+    ''' la zone, et l'acte prend le tarif du nouvel acte.
+    ''' </summary>
+    <Fact>
+    Public Sub Un_acte_tape_puis_enregistre_aussitot_prend_le_tarif_du_nouvel_acte()
+        Dim f As New frmSaisieActes(#2/9/2026#, 0, -1)
+        Try
+            f.Show()
+            Zone(f, "cLIB").agValue = "Martin Jeanne"
+            Dim Acte As Control = Zone(f, "cACT")
+            f.ActiveControl = Acte
+            Acte.Controls("Saisie").Text = "V"
+            Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
+            f.Close()
+            Assert.Equal("V|40", Valeurs(Ligne("AGFBRO", OutilsBD.LireElement("select max(ID) from AGFBRO", Params.iUtilisateur.Base)), "ACT", "MTE"))
+        Finally
+            Programme.RemettreBaseLivree()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub L_ecran_de_saisie_refuse_une_zone_obligatoire_vide_puis_enregistre_et_modifie()
         Dim Fin As Integer = -1
