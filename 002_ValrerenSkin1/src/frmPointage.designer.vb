@@ -249,7 +249,7 @@ Partial Class frmPointage
         Me.lblReport.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblReport.Location = New System.Drawing.Point(82, 220)
         Me.lblReport.Name = "lblReport"
-        Me.lblReport.Size = New System.Drawing.Size(112, 13)
+        Me.lblReport.Size = New System.Drawing.Size(112, 14)
         Me.lblReport.TabIndex = 1019
         Me.lblReport.Text = "0.00 €"
         Me.lblReport.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -503,7 +503,7 @@ Partial Class frmPointage
         Me.lblSoldeT.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSoldeT.Location = New System.Drawing.Point(229, 36)
         Me.lblSoldeT.Name = "lblSoldeT"
-        Me.lblSoldeT.Size = New System.Drawing.Size(112, 13)
+        Me.lblSoldeT.Size = New System.Drawing.Size(112, 14)
         Me.lblSoldeT.TabIndex = 1022
         Me.lblSoldeT.Text = "0.00 €"
         Me.lblSoldeT.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -513,7 +513,7 @@ Partial Class frmPointage
         Me.lblSoldeN.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSoldeN.Location = New System.Drawing.Point(229, 21)
         Me.lblSoldeN.Name = "lblSoldeN"
-        Me.lblSoldeN.Size = New System.Drawing.Size(112, 13)
+        Me.lblSoldeN.Size = New System.Drawing.Size(112, 14)
         Me.lblSoldeN.TabIndex = 1021
         Me.lblSoldeN.Text = "0.00 €"
         Me.lblSoldeN.TextAlign = System.Drawing.ContentAlignment.MiddleRight
