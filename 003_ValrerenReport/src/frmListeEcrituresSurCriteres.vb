@@ -114,11 +114,11 @@ Public Class frmListeEcrituresSurCriteres
         ' Any other value leaves TITRE5 empty.
         Select Case m_typebrouillard
             Case Brouillard.brouillardseul
-                mtitle5 = Ressources.LireChaine("rptValidation1", False)
+                mtitle5 = Ressources.LireChaine("rptValidation3", False)
             Case Brouillard.broetval
                 mtitle5 = Ressources.LireChaine("rptValidation2", False)
             Case Brouillard.valideesseules
-                mtitle5 = Ressources.LireChaine("rptValidation3", False)
+                mtitle5 = Ressources.LireChaine("rptValidation1", False)
         End Select
         rparameters(7) = New ReportParameter("TITRE5", mtitle5)
 

@@ -107,6 +107,22 @@ Public Class EtatsTests
         Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, messages)
     End Sub
 
+    ''' <summary>L'impression de la recherche d'écritures donne en sous-titre le brouillard ou les écritures validées cherchées.</summary>
+    <Fact>
+    Public Sub La_recherche_d_ecritures_imprime_le_sous_titre_des_ecritures_cherchees()
+        Try
+            For Each Cas In {(OutilsCompta.eEcritures.Brouillard, "rptValidation3"), (OutilsCompta.eEcritures.EcrituresValidees, "rptValidation1")}
+                Dim Ecran As New frmRechercheEcritures(Cas.Item1)
+                Ecran.Show()
+                CType(Ecran.Controls.Find("cLIB", True)(0), ctrlSaisie).agValue = "Bernard"
+                Ecran.GetType().GetMethod("TimerRecherche_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ecran, {Ecran, EventArgs.Empty})
+                Assert.Equal(Ressources.LireChaine(Cas.Item2), Apercu(Ecran).GetParameters()("TITRE5").Values(0))
+            Next
+        Finally
+            Programme.RemettreBaseLivree()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub La_reedition_d_une_remise_reprend_les_seules_pieces_remises()
         ' Une remise validée telle que la remise en banque l'écrit : retrait du compte des chèques,
