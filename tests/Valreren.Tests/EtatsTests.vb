@@ -142,6 +142,20 @@ Public Class EtatsTests
         Assert.StartsWith("Exercice 2026", lr.GetParameters()("TITRE1").Values(0))
     End Sub
 
+    ''' <summary>Le chiffre d'affaires journalier et le détail de la balance de clôture : leur bouton de fermeture se dessine (son image) et ferme l'état.</summary>
+    <Fact>
+    Public Sub Les_etats_se_ferment_par_leur_bouton_dessine()
+        TableauxOG.CalculerBalanceDeCloture(New Date(2026, 1, 1), True)
+        For Each Etat As Form In {New frmEditionCAJournalier(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), New Date(2026, 12, 31), False),
+                                  New frmBalanceDeClotureDetail(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), True, TableauxOG.EcrituresBalanceDeCloture)}
+            Etat.Show()
+            Dim Bouton = CType(Etat.CancelButton, Button)
+            Bouton.DrawToBitmap(New Drawing.Bitmap(Bouton.Width, Bouton.Height), Bouton.ClientRectangle)
+            Bouton.PerformClick()
+            Assert.True(Etat.IsDisposed)
+        Next
+    End Sub
+
     <Fact>
     Public Sub La_liste_des_immobilisations_donne_les_amortissements_de_l_exercice()
         Dim lr = Rapport(New frmListeFichesImmo(OutilsReport.eModeImpression.Apercu, Nothing))
