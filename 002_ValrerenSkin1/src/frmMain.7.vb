@@ -136,6 +136,7 @@ Partial Public Class frmMain
 
   Private Sub FenetreDeTest_Click(sender As Object, e As EventArgs) Handles FenêtreDeTestToolStripMenuItem.Click
     Dim f As New Test
+    AddHandler f.FormClosed, AddressOf AllFormClosed
     f.MdiParent = Me
     f.WindowState = FormWindowState.Normal
     f.Show()
