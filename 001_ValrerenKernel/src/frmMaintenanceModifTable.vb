@@ -123,6 +123,15 @@ Public Class frmMaintenanceModifTable
         Me.dgvTable.DataSource = m_dt
 
         AfficherTitre()
+
+        ' La ligne de création de la grille de Mono arrête le programme : une ligne vide de la table en tient lieu
+        ' (une autre la suit dès qu'on la saisit) ; vide, elle n'est ni comptée ni enregistrée.
+        Me.dgvTable.AllowUserToAddRows = False
+        m_dt.Rows.Add(m_dt.NewRow())
+    End Sub
+
+    Private Sub dgvTable_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgvTable.CellBeginEdit
+        If e.RowIndex = dgvTable.Rows.Count - 1 Then m_dt.Rows.Add(m_dt.NewRow())
     End Sub
 
     Private Function DemanderSiEnregistrer() As MsgBoxResult
@@ -131,10 +140,12 @@ Public Class frmMaintenanceModifTable
         Dim NbDelete As Integer = 0
         Dim NbModif As Integer = 0
         Dim Reponse As MsgBoxResult = MsgBoxResult.Yes
+        Dim Lignes() As DataRow = {}
 
         ' on compte les différents changement qui ont eu lieu dans la table actuelle
         If Not m_dt Is Nothing Then
-            For Each r As DataRow In m_dt.Rows
+            Lignes = m_dt.Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Added OrElse r.ItemArray.Any(Function(v) Convert.ToString(v) <> "")).ToArray()
+            For Each r As DataRow In Lignes
                 ' Deleted rows stay in Rows until changes are accepted, so they are counted here
                 ' too.
                 If r.RowState = DataRowState.Added Then
@@ -162,7 +173,7 @@ Public Class frmMaintenanceModifTable
             If Reponse = MsgBoxResult.Yes Then
                 ' tentative de mise à jour de la base    
                 Try
-                    m_da.Update(m_dt)
+                    m_da.Update(Lignes)
                     DemanderSiEnregistrer = MsgBoxResult.Yes
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
