@@ -126,7 +126,7 @@ Public Class frmSauvegarde
 
         ' Only the uncompressed backup gets these checks. A drive root such as "C:\" (length 3,
         ' ending in ":\") becomes "C:\Valreren". The target is then refused when it matches,
-        ' ignoring case, the start of ExecutableAg; for example "C:\Prog" is refused when the
+        ' ignoring case and separator, the start of ExecutableAg; for example "C:\Prog" is refused when the
         ' executable lies under it.
         If m_choix = 2 Then
             ' Cas 1 : racine d'un lecteur
@@ -145,7 +145,7 @@ Public Class frmSauvegarde
 
             End If
             ' Cas 2 : sauvegarde en dossier de l'éxécutable
-            If m_cible.ToUpper = Strings.Left(Params.iSysteme.ExecutableAg, Len(m_cible)).ToUpper Then
+            If m_cible.Replace("\", "/").ToUpper = Strings.Left(Params.iSysteme.ExecutableAg.Replace("\", "/"), Len(m_cible)).ToUpper Then
                 OutilsEcran.MessageErreur("Titre00058", "Err00035", "", "", Nothing, Nothing)
                 Exit Sub
             End If

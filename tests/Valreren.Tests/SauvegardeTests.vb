@@ -39,6 +39,32 @@ Public Class SauvegardeTests
         Assert.Equal({Ressources.LireChaine("Err00036").Replace("%1", Vide & Path.DirectorySeparatorChar & "00\")}, Dialogues.Pendant(Sub() uiSauvegardeRestauration.Restaurer(Vide, False)))
     End Sub
 
+    ''' <summary>
+    ''' Système ▸ Sauvegarde des données, non compressée, dans le dossier du programme (son chemin écrit avec "\" comme
+    ''' Params le construit) : refusée avec le message du programme, la base de l'utilisateur reste en place.
+    ''' </summary>
+    <Fact>
+    Public Sub La_sauvegarde_dans_le_dossier_du_programme_est_refusee_et_ne_touche_pas_la_base()
+        Dim Executable As String = Params.iSysteme.ExecutableAg, Avant As DataRow = OutilsBD.LireLigne("select CHOIX, TXT from agfuser where NUM = 0", Params.iSysteme.Base)
+        Dim Nombre As Integer = Compter("select * from agfbro")
+        Call New OleDb.OleDbCommand("update agfuser set CHOIX = 2, TXT = '" & Programme.Dossier & "' where NUM = 0", Params.iSysteme.Base).ExecuteNonQuery()
+        Params.iSysteme.ExecutableAg = Programme.Dossier & "\Valreren.exe"
+        Dim f As New Valreren.Skin1.frmSauvegarde
+        Try
+            f.Show()
+            Dim Messages = Dialogues.Pendant(Sub() CType(f.Controls.Find("ctrlSauvegarder", True)(0).Controls.Find("Button1", True)(0), Button).PerformClick(), DialogResult.OK, DialogResult.No)
+            Assert.Equal({Ressources.LireChaine("Err00035")}, Messages)
+            Assert.Equal(Nombre, Compter("select * from agfbro"))
+        Finally
+            f.Close()
+            Params.iSysteme.ExecutableAg = Executable
+            Dim cmd As New OleDb.OleDbCommand("update agfuser set CHOIX = ?, TXT = ? where NUM = 0", Params.iSysteme.Base)
+            cmd.Parameters.AddWithValue("?", Avant("CHOIX"))
+            cmd.Parameters.AddWithValue("?", Avant("TXT"))
+            cmd.ExecuteNonQuery()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Les_tables_exportees_en_XML_sont_reimportees_chez_un_autre_utilisateur()
         Dim Dossier As String = Path.Combine(Programme.Dossier, "tables") & "/"
