@@ -445,7 +445,7 @@ Public Module OutilsCompta
         For Compteur = 0 To 1
 
             Dim url As String = Params.iSysteme.SiteTelechargement & "/download/df" & Annee - Compteur & ".exe"
-            Dim fichierlocal As String = Application.StartupPath & "\df" & Annee - Compteur & ".exe"
+            Dim fichierlocal As String = Params.iSysteme.CheminApplication & "df" & Annee - Compteur & ".exe"
 
             Dim wc As New WebClient()
             Dim fichier() As Byte
@@ -528,7 +528,7 @@ Public Module OutilsCompta
         ' On boucle sur 1 année et deux années précédente car la déclaration est modifiée tous les ans.
         For Compteur = 0 To 1
 
-            FichierDeclaration = Application.StartupPath & "\ed" & (Annee - Compteur) & "n.exe"
+            FichierDeclaration = Params.iSysteme.CheminApplication & "ed" & (Annee - Compteur) & "n.exe"
 
             ' Si le fichier existe, on le lance.
             If System.IO.File.Exists(FichierDeclaration) Then
