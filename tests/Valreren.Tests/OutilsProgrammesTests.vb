@@ -123,13 +123,15 @@ Public Class OutilsProgrammesTests
     <Fact>
     Public Sub Couper_copier_coller_portent_sur_la_zone_de_saisie_ou_la_grille_de_l_ecran_actif()
         Dim m = FenetrePrincipale(), principale = Params.iSysteme.MainForm
-        Dim f As New frmListePatients(450, "", frmListePatients.eMode.FichierPatients) With {.MdiParent = m}
+        Dim recherche As New frmRechercheEcritures(OutilsCompta.eEcritures.Brouillard) With {.MdiParent = m}
+        Dim brouillard As New frmBrouillardDepenses(OutilsCompta.eEcritures.Brouillard) With {.MdiParent = m}
         Try
             Params.iSysteme.MainForm = m
-            f.Show()
-            Dim zone = ParametresTests.Zone(Of TextBox)(f, "txtNouveau"), grille = ParametresTests.Zone(Of DataGridView)(f, "liste")
+            recherche.Show()
+            ' la zone de saisie d'un contrôle de l'écran
+            Dim zone = ParametresTests.Zone(Of TextBox)(ParametresTests.Zone(Of ctrlSaisie)(recherche, "cLIB"), "Saisie")
             zone.Text = "Martin Paul"
-            f.ActiveControl = zone
+            zone.Focus()
             zone.Select(0, 7)
             Menu(m, "CopierToolStripMenuItem").PerformClick()
             Assert.Equal("Martin ", Clipboard.GetText())
@@ -139,14 +141,17 @@ Public Class OutilsProgrammesTests
             Menu(m, "CollerToolStripMenuItem").PerformClick()
             Assert.Equal("PaulMartin ", zone.Text)
             ' d'une grille on copie les cellules choisies
-            f.ActiveControl = grille
+            brouillard.Show()
+            Dim grille = ParametresTests.Zone(Of DataGridView)(brouillard, "dg")
+            brouillard.ActiveControl = grille
             grille.ClearSelection()
-            grille.Rows(0).Cells("colNOM").Selected = True
+            grille.Rows(0).Cells(1).Selected = True
             Menu(m, "CopierToolStripMenuItem").PerformClick()
-            Assert.Equal(CStr(grille.Rows(0).Cells("colNOM").Value), Clipboard.GetText())
+            Assert.Equal(CStr(grille.Rows(0).Cells(1).Value), Clipboard.GetText())
         Finally
             Params.iSysteme.MainForm = principale
-            f.Close()
+            recherche.Close()
+            brouillard.Close()
             m.Dispose()
         End Try
     End Sub
