@@ -154,8 +154,10 @@ Public Class Frmreeditionbordereau
 
         ' Same value as dt.Rows.Count; five rows print as "5" in TITRE4.
         m_nbpieces = 0
+        Dim dtlib As DataTable = Nothing
         For Each dr As DataRow In dt.Rows
             m_nbpieces += 1
+            dr("LIBCPT") = OutilsCompta.LireLibelleBanque(OutilsConv.DBnullDonneVide(dr("BQE")), dtlib)
         Next dr
 
         'rendre disponible la datatable au report
