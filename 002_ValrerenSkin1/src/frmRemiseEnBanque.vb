@@ -595,9 +595,8 @@ Public Class frmRemiseEnBanque
         For Each ec As DataRow In m_tablerecherche.Rows
             If ec.Item("FLA").ToString.Trim <> "" Then
                 'détermine la date la plus ancienne des dates de chèques si on est en remise en banque des chèques, sinon et exprès du cheque, rechercher la date la plus ancienne
-                If ec.Item(IIf(cbREM.SelectedIndex <> 0 Or IsDBNull(ec.Item("ENC")), "DAT", "ENC")) > datelimite Then
-                    datelimite = ec.Item("DAT")
-                End If
+                Dim datecheque As Date = ec.Item(IIf(cbREM.SelectedIndex <> 0 Or IsDBNull(ec.Item("ENC")), "DAT", "ENC"))
+                If datelimite = Date.MinValue Or datecheque < datelimite Then datelimite = datecheque
 
             End If
         Next
