@@ -105,9 +105,6 @@ Public Module OutilsDev
         ' Errors are ignored, so logging never interrupts the caller.
         Try
 
-            ' Pour l'event viewer NT - ERREUR DDE
-            My.Application.Log.WriteEntry(IIf(avecdate, Now.ToString() & " ", "") & msg)
-
             ' Pour un fichier .log texte
             Dim m As String
             m = ""
@@ -121,6 +118,9 @@ Public Module OutilsDev
                 .WriteLine(m)
                 .Close()
             End With
+
+            ' Pour l'event viewer NT - ERREUR DDE (après le fichier : sous Mono, le second appel échoue)
+            My.Application.Log.WriteEntry(IIf(avecdate, Now.ToString() & " ", "") & msg)
 
         Catch ex As Exception
         End Try
