@@ -11,7 +11,7 @@ BEGIN TRANSACTION;
 CREATE TABLE aguplc (
   CODE    TEXT(6) COLLATE NOCASE NOT NULL PRIMARY KEY,
   LIBELLE TEXT(50) COLLATE NOCASE,
-  TYP     TEXT(3) COLLATE NOCASE,       -- 'DEP' / 'REC'
+  TYP     TEXT(3) COLLATE NOCASE,       -- 'DEP' / 'REC' ; 'TIE' : compte des tiers payants
   RUB     TEXT(2) COLLATE NOCASE,       -- rubrique 2035 (agfrub)
   PATRIM  YESNO DEFAULT 0,              -- compte patrimonial
   SOLDINI DOUBLE DEFAULT 0,             -- solde d'ouverture
@@ -66,7 +66,7 @@ INSERT INTO aguplc (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONN
   ('851800', 'Virements internes (entrées)', 'REC', '71', 1, 0, 0, 0, '2'),
   ('871300', 'Réintégration sur amortissements', 'REC', '36', 0, 0, 0, 100, '2'),
   ('880000', 'Compte de l''exploitant', 'REC', '70', 1, 0, 0, 0, '2'),
-  ('900000', 'Actes en tiers payant (pour mémoire)', 'REC', '90', 0, 0, 0, 0, '2');
+  ('900000', 'Actes en tiers payant (pour mémoire)', 'TIE', '90', 0, 0, 0, 0, '2');
 
 INSERT INTO agup57 (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONNAIE) VALUES
   ('100000', 'Compte de l''exploitant', 'REC', '70', 1, 0, 0, 0, '2'),
@@ -85,7 +85,7 @@ INSERT INTO agup57 (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONN
   ('700000', 'Honoraires', 'REC', '01', 0, 0, 0, 100, '2'),
   ('760000', 'Produits financiers', 'REC', '05', 0, 0, 0, 100, '2'),
   ('879000', 'Réintégration sur amortissements', 'REC', '36', 0, 0, 0, 100, '2'),
-  ('900000', 'Actes en tiers payant (pour mémoire)', 'REC', '90', 0, 0, 0, 0, '2');
+  ('900000', 'Actes en tiers payant (pour mémoire)', 'TIE', '90', 0, 0, 0, 0, '2');
 
 INSERT INTO agup82 (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONNAIE) VALUES
   ('100000', 'Compte de l''exploitant', 'REC', '70', 1, 0, 0, 0, '2'),
@@ -104,7 +104,7 @@ INSERT INTO agup82 (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONN
   ('768000', 'Autres produits financiers', 'REC', '05', 0, 0, 0, 100, '2'),
   ('775000', 'Produits des cessions d''immobilisations', 'REC', '72', 1, 0, 0, 0, '2'),
   ('879000', 'Réintégration sur amortissements', 'REC', '36', 0, 0, 0, 100, '2'),
-  ('900000', 'Actes en tiers payant (pour mémoire)', 'REC', '90', 0, 0, 0, 0, '2');
+  ('900000', 'Actes en tiers payant (pour mémoire)', 'TIE', '90', 0, 0, 0, 0, '2');
 
 -- Paramètres (vers agfsys). Les lignes VCD et VNC/NOMENC sont complétées selon le plan choisi
 -- par InitialiserComptesUtilisateur (une mise à jour par ligne).

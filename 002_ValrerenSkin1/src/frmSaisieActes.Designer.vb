@@ -207,7 +207,7 @@ Partial Class frmSaisieActes
         '
         'cMTE
         '
-        Me.cMTE.agAutoriserFrancs = False
+        Me.cMTE.agAutoriserFrancs = True
         Me.cMTE.agAvecCalculatrice = True
         Me.cMTE.agCanBeZero = False
         Me.cMTE.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
@@ -233,7 +233,7 @@ Partial Class frmSaisieActes
         '
         'cAUT
         '
-        Me.cAUT.agAutoriserFrancs = False
+        Me.cAUT.agAutoriserFrancs = True
         Me.cAUT.agAvecCalculatrice = True
         Me.cAUT.agCanBeZero = True
         Me.cAUT.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
@@ -264,7 +264,7 @@ Partial Class frmSaisieActes
         Me.cCPT.agMode = Valreren.Skin1.ctrlListe.eMode.CompteNomenclature
         Me.cCPT.agObligatoire = True
         Me.cCPT.agRepositionnementListe = True
-        Me.cCPT.agSelection = "TYP = 'REC'"
+        Me.cCPT.agSelection = "TYP = 'REC' or TYP = 'TIE'"
         Me.cCPT.agXlibelle = 110
         Me.ErrorProvider1.SetIconAlignment(Me.cCPT, System.Windows.Forms.ErrorIconAlignment.MiddleLeft)
         Me.ErrorProvider1.SetIconPadding(Me.cCPT, 5)

@@ -110,7 +110,7 @@ CREATE TABLE agfsys6 (
 CREATE TABLE agfplc (
   CODE    TEXT(6) COLLATE NOCASE NOT NULL PRIMARY KEY,
   LIBELLE TEXT(50) COLLATE NOCASE,
-  TYP     TEXT(3) COLLATE NOCASE,       -- 'DEP' / 'REC'
+  TYP     TEXT(3) COLLATE NOCASE,       -- 'DEP' / 'REC' ; 'TIE' : compte des tiers payants
   RUB     TEXT(2) COLLATE NOCASE,       -- rubrique 2035 (agfrub)
   PATRIM  YESNO DEFAULT 0,              -- compte patrimonial
   SOLDINI DOUBLE DEFAULT 0,             -- solde d'ouverture
@@ -329,7 +329,7 @@ INSERT INTO agfplc (CODE, LIBELLE, TYP, RUB, PATRIM, SOLDINI, MONTANT, PCT, MONN
   ('851800', 'Virements internes (entrées)', 'REC', '71', 1, 0, 0, 0, '2'),
   ('871300', 'Réintégration sur amortissements', 'REC', '36', 0, 0, 0, 100, '2'),
   ('880000', 'Compte de l''exploitant', 'REC', '70', 1, 2650, 0, 0, '2'),
-  ('900000', 'Actes en tiers payant (pour mémoire)', 'REC', '90', 0, 0, 0, 0, '2');
+  ('900000', 'Actes en tiers payant (pour mémoire)', 'TIE', '90', 0, 0, 0, 0, '2');
 
 INSERT INTO agfrub (CODE, LIBELLE, CLE) VALUES
   ('01', 'Recettes encaissées', 'REC'),
