@@ -3,7 +3,8 @@ Imports Valreren.Kernel.OutilsEcran
 
 ''' <summary>
 ''' Saisie d'un montant borné par agMinValue et agMaxValue, affiché au format agFormatValeur, avec l'unité
-''' monétaire à la position agXlibelle et, si agAutoriserFrancs, sa contre-valeur à agXLibelleConversion.
+''' monétaire à la position agXlibelle et, si agAutoriserFrancs et si l'utilisateur affiche les montants en francs,
+''' sa contre-valeur à agXLibelleConversion.
 ''' </summary>
 Public Class ctrlMontant
     Implements IControleAg
@@ -138,12 +139,13 @@ Public Class ctrlMontant
     End Function
 
     ''' <summary>
-    ''' L'unité de la saisie et, quand les francs sont admis, la contre-valeur dans l'autre unité.
+    ''' L'unité de la saisie et, quand les francs sont admis et demandés (Params.iEcran.AfficherFrancs), la
+    ''' contre-valeur dans l'autre unité.
     ''' </summary>
     Private Sub AfficherLibelles()
         Dim v As Double = agValue
         lblDevise.Text = IIf(m_devise = OutilsCompta.eDevise.Euros, "€", "F")
-        lblConversion.Visible = m_autoriserfrancs
+        lblConversion.Visible = m_autoriserfrancs And Params.iEcran.AfficherFrancs
         If m_devise = OutilsCompta.eDevise.Euros Then
             lblConversion.Text = Format(OutilsCompta.Euros2Francs(v), m_format) & " F"
         Else

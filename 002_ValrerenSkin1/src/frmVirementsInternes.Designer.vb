@@ -119,7 +119,7 @@ Partial Class frmVirementsInternes
         '
         'cMTE
         '
-        Me.cMTE.agAutoriserFrancs = False
+        Me.cMTE.agAutoriserFrancs = True
         Me.cMTE.agAvecCalculatrice = True
         Me.cMTE.agCanBeZero = False
         Me.cMTE.agDevise = Valreren.Kernel.OutilsCompta.eDevise.Euros
