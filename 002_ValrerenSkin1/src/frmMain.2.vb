@@ -470,10 +470,12 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Le fond reste derrière les écrans : sous Mono, l'écran qui se réaffiche à la fin d'une saisie
-    ''' (Visible = True) resterait caché par le fond, activé à la fermeture de l'écran de saisie.
+    ''' (Visible = True) resterait caché par le fond, activé à la fermeture de l'écran de saisie. Le panneau
+    ''' PanelFond reste lui aussi derrière la zone des écrans.
     ''' </summary>
     Private Sub GarderFondDerriere(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MdiChildActivate
         If m_Fond IsNot Nothing Then m_Fond.SendToBack()
+        PanelFond.SendToBack()
     End Sub
 
 #End Region
