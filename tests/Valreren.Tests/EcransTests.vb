@@ -165,6 +165,29 @@ Public Class EcransTests
     End Sub
 
     <Fact>
+    Public Sub La_remise_de_cheques_avertit_quand_le_plus_ancien_a_plus_de_14_jours()
+        ' avec le chèque livré du 07/01, deux chèques plus récents : seul le plus ancien compte
+        For Each d In {"#01/15/2026#", "#01/22/2026#"}
+            Call New OleDb.OleDbCommand("insert into agfbro (DAT, RUB, CTP, MTE, PCT, LIB, TYP, ACT, CPT, FLA, PNT, MON) values (" & d & ", '01', '6', 30, 100, 'Chèque', 'A', 'C', '700000', '', '', '2')", Params.iUtilisateur.Base).ExecuteNonQuery()
+        Next
+        Dim f As New frmRemiseEnBanque
+        f.Show()
+        Try
+            Dim t = f.GetType()
+            Dim Appeler = Sub(nom As String, args() As Object) t.GetMethod(nom, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, args)
+            CType(f.Controls.Find("cDAT", True)(0), ctrlDate).agDateValue = New Date(2026, 1, 31)
+            Appeler("TimerRecherche_Tick", {Nothing, Nothing})
+            Appeler("ctrlSelection_agBouton1Click", {})
+            Assert.Equal(3, CType(f.Controls.Find("dg", True)(0), DataGridView).Rows.Count)
+            ' Non : la remise s'arrête là
+            Dim messages = Dialogues.Pendant(Sub() Appeler("btnContinuer_agClick", {}), DialogResult.No)
+            Assert.Equal({Ressources.LireChaine("Msg000054", False)}, messages)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Le_choix_de_l_exercice_ouvre_l_archive_et_revient_a_l_exercice_en_cours()
         Directory.CreateDirectory(Path.Combine(Programme.Dossier, "00", "2025"))
         File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "2025", "valreren.mdb"))
@@ -192,8 +215,6 @@ Public Class EcransTests
         cmd.ExecuteNonQuery()
         Dim journal As String = ""
         Dialogues.Pendant(Sub() journal = frmReorganisationFichiers.Reorganiser())
-        ' (les premières lignes du journal peuvent manquer sous les tests : Mono ne partage pas le fichier de
-        ' My.Application.Log entre les fils d'exécution des tests, et Journal abandonne alors la ligne)
         Assert.Contains("Compactage", journal)
         Assert.Equal(0, Compter("select * from agfbro where DAT is null"))
         Assert.Equal(8, Compter("select * from agfbro"))

@@ -108,14 +108,14 @@ Public Class EtatsTests
     End Sub
 
     <Fact>
-    Public Sub La_reedition_d_une_remise_reprend_les_seules_pieces_remises()
+    Public Sub La_reedition_d_une_remise_reprend_les_seules_pieces_remises_et_leur_banque()
         ' Une remise validée telle que la remise en banque l'écrit : retrait du compte des chèques,
-        ' dépôt en banque, puis la pièce remise (pointée, relevé à la date de remise)
+        ' dépôt en banque, puis la pièce remise (pointée, relevé à la date de remise), un chèque du Crédit Agricole
         Dim remise As New Date(2026, 2, 2)
         Dim ecritures = {({"61", "6", "D", Params.iCompta.DefVirInterneRetrait, "#"}), ({"71", "1", "R", Params.iCompta.DefVirInterneApport, ""}), ({"01", "6", "A", "700000", "#"})}
         Try
             For Each l In ecritures
-                Dim cmd As New OleDb.OleDbCommand("insert into AGFECR (DAT, RUB, CTP, MTE, LIB, TYP, CPT, PNT, MON, RLV) values (?, ?, ?, 25, 'Remise test', ?, ?, ?, '2', ?)", Params.iUtilisateur.Base)
+                Dim cmd As New OleDb.OleDbCommand("insert into AGFECR (DAT, RUB, CTP, MTE, LIB, TYP, CPT, PNT, MON, RLV, BQE) values (?, ?, ?, 25, 'Remise test', ?, ?, ?, '2', ?, 'CA')", Params.iUtilisateur.Base)
                 For Each v As Object In {remise, l(0), l(1), l(2), l(3), l(4), If(l(2) = "R", CObj(DBNull.Value), remise)}
                     cmd.Parameters.AddWithValue("?", v)
                 Next
@@ -125,6 +125,8 @@ Public Class EtatsTests
 
             Dim pieces = LignesDe(lr, "dtsToutesEcritures_DONNEES")
             Assert.Equal("A", pieces.Single()("TYP"))
+            ' la banque émettrice est imprimée sous son nom, comme à la première impression
+            Assert.Equal("Crédit Agricole", pieces.Single()("LIBCPT"))
             Assert.Equal(Ressources.LireChaine("rptLib00025").Replace("%1", "02/02/2026"), lr.GetParameters()("TITRE3").Values(0))
         Finally
             Call New OleDb.OleDbCommand("delete from AGFECR where LIB = 'Remise test'", Params.iUtilisateur.Base).ExecuteNonQuery()

@@ -81,6 +81,24 @@ Public Class OutilsTests
     End Sub
 
     <Fact>
+    Public Sub Chaque_ligne_du_journal_est_ecrite_dans_Journal_log()
+        Dim journal = Path.Combine(Application.StartupPath, "Journal.log")
+        Dim avant As Byte() = If(File.Exists(journal), File.ReadAllBytes(journal), Nothing)
+        Try
+            ' la première ligne vient d'un autre fil d'exécution : sous les tests, My.Application.Log refuse alors
+            ' la seconde, comme il le fait dans le programme dès son second appel
+            Dim t As New Threading.Thread(Sub() OutilsDev.Journal("Premiere ligne du test"))
+            t.Start() : t.Join()
+            OutilsDev.Journal("Seconde ligne du test", False)
+            Dim lignes = File.ReadAllLines(journal)
+            Assert.EndsWith("Util00 Premiere ligne du test", lignes(lignes.Length - 2))
+            Assert.Equal("Util00 Seconde ligne du test", lignes.Last())
+        Finally
+            If avant Is Nothing Then File.Delete(journal) Else File.WriteAllBytes(journal, avant)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Le_nom_du_patient_est_lu_par_DDEclient_dans_le_logiciel_du_cabinet()
         Directory.CreateDirectory(Scratch)
         Dim echange = Path.Combine(Scratch, "cabinet.ini")

@@ -75,6 +75,50 @@ Public Class ParametresTests
         f2.Close()
     End Sub
 
+    ''' <summary>Tape un code dans une zone liste et termine la saisie, comme en la quittant.</summary>
+    Private Shared Sub Taper(ByVal c As ctrlListe, ByVal code As String)
+        Zone(Of TextBox)(c, "Saisie").Text = code
+        c.agVerifierSaisie(True)
+    End Sub
+
+    <Fact>
+    Public Sub Le_compte_livre_des_tiers_payants_est_admis_par_les_parametres_et_la_saisie_des_actes()
+        ' la zone du compte de tiers payant refuse un compte de recettes, admet le compte livré, et OK enregistre
+        Assert.Empty(Enregistrer(Sub(f)
+                                     Dim c = Zone(Of ctrlListe)(f, "cCPTTIE")
+                                     Taper(c, "700000")
+                                     Assert.NotEqual("", CType(f.GetType().GetProperty("ErrorProvider1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ErrorProvider).GetError(c))
+                                     Taper(c, "900000")
+                                     Zone(Of CheckBox)(f, "cbESCQ").Checked = False
+                                 End Sub))
+        Assert.False(Params.iEcran.QuitterSurEsc)
+        Assert.Equal("900000", Params.iCompta.DefCompteTP)
+
+        ' un acte en tiers payant va sur ce compte, en trésorerie 9
+        Dim a As New frmSaisieActes(New Date(2026, 2, 9), 0, -1)
+        a.Show()
+        Zone(Of ctrlSaisie)(a, "cLIB").agValue = "Bernard Luc"
+        Taper(Zone(Of ctrlListe)(a, "cTIE"), "CPAM")
+        Dim messages = Dialogues.Pendant(Sub() a.GetType().GetMethod("CtrlEnregistrerAnnuler1_agEnregistrerclick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(a, Nothing))
+        a.Close()
+        Assert.Empty(messages)
+        Assert.Equal(1, OutilsBD.CompterElements("select * from agfbro where DAT = " & OutilsConv.Date2DateSQL(New Date(2026, 2, 9)) & " and CPT = '900000' and CTP = '9' and TIE = 'CPAM'", Params.iUtilisateur.Base))
+    End Sub
+
+    <Fact>
+    Public Sub Les_montants_en_francs_s_affichent_quand_l_utilisateur_le_demande()
+        Dim s As New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, New Date(2026, 2, 9), 0, -1)
+        s.Show()
+        Dim montant = Zone(Of ctrlMontant)(s, "cMTE")
+        montant.agValue = 100
+        Assert.False(Zone(Of Label)(montant, "lblConversion").Visible)
+        Assert.Empty(Enregistrer(Sub(f) Zone(Of CheckBox)(f, "cbACF").Checked = True))
+        montant.agValue = 100
+        Assert.True(Zone(Of Label)(montant, "lblConversion").Visible)
+        Assert.Equal(Format(655.957, "0.00") & " F", Zone(Of Label)(montant, "lblConversion").Text)
+        s.Close()
+    End Sub
+
     <Fact>
     Public Sub Un_compte_saisi_inconnu_garde_l_ecran_ouvert_et_n_enregistre_rien()
         Dim f As New frmParametres
