@@ -1,0 +1,124 @@
+Imports System.IO
+Imports Microsoft.Reporting.WinForms
+Imports Valreren.Kernel
+Imports Valreren.Skin1
+
+''' <summary>
+''' La déclaration 2035 et les balances : les tableaux OG et leur paramétrage, l'export EDI-TDFC, le fichier des
+''' écritures comptables, la balance de trésorerie, l'exportation de la balance, les analyses annuelles ; menés par
+''' leurs écrans sur le jeu d'essai, chaque test remettant la base livrée à la fin.
+''' </summary>
+<Collection("Programme")>
+Public Class DeclarationTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Directory.GetFiles(Path.Combine(Programme.Dossier, "00"))
+            If Path.GetFileName(f) <> "valreren.mdb" Then File.Delete(f)
+        Next
+        Programme.RemettreBaseLivree()
+    End Sub
+
+    Private Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
+        Return CType(f.Controls.Find(nom, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Mène une action d'un écran ; les états qu'elle ouvre en modal sont lus puis fermés (rendus dans l'ordre), l'écran
+    ''' de saisie du tableau OG24 est validé tel quel, les messages reçoivent Oui.
+    ''' </summary>
+    Private Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
+        Dim lus As New List(Of LocalReport)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
+                                   If rv IsNot Nothing Then
+                                       lus.Add(rv.LocalReport) : f.DialogResult = DialogResult.Cancel
+                                   ElseIf TypeOf f Is frmTableauOG24Affichage Then
+                                       Zone(Of Button)(Zone(Of Control)(f, "btnContinuer"), "Button1").PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Dialogues.Pendant(Action)
+        Finally
+            t.Stop()
+        End Try
+        Return lus
+    End Function
+
+    Private Shared Function Lignes(ByVal lr As LocalReport) As List(Of DataRowView)
+        Return CType(ListBindingHelper.GetList(lr.DataSources(0).Value), IList).Cast(Of DataRowView)().ToList()
+    End Function
+
+    <Fact>
+    Public Sub Les_tableaux_OG_reprennent_les_montants_de_leur_parametrage()
+        Dim f As New frmTableauxOG
+        f.Show()
+        Try
+            ' écritures validées : l'assurance (rubrique 22) au tableau OG24, l'apport personnel au tableau OG31
+            Zone(Of RadioButton)(f, "bro_ecr3").Checked = True
+            Dim og24 = Lignes(Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "cpp24").agRaisePreview()).Single())
+            Dim og31 = Lignes(Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "cpp31").agRaisePreview()).Single())
+            ' brouillard compris : le remboursement de frais (rubrique 06) au tableau OG27
+            Zone(Of RadioButton)(f, "bro_ecr2").Checked = True
+            Dim og27 = Lignes(Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "cpp27").agRaisePreview()).Single())
+            ' OG24 : montant de la rubrique 22, rien de privé ; OG27 : la ligne AJ porte le libellé de l'écriture
+            Dim assurances = og24.Single(Function(r) r("CODE1") = "DU")
+            Assert.Equal({320.0, 0.0}, {CDbl(assurances("MONTANT")), CDbl(assurances("REINTEG"))})
+            Dim aj = og27.Single(Function(r) r("CODE2") = "AJ")
+            Assert.Equal({"Remboursement de frais de formation", "45"}, {CStr(aj("LIBELLE")), CStr(aj("MONTANT"))})
+            ' OG31 : trésorerie de début (150 + 2 500) et de fin (210 + 1 550), apport de 500
+            Dim og = og31.Single()
+            Assert.Equal({2650.0, 1760.0, 500.0}, {CDbl(og("AJ")), CDbl(og("AA")), CDbl(og("BC1"))})
+            Assert.Equal("Apports de l'exploitant", og("LIBBC1"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Le_parametrage_OG_par_defaut_remet_celui_de_la_base_de_reference()
+        Call New OleDb.OleDbCommand("update PARAMOG set CPTinclus = '850200' where Tableau = 'OG31' and Donnee = 'AZ1'", Params.iUtilisateur.Base).ExecuteNonQuery()
+        Dim compte = Function() OutilsBD.LireElement("select CPTinclus from PARAMOG where Tableau = 'OG31' and Donnee = 'AZ1'", Params.iUtilisateur.Base, Nothing)
+        Dim f As New frmTableauxOGParametrage
+        f.Show()
+        Try
+            ' l'onglet du tableau OG31
+            Zone(Of TabControl)(f, "TabControl1").SelectedIndex = 2
+            Dim bouton = Zone(Of Button)(f, "btnParamDefautOG31")
+            Dialogues.Pendant(Sub() bouton.PerformClick(), DialogResult.No)
+            Assert.Equal("850200", compte())
+            Dim messages = Dialogues.Pendant(Sub() bouton.PerformClick(), DialogResult.Yes, DialogResult.OK)
+            Assert.Equal(2, messages.Count)
+            Assert.Equal("850100", compte())
+            Assert.Equal(2, OutilsBD.CompterElements("select * from PARAMOG where Tableau = 'OG31'", Params.iUtilisateur.Base))
+            Assert.Equal("850100", Zone(Of ctrlListe)(f, "cAZ1").agValue)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub L_export_EDI_TDFC_ecrit_ses_cinq_fichiers_dans_le_dossier_de_l_utilisateur()
+        Dim f As New frmTableauxOG
+        f.Show()
+        Try
+            Zone(Of RadioButton)(f, "bro_ecr3").Checked = True
+            Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, "CtrlExportEDI"), "Button1").PerformClick())
+            Assert.Equal({Ressources.LireChaine("Msg000136", False)}, messages)
+        Finally
+            f.Close()
+        End Try
+        Dim fichier = Function(nom As String) File.ReadAllLines(Path.Combine(Programme.Dossier, "00", "EDI-TDFC_" & nom & "_2026.csv"), Text.Encoding.Default)
+        Assert.Contains("""DU"";""320,00""", fichier("OGBNC03"))
+        Assert.Contains("""AH"";""""", fichier("OGBNC02"))
+        Assert.Contains("""BC"";""500,00""", fichier("OGBNC04"))
+        Dim cumuls = fichier("BalanceDeClotureCumuls")
+        Assert.StartsWith("""TOTAL:""", cumuls.Last())
+        Assert.Equal(TableauxOG.EcrituresBalanceDeCloture.Rows.Count, fichier("BalanceDeClotureDetail").Length)
+    End Sub
+
+End Class
