@@ -49,6 +49,25 @@ Public Class DeclarationTests
         Return lus
     End Function
 
+    ''' <summary>Répond aux InputBox d'une action dans l'ordre (Nothing : la valeur proposée) ; rend les messages affichés.</summary>
+    Private Shared Function Repondre(ByVal Action As Action, ByVal ParamArray Reponses() As String) As List(Of String)
+        Dim aDonner As New Queue(Of String)(Reponses)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
+                                   Dim r = aDonner.Dequeue()
+                                   If r IsNot Nothing Then f.Controls.OfType(Of TextBox)().Single().Text = r
+                                   CType(f.AcceptButton, Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Return Dialogues.Pendant(Action)
+        Finally
+            t.Stop()
+        End Try
+    End Function
+
     Private Shared Function Lignes(ByVal lr As LocalReport) As List(Of DataRowView)
         Return CType(ListBindingHelper.GetList(lr.DataSources(0).Value), IList).Cast(Of DataRowView)().ToList()
     End Function
@@ -119,6 +138,50 @@ Public Class DeclarationTests
         Dim cumuls = fichier("BalanceDeClotureCumuls")
         Assert.StartsWith("""TOTAL:""", cumuls.Last())
         Assert.Equal(TableauxOG.EcrituresBalanceDeCloture.Rows.Count, fichier("BalanceDeClotureDetail").Length)
+    End Sub
+
+    <Fact>
+    Public Sub Le_FEC_attend_la_validation_du_brouillard_puis_ecrit_les_ecritures_de_l_exercice()
+        Dim principale As New frmMain
+        Dim exporter = Sub() GetType(frmMain).GetMethod("ExportationDesÉcrituresComptablesToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(principale, {Nothing, EventArgs.Empty})
+        Dim messages = Repondre(exporter)
+        Assert.Contains("non validées", messages.Single())
+
+        Call New OleDb.OleDbCommand("delete from agfbro", Params.iUtilisateur.Base).ExecuteNonQuery()
+        messages = Repondre(exporter, "123456789", Nothing)
+        Dim fec = Path.Combine(Programme.Dossier, "00", "123456789FEC20261231.txt")
+        Assert.Contains(fec.Replace("/", "\"), messages.Single().Replace("/", "\"))
+        ' en-tête, soldes d'ouverture de la caisse et de la banque, puis les cinq écritures validées numérotées à la suite
+        Dim lignes = File.ReadAllLines(fec, Text.Encoding.Default).Select(Function(l) l.Split(vbTab)).ToList()
+        Assert.Equal(8, lignes.Count)
+        Assert.Equal({"JournalCode", "JournalLib", "EcritureNum"}, lignes(0).Take(3))
+        Assert.Equal({"AN", "530000", "150,00"}, {lignes(1)(0), lignes(1)(4), lignes(1)(11)})
+        Assert.Equal({"D", "3", "20260102", "646000", "Cotisation URSSAF", "1250,00", "0,00"}, {lignes(3)(0), lignes(3)(2), lignes(3)(3), lignes(3)(4), lignes(3)(10), lignes(3)(11), lignes(3)(12)})
+        Assert.All(lignes, Sub(l) Assert.Equal(23, l.Length))
+        Assert.Contains("siren=123456789", File.ReadAllText(Path.Combine(Programme.Dossier, "00", "2035.ini")))
+        principale.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub La_balance_de_tresorerie_donne_soldes_balance_et_resultat_fiscal()
+        Dim f As New frmBalanceDeTresorerie
+        f.Show()
+        Try
+            Zone(Of RadioButton)(f, "bro_ecr2").Checked = True
+            Dim etat = Function(n As Integer) Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "CtrlPreviewPrint" & n).agRaisePreview()).Single()
+            ' soldes de fin : caisse 150 + 90 - 23,50 ; banque 2 500 + 665 - 2 516,40
+            Dim soldes = Lignes(etat(1))
+            Assert.Equal({216.5, 648.6}, soldes.Take(2).Select(Function(r) Math.Round(CDbl(r("fin")), 2)))
+            ' balance : l'apport personnel, la part privée du téléphone (20 % de 23,50), les honoraires
+            Dim balance = Lignes(etat(2))
+            Assert.Equal({500.0, 4.7, 280.0}, {"1511", "1000", "7000"}.Select(Function(c) Math.Round(CDbl(balance.Single(Function(r) r("ref") = c)("montant")), 2)))
+            ' résultat fiscal : 325 de recettes moins 2 535,20 de dépenses professionnelles
+            Dim resultat = etat(3)
+            Assert.Equal({2535.2, 325.0}, Lignes(resultat).Select(Function(r) Math.Round(CDbl(r("montant")), 2)))
+            Assert.Equal({"Déficit", " 2 210,20", "False"}, {"LIBBENDEF", "MTBENDEF", "BENEF"}.Select(Function(p) resultat.GetParameters()(p).Values(0)))
+        Finally
+            f.Close()
+        End Try
     End Sub
 
 End Class
