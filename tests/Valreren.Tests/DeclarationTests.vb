@@ -184,4 +184,64 @@ Public Class DeclarationTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub L_exportation_de_la_balance_ecrit_comptes_et_tresorerie()
+        Dim configuration = Params.iSysteme.ExecutableAg & ".config", avant = File.ReadAllText(configuration)
+        Dim f As New frmExportBalance
+        f.Show()
+        Try
+            ' le dossier proposé est celui de l'utilisateur, sous le nom de chaque fichier ; il est retenu pour la fois suivante
+            For Each b In {"cExportBC", "cExportBT"}
+                Assert.Single(Repondre(Sub() Zone(Of Button)(Zone(Of Control)(f, b), "Button1").PerformClick(), New String() {Nothing}))
+            Next
+            Assert.NotEqual("", Params.LireParametrePoste("CHEMIN_EXPORT_BALANCE_T", 0))
+        Finally
+            f.Close()
+            File.WriteAllText(configuration, avant)
+        End Try
+        ' brouillard compris (le choix de l'écran) : solde de début, mouvements et solde de fin, montants au point
+        Dim lire = Function(n As String) File.ReadAllLines(Path.Combine(Programme.Dossier, "00", n), Text.Encoding.Default).Select(Function(l) l.Split(vbTab)).ToList()
+        Dim comptes = lire("balancec.txt")
+        Assert.Equal({"""613200""", """Loyer et charges du cabinet""", "0.00", "0.00", "-850.00", "-850.00", ""}, comptes.Single(Function(l) l(0) = """613200"""))
+        Assert.Equal({"2650.00", "2650.00"}, {comptes.Last()(2), comptes.Last()(5)})
+        Dim tresorerie = lire("balancet.txt")
+        Assert.Equal({"""0""", """1""", """6""", """7"""}, tresorerie.Select(Function(l) l(0)))
+        Assert.Equal({"2500.00", "-1851.40", "648.60"}, {tresorerie(1)(2), tresorerie(1)(4), tresorerie(1)(5)})
+    End Sub
+
+    <Fact>
+    Public Sub L_analyse_annuelle_compare_l_exercice_a_l_archive_de_l_annee_precedente()
+        ' l'utilisateur de démonstration (le menu est fermé à l'utilisateur 0), avec l'exercice 2025 archivé
+        OutilsUtilisateur.CreerBaseUtilisateur(1)
+        Dim archive = Path.Combine(Programme.Dossier, "01", "2025")
+        Directory.CreateDirectory(archive)
+        File.Copy(Path.Combine(Programme.Dossier, "01", "valreren.mdb"), Path.Combine(archive, "valreren.mdb"), True)
+        Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Path.Combine(archive, "valreren.mdb"))
+            cn.Open()
+            Dim cmd As New OleDb.OleDbCommand("update AGFECR set DAT = ?, MTE = 1000 where CPT = '646000'", cn)
+            cmd.Parameters.AddWithValue("?", New Date(2025, 1, 2))
+            cmd.ExecuteNonQuery()
+        End Using
+        Try
+            Assert.True(Params.ChargerParametresUtilisateur(1))
+            Dim f As New frmEditionSelectionDates(frmEditionSelectionDates.eMode.AnalyseComptes, "rptTitre00010")
+            f.Show()
+            Dim lr As LocalReport
+            Try
+                lr = Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "CtrlPreviewPrint1").agRaisePreview()).Single()
+            Finally
+                f.Close()
+            End Try
+            ' les cotisations de 2025 (archive) et de 2026 (écritures et brouillard), leur évolution ; les honoraires de 2026 seuls
+            Dim comptes = Lignes(lr)
+            Dim cotisations = comptes.Single(Function(r) r("CODE") = "646000")
+            Assert.Equal({"1000", "1250", "25,00"}, {CStr(cotisations("MT1")), CStr(cotisations("MT2")), CStr(cotisations("RATIO"))})
+            Assert.Equal({0.0, 280.0}, {CDbl(comptes.Single(Function(r) r("CODE") = "700000")("MT1")), CDbl(comptes.Single(Function(r) r("CODE") = "700000")("MT2"))})
+            Assert.Equal("Exercices 2025 et 2026 - période du 01/01 au 31/12", lr.GetParameters()("TITRE2").Values(0))
+        Finally
+            Directory.Delete(archive, True)
+            Assert.True(Params.ChargerParametresUtilisateur(0))
+        End Try
+    End Sub
+
 End Class
