@@ -19,15 +19,24 @@ Public Class DeclarationTests
         Programme.RemettreBaseLivree()
     End Sub
 
-    Private Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
+    Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
         Return CType(f.Controls.Find(nom, True)(0), T)
+    End Function
+
+    ''' <summary>La première zone de texte d'un écran.</summary>
+    Private Shared Function Zone(ByVal c As Control) As TextBox
+        For Each e As Control In c.Controls
+            Dim t = If(TypeOf e Is TextBox, e, Zone(e))
+            If t IsNot Nothing Then Return t
+        Next
+        Return Nothing
     End Function
 
     ''' <summary>
     ''' Mène une action d'un écran ; les états qu'elle ouvre en modal sont lus puis fermés (rendus dans l'ordre), l'écran
     ''' de saisie du tableau OG24 est validé tel quel, les messages reçoivent Oui.
     ''' </summary>
-    Private Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
+    Friend Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
         Dim lus As New List(Of LocalReport)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
@@ -50,13 +59,13 @@ Public Class DeclarationTests
     End Function
 
     ''' <summary>Répond aux InputBox d'une action dans l'ordre (Nothing : la valeur proposée) ; rend les messages affichés.</summary>
-    Private Shared Function Repondre(ByVal Action As Action, ByVal ParamArray Reponses() As String) As List(Of String)
+    Friend Shared Function Repondre(ByVal Action As Action, ByVal ParamArray Reponses() As String) As List(Of String)
         Dim aDonner As New Queue(Of String)(Reponses)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
                                    Dim r = aDonner.Dequeue()
-                                   If r IsNot Nothing Then f.Controls.OfType(Of TextBox)().Single().Text = r
+                                   If r IsNot Nothing Then Zone(f).Text = r
                                    CType(f.AcceptButton, Button).PerformClick()
                                Next
                            End Sub
@@ -68,7 +77,7 @@ Public Class DeclarationTests
         End Try
     End Function
 
-    Private Shared Function Lignes(ByVal lr As LocalReport) As List(Of DataRowView)
+    Friend Shared Function Lignes(ByVal lr As LocalReport) As List(Of DataRowView)
         Return CType(ListBindingHelper.GetList(lr.DataSources(0).Value), IList).Cast(Of DataRowView)().ToList()
     End Function
 
