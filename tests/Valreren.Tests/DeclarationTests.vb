@@ -12,9 +12,12 @@ Imports Valreren.Skin1
 Public Class DeclarationTests
     Implements IDisposable
 
+    ' les fichiers du dossier de l'utilisateur 0 avant le test : ceux que le test écrit sont effacés à la fin
+    Private ReadOnly Avant As String() = Directory.GetFiles(Path.Combine(Programme.Dossier, "00"))
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Directory.GetFiles(Path.Combine(Programme.Dossier, "00"))
-            If Path.GetFileName(f) <> "valreren.mdb" Then File.Delete(f)
+        For Each f In Directory.GetFiles(Path.Combine(Programme.Dossier, "00")).Except(Avant)
+            File.Delete(f)
         Next
         Programme.RemettreBaseLivree()
     End Sub
@@ -64,6 +67,8 @@ Public Class DeclarationTests
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
+                                   ' une boîte de trop est fermée sans réponse
+                                   If aDonner.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
                                    Dim r = aDonner.Dequeue()
                                    If r IsNot Nothing Then Zone(f).Text = r
                                    CType(f.AcceptButton, Button).PerformClick()
@@ -77,6 +82,7 @@ Public Class DeclarationTests
         End Try
     End Function
 
+    ''' <summary>Les lignes que l'état a reçues.</summary>
     Friend Shared Function Lignes(ByVal lr As LocalReport) As List(Of DataRowView)
         Return CType(ListBindingHelper.GetList(lr.DataSources(0).Value), IList).Cast(Of DataRowView)().ToList()
     End Function
@@ -151,24 +157,24 @@ Public Class DeclarationTests
 
     <Fact>
     Public Sub Le_FEC_attend_la_validation_du_brouillard_puis_ecrit_les_ecritures_de_l_exercice()
-        Dim principale As New frmMain
-        Dim exporter = Sub() GetType(frmMain).GetMethod("ExportationDesÉcrituresComptablesToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(principale, {Nothing, EventArgs.Empty})
-        Dim messages = Repondre(exporter)
-        Assert.Contains("non validées", messages.Single())
+        Using principale As New frmMain
+            Dim exporter = Sub() GetType(frmMain).GetMethod("ExportationDesÉcrituresComptablesToolStripMenuItem_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(principale, {Nothing, EventArgs.Empty})
+            Dim messages = Repondre(exporter)
+            Assert.Contains("non validées", messages.Single())
 
-        Call New OleDb.OleDbCommand("delete from agfbro", Params.iUtilisateur.Base).ExecuteNonQuery()
-        messages = Repondre(exporter, "123456789", Nothing)
-        Dim fec = Path.Combine(Programme.Dossier, "00", "123456789FEC20261231.txt")
-        Assert.Contains(fec.Replace("/", "\"), messages.Single().Replace("/", "\"))
-        ' en-tête, soldes d'ouverture de la caisse et de la banque, puis les cinq écritures validées numérotées à la suite
-        Dim lignes = File.ReadAllLines(fec, Text.Encoding.Default).Select(Function(l) l.Split(vbTab)).ToList()
-        Assert.Equal(8, lignes.Count)
-        Assert.Equal({"JournalCode", "JournalLib", "EcritureNum"}, lignes(0).Take(3))
-        Assert.Equal({"AN", "530000", "150,00"}, {lignes(1)(0), lignes(1)(4), lignes(1)(11)})
-        Assert.Equal({"D", "3", "20260102", "646000", "Cotisation URSSAF", "1250,00", "0,00"}, {lignes(3)(0), lignes(3)(2), lignes(3)(3), lignes(3)(4), lignes(3)(10), lignes(3)(11), lignes(3)(12)})
-        Assert.All(lignes, Sub(l) Assert.Equal(23, l.Length))
-        Assert.Contains("siren=123456789", File.ReadAllText(Path.Combine(Programme.Dossier, "00", "2035.ini")))
-        principale.Dispose()
+            Call New OleDb.OleDbCommand("delete from agfbro", Params.iUtilisateur.Base).ExecuteNonQuery()
+            messages = Repondre(exporter, "123456789", Nothing)
+            Dim fec = Path.Combine(Programme.Dossier, "00", "123456789FEC20261231.txt")
+            Assert.Contains(fec.Replace("/", "\"), messages.Single().Replace("/", "\"))
+            ' en-tête, soldes d'ouverture de la caisse et de la banque, puis les cinq écritures validées numérotées à la suite
+            Dim lignes = File.ReadAllLines(fec, Text.Encoding.Default).Select(Function(l) l.Split(vbTab)).ToList()
+            Assert.Equal(8, lignes.Count)
+            Assert.Equal({"JournalCode", "JournalLib", "EcritureNum"}, lignes(0).Take(3))
+            Assert.Equal({"AN", "530000", "150,00"}, {lignes(1)(0), lignes(1)(4), lignes(1)(11)})
+            Assert.Equal({"D", "3", "20260102", "646000", "Cotisation URSSAF", "1250,00", "0,00"}, {lignes(3)(0), lignes(3)(2), lignes(3)(3), lignes(3)(4), lignes(3)(10), lignes(3)(11), lignes(3)(12)})
+            Assert.All(lignes, Sub(l) Assert.Equal(23, l.Length))
+            Assert.Contains("siren=123456789", File.ReadAllText(Path.Combine(Programme.Dossier, "00", "2035.ini")))
+        End Using
     End Sub
 
     <Fact>
@@ -249,7 +255,6 @@ Public Class DeclarationTests
             Assert.Equal("Exercices 2025 et 2026 - période du 01/01 au 31/12", lr.GetParameters()("TITRE2").Values(0))
         Finally
             Directory.Delete(archive, True)
-            Assert.True(Params.ChargerParametresUtilisateur(0))
         End Try
     End Sub
 

@@ -102,7 +102,10 @@ Public Class TablesTests
         Dim f As New frmLexique(450, "", frmLexique.eMode.Fichier, Nothing)
         f.Show()
         Try
-            Assert.Empty(DeclarationTests.Repondre(Sub() Zone(Of Button)(f, "ButtonNouveau").PerformClick(), "Ordonnance"))
+            Dim nouveau = Sub() Zone(Of Button)(f, "ButtonNouveau").PerformClick()
+            ' un mot déjà au lexique est refusé, quelle que soit sa casse
+            Assert.Equal({Ressources.LireChaine("ErrAjoutMC3", False)}, DeclarationTests.Repondre(nouveau, "loyer"))
+            Assert.Empty(DeclarationTests.Repondre(nouveau, "Ordonnance"))
             Assert.Equal(1, OutilsBD.CompterElements("select * from agflex where MOT = 'Ordonnance'", Params.iUtilisateur.Base))
             ' la liste rechargée montre le mot choisi, sous l'onglet de sa lettre
             Dim liste = Zone(Of DataGridView)(f, "liste")
