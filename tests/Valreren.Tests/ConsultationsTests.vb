@@ -70,13 +70,13 @@ Public Class ConsultationsTests
         Return CType(ListBindingHelper.GetList(d.Value), IList).Cast(Of DataRowView)().ToList()
     End Function
 
-    ''' <summary>Ouvre l'écran, mène le test puis le ferme.</summary>
+    ''' <summary>Ouvre l'écran, mène le test puis le ferme (un message à la fermeture ne bloque pas les tests).</summary>
     Friend Shared Sub Avec(Of T As Form)(ByVal Ecran As T, ByVal Test As Action(Of T))
         Ecran.Show()
         Try
             Test(Ecran)
         Finally
-            Ecran.Close()
+            Dialogues.Pendant(Sub() Ecran.Close())
         End Try
     End Sub
 
