@@ -70,32 +70,34 @@ Public Class RemisesTests
                  Appeler(f, "btnContinuer_agClick")
                  Dim s = Suite(Of frmTraitementTPSuite)()
                  Try
-                     ' le journal des actes sélectionnés, puis le règlement sans écriture de paiement
+                     ' le journal des actes sélectionnés, puis le relevé et l'écriture de paiement (choix par défaut)
                      Assert.Equal("Bernard Luc", Lignes(Apercu(s)).Single()("LIB"))
-                     Zone(Of RadioButton)(s, "rbGENN").Checked = True
                      For i = 1 To 3
                          Appeler(s, "ctrlPS_agBouton2Click")
                      Next
                      Saisir(Zone(Of Control)(s, "cRLV"), "31/01/2026")
-                     Assert.Empty(Dialogues.Pendant(Sub() Appeler(s, "ctrlValider_agClick")))
+                     Appeler(s, "ctrlValider_agClick")
                  Finally
                      s.Close()
                  End Try
+                 Dim paiement = Suite(Of frmSaisieDepensesRecettes)()
+                 Assert.Empty(Dialogues.Pendant(Sub() Appeler(paiement, "CtrlEnregistrerAnnuler1_agEnregistrerclick")))
              End Sub)
         Assert.Equal(0, Compter("select ID from AGFBRO where TIE = 'CPAM'"))
         Assert.Equal(New Date(2026, 1, 31), OutilsBD.LireTable("select RLV from AGFECR where TIE = 'CPAM' and LIB = 'Bernard Luc'", Params.iUtilisateur.Base).Rows(0)("RLV"))
+        Assert.Equal(1, Compter("select ID from AGFBRO where TYP = 'R' and LIB = 'CPAM' and MTE = 30 and DAT = #01/31/2026# and CPT = '" & Params.iCompta.DefCompteRecette & "'"))
     End Sub
 
     <Fact>
     Public Sub NOEMIE_apparie_l_acte_attendu_et_son_paiement_et_les_passe_au_releve()
-        ' le paiement du relevé NOEMIE n° RSP00000042 de l'acte de Bernard Luc du 08/01/2026
-        Dim cmd As New OleDb.OleDbCommand("insert into AGFBRO (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, ACT, TIE, MON, FLA, REF) values (?, '90', '9', -30, 100, 'Bernard Luc (RSP00000042)', 'A', '900000', 'REG', 'CPAM', '2', '', '')", Params.iUtilisateur.Base)
+        ' le paiement du relevé NOEMIE n° RSP00042 de l'acte de Bernard Luc du 08/01/2026
+        Dim cmd As New OleDb.OleDbCommand("insert into AGFBRO (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, ACT, TIE, MON, FLA, REF) values (?, '90', '9', -30, 100, 'Bernard Luc (RSP00042)', 'A', '900000', 'REG', 'CPAM', '2', '', '')", Params.iUtilisateur.Base)
         cmd.Parameters.AddWithValue("?", New Date(2026, 1, 8))
         cmd.ExecuteNonQuery()
         Avec(New frmTraitementNoemie,
              Sub(f)
                  Appeler(f, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
-                 Assert.Equal("RSP00000", Zone(Of ComboBox)(f, "cbRSP").Text)
+                 Assert.Equal("RSP00042", Zone(Of ComboBox)(f, "cbRSP").Text)
                  ' l'acte et son paiement se compensent : tous deux présélectionnés
                  Dim t As DataTable = Champ(f, "m_tablerecherche")
                  Assert.Equal(2, t.Rows.Cast(Of DataRow).Count(Function(r) CStr(r("FLA")) = Params.iCompta.CaractereSelection))
