@@ -7,9 +7,20 @@ Imports Valreren.Skin1
 ''' <summary>
 ''' Les écrans de contrôle et de consultation ouverts comme le menu les ouvre, sur le jeu d'essai de l'utilisateur 0 :
 ''' interrogation, recherche, éditions de contrôle, journaux et livres, consultation des écritures comptabilisées.
+''' Les écrans gardent leurs colonnes dans la base de l'utilisateur : chaque test part de la base livrée et la remet en
+''' place à la fin.
 ''' </summary>
 <Collection("Programme")>
 Public Class ConsultationsTests
+    Implements IDisposable
+
+    Public Sub New()
+        Programme.RemettreBaseLivree()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Programme.RemettreBaseLivree()
+    End Sub
 
     ''' <summary>Un contrôle de l'écran, par son nom.</summary>
     Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal Nom As String) As T

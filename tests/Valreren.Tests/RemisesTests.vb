@@ -31,6 +31,7 @@ Public Class RemisesTests
     Public Sub La_remise_des_cheques_sort_les_pieces_du_brouillard_et_passe_retrait_et_depot()
         Avec(New frmRemiseEnBanque,
              Sub(f)
+                 ' la recherche que l'ouverture lance, puis celle de la date de remise
                  Appeler(f, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
                  Saisir(Zone(Of Control)(f, "cDAT"), "10/01/2026")
                  Appeler(f, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
@@ -119,18 +120,18 @@ Public Class RemisesTests
     End Sub
 
     <Fact>
-    Public Sub La_validation_du_brouillard_passe_depenses_recettes_et_actes_sans_tiers()
+    Public Sub La_validation_du_brouillard_passe_depenses_recettes_actes_sans_tiers_cheques_et_cartes()
         Avec(New frmValidationEcritures,
              Sub(f)
-                 For Each c In {"DEP", "REC"}
+                 For Each c In {"DEP", "REC", "CHEQ", "CB"}
                      Zone(Of CheckBox)(f, "cb" & c).Checked = True
                      Saisir(Zone(Of Control)(f, "c" & c), "31/01/2026")
                  Next
                  Assert.Equal({Ressources.LireChaine("Msg000057", False)}, Dialogues.Pendant(Sub() Appeler(f, "ctrlValider_agClick")))
              End Sub)
-        ' restent au brouillard le chèque et la carte à remettre, et l'acte en tiers payant
-        Assert.Equal({6, 7, 8}, OutilsBD.LireTable("select ID from AGFBRO order by ID", Params.iUtilisateur.Base).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID"))).ToArray())
-        Assert.Equal(10, Compter("select ID from AGFECR"))
+        ' seul reste au brouillard l'acte en tiers payant
+        Assert.Equal(8, CInt(OutilsBD.LireTable("select ID from AGFBRO", Params.iUtilisateur.Base).Rows.Cast(Of DataRow).Single()("ID")))
+        Assert.Equal(12, Compter("select ID from AGFECR"))
         Assert.Equal(1, Compter("select ID from AGFECR where LIB = 'Loyer du cabinet - janvier' and MTE = 850 and CPT = '613200'"))
     End Sub
 
