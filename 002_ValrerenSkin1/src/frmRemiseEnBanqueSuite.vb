@@ -138,9 +138,9 @@ Public Class frmRemiseEnBanqueSuite
     Private Sub PreparerEcran()
 
         ' Only one panel is visible at a time, so all three are stacked at pnl1's position and the
-        ' form is shrunk to fit one.
-        Width = 483
-        Height = 309
+        ' form is shrunk to fit one, in the scale the panels were laid out in (Mono enlarges them to its font).
+        Width = 483 * pnl1.Width \ 453
+        Height = 309 * pnl1.Height \ 176
 
         pnl2.Location = pnl1.Location
         pnl3.Location = pnl1.Location
