@@ -84,8 +84,7 @@ Public Class FenetrePrincipaleTests
             Dim Saisir = Function(Mots As String()) New Dictionary(Of String, Action(Of Form)) From {
                 {"frmMotDePasse", Sub(f)
                                       For Each Mot In Mots
-                                          FenetrePrincipale.Zone(f, "TextBox1").Text = Mot
-                                          GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(FenetrePrincipale.Zone(f, "TextBox1"), {New KeyEventArgs(Keys.Enter)})
+                                          FenetrePrincipale.Valider(FenetrePrincipale.Zone(f, "TextBox1"), Mot)
                                       Next
                                   End Sub}}
             Dim Messages = w.Pendant(AddressOf w.Menu("BalanceDetrésorerieToolStripMenuItem").PerformClick, Saisir({"FAUX", "AUTRE", "ENCORE"}))
@@ -157,22 +156,37 @@ Friend Class FenetrePrincipale
     ''' chargement ; les boîtes de message sont fermées par Dialogues, qui rend leur texte.
     ''' </summary>
     Public Function Pendant(ByVal Action As Action, ByVal Reponses As Dictionary(Of String, Action(Of Form)), ParamArray Boites() As DialogResult) As List(Of String)
-        Dim Vus As New HashSet(Of Form), Erreurs As New List(Of String)
-        ' un écran sans réponse prévue, ou dont la réponse échoue, est abandonné (Abort) : le test échoue sans attendre
+        Dim Vus As New HashSet(Of Form), Repondus As New Dictionary(Of Form, Date), Erreurs As New List(Of String)
+        ' un écran sans réponse prévue, dont la réponse échoue ou qui reste ouvert deux secondes après elle est
+        ' abandonné (Abort) : le test échoue sans attendre
+        Dim Abandonner = Sub(f As Form, Motif As String)
+                             Erreurs.Add(f.GetType().Name & " : " & Motif)
+                             f.DialogResult = DialogResult.Abort
+                         End Sub
         Dim Repondre = Sub(f As Form)
+                           ' l'écran s'affiche avant la fin de son Load, qui peut traiter les messages (DoEvents) : tant que
+                           ' son code est en cours, la réponse attend le passage suivant du minuteur
+                           If New StackTrace().GetFrames().Any(Function(x) x.GetMethod()?.DeclaringType Is f.GetType()) Then
+                               Vus.Remove(f)
+                               Return
+                           End If
+                           Ecrans.Add(f.GetType().Name)
                            Try
                                Reponses(f.GetType().Name)(f)
+                               Repondus(f) = Now
                            Catch ex As Exception
-                               Erreurs.Add(f.GetType().Name & " : " & ex.Message)
-                               f.DialogResult = DialogResult.Abort
+                               Abandonner(f, ex.Message)
                            End Try
                        End Sub
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible And x.Modal And Not Vus.Contains(x) And x.GetType().Name <> "MessageBoxForm").ToList()
                                    Vus.Add(f)
-                                   Ecrans.Add(f.GetType().Name)
                                    f.BeginInvoke(Repondre, f)
+                               Next
+                               For Each f In Repondus.Keys.Where(Function(x) x.Visible And Now > Repondus(x).AddSeconds(2)).ToList()
+                                   Repondus.Remove(f)
+                                   Abandonner(f, "resté ouvert")
                                Next
                            End Sub
         t.Start()
@@ -212,6 +226,12 @@ Friend Class FenetrePrincipale
         Dim c As Control = Zone(f, Nom)
         If Not TypeOf c Is Button Then c = c.Controls.Find("Button1", True)(0)
         DirectCast(c, Button).PerformClick()
+    End Sub
+
+    ''' <summary>Tape un texte dans la zone puis la touche Entrée.</summary>
+    Public Shared Sub Valider(ByVal c As Control, ByVal Texte As String)
+        c.Text = Texte
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New KeyEventArgs(Keys.Enter)})
     End Sub
 
     Public Shared Sub ChoisirUtilisateur(ByVal f As Form, ByVal Utilisateur As String)
