@@ -71,6 +71,7 @@ Public Class SystemeTests
                 Assert.Contains("01 - Démonstration", Messages(0))
                 Assert.Equal(Ressources.LireChaine("Err00082"), Messages(1))
                 Assert.Equal(Avant, File.ReadAllBytes(Params.iUtilisateur.CheminBase))
+                ' et la base de l'utilisateur reste ouverte
                 Assert.Equal(8, Compter("select * from agfbro"))
             End Using
         Finally
@@ -85,6 +86,7 @@ Public Class SystemeTests
             w.Pendant(AddressOf w.Menu("TélémaintenanceToolStripMenuItem").PerformClick, New Dictionary(Of String, Action(Of Form)) From {
                 {"frmMaintenance", Sub(f)
                                        Dim Code = FenetrePrincipale.Zone(f, "TextBox1")
+                                       ' un code faux est effacé (l'utilisateur 0 n'affiche pas les messages d'erreur) et l'écran attend le suivant
                                        FenetrePrincipale.Valider(Code, "0000")
                                        Refuse = f.Visible And Code.Text = "" And DirectCast(f, frmMaintenance).agResultat = frmMaintenance.eResult.CodeInvalide
                                        ' le technicien calcule le code de la date et de l'heure affichées dans le titre :
