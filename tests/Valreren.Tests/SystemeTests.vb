@@ -94,7 +94,14 @@ Public Class SystemeTests
                                        Dim h = Date.ParseExact(f.Text.Substring(f.Text.Length - 19), "dd/MM/yyyy HH:mm:ss", Nothing)
                                        FenetrePrincipale.Valider(Code, Format(h.Day * h.Second + h.Month * h.Minute + (h.Year Mod 100) * h.Hour + 1234, "0000"))
                                    End Sub},
-                {"frmMaintenanceModifTable", Sub(f) f.Close()}})
+                {"frmMaintenanceModifTable", Sub(f)
+                                                 ' fermé une fois sa liste des tables chargée (son minuteur de chargement ne reste pas armé)
+                                                 Dim Tables = DirectCast(FenetrePrincipale.Zone(f, "cbTable"), ComboBox)
+                                                 Do While Tables.Items.Count = 0
+                                                     Application.DoEvents()
+                                                 Loop
+                                                 f.Close()
+                                             End Sub}})
             Assert.True(Refuse)
             Assert.Equal({"frmMaintenance", "frmMaintenanceModifTable"}, w.Ecrans.Skip(3))
         End Using
