@@ -69,6 +69,20 @@ Public Class FenetrePrincipaleTests
     End Sub
 
     <Fact>
+    Public Sub Les_menus_reviennent_a_la_fermeture_de_la_fenetre_de_test()
+        Using w As New FenetrePrincipale("00")
+            w.Menu("FenêtreDeTestToolStripMenuItem").PerformClick()
+            Application.DoEvents()
+            Assert.False(w.Menu("TablesToolStripMenuItem").Enabled)
+            w.Main.MdiChildren.OfType(Of Test)().Single().Close()
+            Application.DoEvents()
+            Assert.True(w.Menu("TablesToolStripMenuItem").Enabled)
+            ' le menu Développement, rouvert à la fermeture, est refermé avant la fenêtre principale
+            w.Menu("DéveloppementToolStripMenuItem").HideDropDown()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub L_index_de_l_aide_absent_donne_le_message_du_programme()
         Using w As New FenetrePrincipale("00")
             Assert.False(File.Exists(Params.iSysteme.FichierAide))
