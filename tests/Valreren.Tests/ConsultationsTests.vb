@@ -50,20 +50,14 @@ Public Class ConsultationsTests
     ''' notées et fermées (Dialogues).
     ''' </summary>
     Friend Shared Function Modale(ByVal Action As Action, ByVal Lire As Action(Of Form)) As List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
-                                   t.Stop()
-                                   Lire(f)
-                                   f.DialogResult = DialogResult.Cancel
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return Dialogues.Pendant(Action)
-        Finally
-            t.Stop()
-        End Try
+        Dim lue = False
+        Return Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
+                                                                       ' la première fenêtre seulement
+                                                                       If lue Then Return
+                                                                       lue = True
+                                                                       Lire(f)
+                                                                       f.DialogResult = DialogResult.Cancel
+                                                                   End Sub))
     End Function
 
     ''' <summary>Lance l'aperçu de l'écran (son bouton Aperçu) et rend ce que l'état a donné au viewer.</summary>

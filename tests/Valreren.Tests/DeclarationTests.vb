@@ -41,45 +41,27 @@ Public Class DeclarationTests
     ''' </summary>
     Friend Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
         Dim lus As New List(Of LocalReport)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
-                                   If rv IsNot Nothing Then
-                                       lus.Add(rv.LocalReport) : f.DialogResult = DialogResult.Cancel
-                                   ElseIf TypeOf f Is frmTableauOG24Affichage Then
-                                       Zone(Of Button)(Zone(Of Control)(f, "btnContinuer"), "Button1").PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Dialogues.Pendant(Action)
-        Finally
-            t.Stop()
-        End Try
+        Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
+                                                               Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
+                                                               If rv IsNot Nothing Then
+                                                                   lus.Add(rv.LocalReport) : f.DialogResult = DialogResult.Cancel
+                                                               ElseIf TypeOf f Is frmTableauOG24Affichage Then
+                                                                   Zone(Of Button)(Zone(Of Control)(f, "btnContinuer"), "Button1").PerformClick()
+                                                               End If
+                                                           End Sub))
         Return lus
     End Function
 
     ''' <summary>Répond aux InputBox d'une action dans l'ordre (Nothing : la valeur proposée) ; rend les messages affichés.</summary>
     Friend Shared Function Repondre(ByVal Action As Action, ByVal ParamArray Reponses() As String) As List(Of String)
         Dim aDonner As New Queue(Of String)(Reponses)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
-                                   ' une boîte de trop est fermée sans réponse
-                                   If aDonner.Count = 0 Then f.DialogResult = DialogResult.Cancel : Continue For
-                                   Dim r = aDonner.Dequeue()
-                                   If r IsNot Nothing Then Zone(f).Text = r
-                                   CType(f.AcceptButton, Button).PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Return Dialogues.Pendant(Action)
-        Finally
-            t.Stop()
-        End Try
+        Return Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
+                                                                      ' une boîte de trop est fermée sans réponse
+                                                                      If aDonner.Count = 0 Then f.DialogResult = DialogResult.Cancel : Return
+                                                                      Dim r = aDonner.Dequeue()
+                                                                      If r IsNot Nothing Then Zone(f).Text = r
+                                                                      CType(f.AcceptButton, Button).PerformClick()
+                                                                  End Sub))
     End Function
 
     ''' <summary>Les lignes que l'état a reçues.</summary>

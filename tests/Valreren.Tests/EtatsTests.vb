@@ -22,18 +22,13 @@ Public Class EtatsTests
     Private Shared Function Apercu(ByVal Ecran As Form) As LocalReport
         Dim lr As LocalReport = Nothing
         Ecran.Show()
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+        Try
+            Dialogues.Fenetres(Sub() Controle(Of ctrlPreviewPrint)(Ecran).agRaisePreview(),
+                               Sub(f)
                                    Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
                                    If rv IsNot Nothing Then lr = rv.LocalReport : f.DialogResult = DialogResult.Cancel
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Controle(Of ctrlPreviewPrint)(Ecran).agRaisePreview()
+                               End Sub)
         Finally
-            t.Stop()
             Ecran.Close()
         End Try
         Return lr

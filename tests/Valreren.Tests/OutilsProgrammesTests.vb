@@ -182,19 +182,12 @@ Public Class OutilsProgrammesTests
         Dim m As New frmMain
         Dim saisir = Function(Reponse As String)
                          ' la boîte de saisie (une forme avec une zone de texte) reçoit la réponse et se valide
-                         Dim t As New Timer With {.Interval = 50}
-                         AddHandler t.Tick, Sub()
-                                                For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Controls.OfType(Of TextBox).Any()).ToList()
-                                                    If Reponse IsNot Nothing Then b.Controls.OfType(Of TextBox).Single().Text = Reponse
-                                                    CType(b.AcceptButton, Button).PerformClick()
-                                                Next
-                                            End Sub
-                         t.Start()
-                         Try
-                             Return Dialogues.Pendant(Sub() Menu(m, "CalculerUneDateEnFonctionDuNDeVersionToolStripMenuItem").PerformClick())
-                         Finally
-                             t.Stop()
-                         End Try
+                         Return Dialogues.Pendant(Sub() Dialogues.Fenetres(Sub() Menu(m, "CalculerUneDateEnFonctionDuNDeVersionToolStripMenuItem").PerformClick(),
+                                                                           Sub(b)
+                                                                               If Not b.Controls.OfType(Of TextBox).Any() Then Return
+                                                                               If Reponse IsNot Nothing Then b.Controls.OfType(Of TextBox).Single().Text = Reponse
+                                                                               CType(b.AcceptButton, Button).PerformClick()
+                                                                           End Sub))
                      End Function
         ' 9 511 jours après le 01/01/2000, et 3 600 pas de deux secondes
         Assert.Equal({"Date de la version [9511.3600] : 15/01/2026 02:00:00"}, saisir("7.3.9511.3600"))
@@ -212,34 +205,29 @@ Public Class OutilsProgrammesTests
         ' les états ouverts (en modal) et leur mode ; l'aperçu est fermé aussitôt, l'état à imprimer se ferme
         ' après la boîte d'impression (annulée) ou le message qui dit l'absence d'imprimante
         Dim etats As New List(Of Form), modes As New List(Of String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each e In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
-                                   Dim mode = e.GetType().GetField("m_ModeImpression", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   If mode IsNot Nothing And Not etats.Contains(e) Then
-                                       etats.Add(e)
-                                       modes.Add(mode.GetValue(e).ToString())
-                                   End If
-                                   If mode Is Nothing OrElse mode.GetValue(e) = OutilsReport.eModeImpression.Apercu Then e.DialogResult = DialogResult.Cancel
-                               Next
-                           End Sub
+        Dim Traiter = Sub(e As Form)
+                          Dim mode = e.GetType().GetField("m_ModeImpression", BindingFlags.NonPublic Or BindingFlags.Instance)
+                          If mode IsNot Nothing And Not etats.Contains(e) Then
+                              etats.Add(e)
+                              modes.Add(mode.GetValue(e).ToString())
+                          End If
+                          If mode Is Nothing OrElse mode.GetValue(e) = OutilsReport.eModeImpression.Apercu Then e.DialogResult = DialogResult.Cancel
+                      End Sub
         ' une touche comme Windows Forms la traite, venue de l'écran
         Dim touche = Sub(k As Keys) GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Message.Create(f.Handle, &H100, New IntPtr(CInt(k)), IntPtr.Zero), k})
-        t.Start()
         Try
-            Dialogues.Pendant(Sub()
-                                  For Each k In {Keys.Control Or Keys.P, Keys.F6, Keys.Control Or Keys.I, Keys.F7}
-                                      touche(k)
-                                  Next
-                              End Sub)
+            Dialogues.Pendant(Sub() Dialogues.Fenetres(Sub()
+                                                           For Each k In {Keys.Control Or Keys.P, Keys.F6, Keys.Control Or Keys.I, Keys.F7}
+                                                               touche(k)
+                                                           Next
+                                                       End Sub, Traiter))
             Assert.Equal({"Apercu", "Apercu", "Impression", "Impression"}, modes)
             ' dates inversées : les boutons sont éteints, les touches ne font rien
             ParametresTests.Zone(Of ctrlDate)(f, "DateDeb").agDateValue = New Date(Params.iUtilisateur.ExerciceEC + 1, 1, 1)
             f.GetType().GetMethod("VerifierSaisie", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
-            touche(Keys.F6)
+            Dialogues.Fenetres(Sub() touche(Keys.F6), Traiter)
             Assert.Equal(4, modes.Count)
         Finally
-            t.Stop()
             f.Close()
         End Try
     End Sub

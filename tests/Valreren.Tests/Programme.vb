@@ -87,4 +87,23 @@ Public Class Dialogues
         End Try
         Return Messages
     End Function
+
+    ''' <summary>
+    ''' Mène une action ; chaque fenêtre modale qu'elle ouvre, hors boîtes de message (voir Pendant), est donnée à Traiter
+    ''' à chaque passage du minuteur tant qu'elle reste ouverte : Traiter la lit, y répond ou la ferme.
+    ''' </summary>
+    Public Shared Sub Fenetres(ByVal Action As Action, ByVal Traiter As Action(Of Form))
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
+                                   Traiter(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Action()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
 End Class

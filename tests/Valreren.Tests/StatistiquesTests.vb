@@ -16,19 +16,10 @@ Public Class StatistiquesTests
     ''' <summary>Fait l'action ; la fenêtre modale qu'elle ouvre (un état, les totaux) est lue par Lire puis fermée.</summary>
     Private Shared Function Modale(Of R)(ByVal Action As Action, ByVal Lire As Func(Of Form, R)) As R
         Dim lu As R = Nothing
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.GetType().Name <> "MessageBoxForm").ToList()
-                                   lu = Lire(f)
-                                   f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Action()
-        Finally
-            t.Stop()
-        End Try
+        Dialogues.Fenetres(Action, Sub(f)
+                                       lu = Lire(f)
+                                       f.Close()
+                                   End Sub)
         Return lu
     End Function
 
