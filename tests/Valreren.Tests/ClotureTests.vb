@@ -26,17 +26,17 @@ Public Class ClotureTests
     Public Sub La_cloture_reporte_les_soldes_et_ouvre_l_exercice_suivant()
         Dim f As New frmCloture
         f.Show()
-        Dim suivant = ParametresTests.Zone(Of Button)(f, "btnSuiv")
+        Dim suivant = Zone(Of Button)(f, "btnSuiv")
         suivant.PerformClick()
         For i As Integer = 1 To 5
-            ParametresTests.Zone(Of RadioButton)(f, "rb" & i & "o").PerformClick()
+            Zone(Of RadioButton)(f, "rb" & i & "o").PerformClick()
         Next
-        Do While Not ParametresTests.Zone(Of Button)(f, "btnCloture").Visible
+        Do While Not Zone(Of Button)(f, "btnCloture").Visible
             suivant.PerformClick()
         Loop
-        ParametresTests.Zone(Of RadioButton)(f, "rbbakn").PerformClick()
+        Zone(Of RadioButton)(f, "rbbakn").PerformClick()
         ' confirmation de la clôture : Oui ; impression du journal de clôture : Non
-        Dim messages = Dialogues.Pendant(Sub() ParametresTests.Zone(Of Button)(f, "btnCloture").PerformClick(), DialogResult.Yes, DialogResult.No)
+        Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(f, "btnCloture").PerformClick(), DialogResult.Yes, DialogResult.No)
         Assert.Equal(2, messages.Count)
 
         ' exercice suivant ; soldes de trésorerie : caisse 150 + 60, banque 2500 - 1250 - 320 + 500 + 120

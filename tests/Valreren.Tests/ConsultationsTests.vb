@@ -22,11 +22,6 @@ Public Class ConsultationsTests
         Programme.RemettreBaseLivree()
     End Sub
 
-    ''' <summary>Un contrôle de l'écran, par son nom.</summary>
-    Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal Nom As String) As T
-        Return DirectCast(f.Controls.Find(Nom, True)(0), T)
-    End Function
-
     ''' <summary>Un champ privé de l'écran (variable ou composant WithEvents).</summary>
     Friend Shared Function Champ(ByVal f As Object, ByVal Nom As String) As Object
         Dim p = f.GetType().GetProperty(Nom, BindingFlags.NonPublic Or BindingFlags.Instance)

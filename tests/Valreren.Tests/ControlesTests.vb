@@ -8,10 +8,6 @@ Imports Valreren.Skin1
 <Collection("Programme")>
 Public Class ControlesTests
 
-    Private Shared Function Trouver(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
-        Return DirectCast(f.Controls.Find(nom, True)(0), T)
-    End Function
-
     ''' <summary>Tape un texte dans la zone du contrôle et termine la saisie ; rend le message d'erreur émis.</summary>
     Private Shared Function Saisir(ByVal c As OutilsEcran.IControleAg, ByVal texte As String) As String
         Dim message As String = Nothing
@@ -25,7 +21,7 @@ Public Class ControlesTests
 
     ''' <summary>Clique le bouton d'un ctrlBoutonEncadre (ou le bouton lui-même).</summary>
     Private Shared Sub Cliquer(ByVal f As Control, ByVal nom As String)
-        Dim c As Control = Trouver(Of Control)(f, nom)
+        Dim c As Control = Zone(Of Control)(f, nom)
         If Not TypeOf c Is Button Then c = c.Controls.Find("Button1", True)(0)
         DirectCast(c, Button).PerformClick()
     End Sub
@@ -39,8 +35,8 @@ Public Class ControlesTests
         Dim f As New frmValidationEcritures
         f.Show()
         Try
-            Trouver(Of CheckBox)(f, "cbDEP").Checked = True
-            Dim cDEP = Trouver(Of ctrlDate)(f, "cDEP")
+            Zone(Of CheckBox)(f, "cbDEP").Checked = True
+            Dim cDEP = Zone(Of ctrlDate)(f, "cDEP")
             Assert.Equal(Chaine("ErrDateMin"), Saisir(cDEP, "31/12/" & (Params.iUtilisateur.ExerciceEC - 1)))
             Dim messages = Dialogues.Pendant(Sub() Cliquer(f, "ctrlContinuer"))
             Assert.Equal({Chaine("Err00004")}, messages)
@@ -93,7 +89,7 @@ Public Class ControlesTests
         Dim f As New frmJournalEcrituresParRubriques(frmJournalEcrituresParRubriques.eMode.Brouillard)
         f.Show()
         Try
-            Dim cRUB1 = Trouver(Of ctrlListe)(f, "cRUB1")
+            Dim cRUB1 = Zone(Of ctrlListe)(f, "cRUB1")
             Assert.Equal(Chaine("ErrChampObligatoire"), Saisir(cRUB1, ""))
             ' "04" est une ligne de total (CLE 'SIG'), exclue par la sélection de l'écran.
             Assert.Equal(Chaine("ErrCodeInconnu"), Saisir(cRUB1, "04"))

@@ -22,14 +22,10 @@ Public Class DeclarationTests
         Programme.RemettreBaseLivree()
     End Sub
 
-    Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
-        Return CType(f.Controls.Find(nom, True)(0), T)
-    End Function
-
     ''' <summary>La première zone de texte d'un écran.</summary>
-    Private Shared Function Zone(ByVal c As Control) As TextBox
+    Private Shared Function ZoneDeTexte(ByVal c As Control) As TextBox
         For Each e As Control In c.Controls
-            Dim t = If(TypeOf e Is TextBox, e, Zone(e))
+            Dim t = If(TypeOf e Is TextBox, e, ZoneDeTexte(e))
             If t IsNot Nothing Then Return t
         Next
         Return Nothing
@@ -59,7 +55,7 @@ Public Class DeclarationTests
                                                                       ' une boîte de trop est fermée sans réponse
                                                                       If aDonner.Count = 0 Then f.DialogResult = DialogResult.Cancel : Return
                                                                       Dim r = aDonner.Dequeue()
-                                                                      If r IsNot Nothing Then Zone(f).Text = r
+                                                                      If r IsNot Nothing Then ZoneDeTexte(f).Text = r
                                                                       CType(f.AcceptButton, Button).PerformClick()
                                                                   End Sub))
     End Function

@@ -129,7 +129,7 @@ Public Class OutilsProgrammesTests
             Params.iSysteme.MainForm = m
             recherche.Show()
             ' la zone de saisie d'un contrôle de l'écran
-            Dim zone = ParametresTests.Zone(Of TextBox)(ParametresTests.Zone(Of ctrlSaisie)(recherche, "cLIB"), "Saisie")
+            Dim zone = Ecrans.Zone(Of TextBox)(Ecrans.Zone(Of ctrlSaisie)(recherche, "cLIB"), "Saisie")
             zone.Text = "Martin Paul"
             zone.Focus()
             zone.Select(0, 7)
@@ -142,7 +142,7 @@ Public Class OutilsProgrammesTests
             Assert.Equal("PaulMartin ", zone.Text)
             ' d'une grille on copie les cellules choisies
             brouillard.Show()
-            Dim grille = ParametresTests.Zone(Of DataGridView)(brouillard, "dg")
+            Dim grille = Ecrans.Zone(Of DataGridView)(brouillard, "dg")
             brouillard.ActiveControl = grille
             grille.ClearSelection()
             grille.Rows(0).Cells(1).Selected = True
@@ -161,7 +161,7 @@ Public Class OutilsProgrammesTests
         Dim m = FenetrePrincipale()
         Dim f As New frmBrouillardDepenses(OutilsCompta.eEcritures.Brouillard) With {.MdiParent = m}
         f.Show()
-        Dim grille = ParametresTests.Zone(Of DataGridView)(f, "dg")
+        Dim grille = Zone(Of DataGridView)(f, "dg")
         Dim largeurs = Function() CStr(Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "ECR", grille.Parent.Name & "_ColWidth", Params.TypeParametre.Texte))
         Dim cliquer = Function(Nom As String) Dialogues.Pendant(Sub() Menu(m, Nom).PerformClick())
         grille.Columns(1).Width = 123
@@ -223,7 +223,7 @@ Public Class OutilsProgrammesTests
                                                        End Sub, Traiter))
             Assert.Equal({"Apercu", "Apercu", "Impression", "Impression"}, modes)
             ' dates inversées : les boutons sont éteints, les touches ne font rien
-            ParametresTests.Zone(Of ctrlDate)(f, "DateDeb").agDateValue = New Date(Params.iUtilisateur.ExerciceEC + 1, 1, 1)
+            Zone(Of ctrlDate)(f, "DateDeb").agDateValue = New Date(Params.iUtilisateur.ExerciceEC + 1, 1, 1)
             f.GetType().GetMethod("VerifierSaisie", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
             Dialogues.Fenetres(Sub() touche(Keys.F6), Traiter)
             Assert.Equal(4, modes.Count)
@@ -240,7 +240,7 @@ Public Class OutilsProgrammesTests
         Dim infobulles = Function(e As Form) CType(e.GetType().GetProperty("ToolTip1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(e), ToolTip).Active
         Try
             Assert.Equal(avant, infobulles(f))
-            ParametresTests.Zone(Of Button)(f, "btnTooltip").PerformClick()
+            Zone(Of Button)(f, "btnTooltip").PerformClick()
             Assert.Equal(Not avant, Params.iEcran.ToolTips)
             Assert.Equal(Not avant, infobulles(f))
             Dim suivant As New frmEditionSelectionDates(frmEditionSelectionDates.eMode.ControleRecettes, "rptLib00004")

@@ -20,10 +20,6 @@ Public Class ParametresTests
         Programme.RemettreBaseLivree()
     End Sub
 
-    Friend Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
-        Return CType(f.Controls.Find(nom, True)(0), T)
-    End Function
-
     ''' <summary>Ouvre l'écran, applique les changements et clique sur OK ; rend les messages affichés.</summary>
     Private Shared Function Enregistrer(ByVal changer As Action(Of frmParametres)) As List(Of String)
         Dim f As New frmParametres

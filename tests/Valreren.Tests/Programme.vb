@@ -107,3 +107,11 @@ Public Class Dialogues
         End Try
     End Sub
 End Class
+
+''' <summary>Les contrôles des écrans, pour tous les tests.</summary>
+Friend Module Ecrans
+    ''' <summary>Un contrôle de l'écran (à toute profondeur), par son nom.</summary>
+    Friend Function Zone(Of T As Control)(ByVal f As Control, ByVal Nom As String) As T
+        Return DirectCast(f.Controls.Find(Nom, True)(0), T)
+    End Function
+End Module

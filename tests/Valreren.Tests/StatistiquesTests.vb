@@ -9,10 +9,6 @@ Imports Valreren.Skin1
 <Collection("Programme")>
 Public Class StatistiquesTests
 
-    Private Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
-        Return DirectCast(f.Controls.Find(nom, True)(0), T)
-    End Function
-
     ''' <summary>Fait l'action ; la fenêtre modale qu'elle ouvre (un état, les totaux) est lue par Lire puis fermée.</summary>
     Private Shared Function Modale(Of R)(ByVal Action As Action, ByVal Lire As Func(Of Form, R)) As R
         Dim lu As R = Nothing

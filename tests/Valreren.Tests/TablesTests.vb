@@ -22,10 +22,6 @@ Public Class TablesTests
         Return f
     End Function
 
-    Private Shared Function Zone(Of T As Control)(ByVal f As Control, ByVal nom As String) As T
-        Return DeclarationTests.Zone(Of T)(f, nom)
-    End Function
-
     ''' <summary>Tape un texte dans la zone d'un contrôle de saisie et termine la saisie, comme en sortant de la zone.</summary>
     Private Shared Sub Saisir(ByVal f As Control, ByVal nom As String, ByVal texte As String)
         Dim c = Zone(Of Control)(f, nom)
