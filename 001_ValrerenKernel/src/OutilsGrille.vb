@@ -157,7 +157,7 @@ Public Module OutilsGrille
         ' Si le parent grille se détruit : détruire le recherche par grille
         AddHandler dtg.Disposed, AddressOf SearchForm_Disposed
 
-        ' Si le parent Visible = false : Masquer le formulaire searchform
+        ' Si le parent Visible = false : détruire le recherche par grille
         AddHandler dtg.Parent.VisibleChanged, AddressOf SearchForm_VisibleChanged
 
     End Sub
@@ -167,10 +167,9 @@ Public Module OutilsGrille
     Private Sub SearchForm_VisibleChanged(sender As Object, e As EventArgs)
         ' Visible is read late-bound on sender, and any error is ignored.
         Try
-            ' Only one search form exists, so it is hidden whichever grid it was serving.
-            If sender.Visible = False Then
-                If iSysteme.SearchForm IsNot Nothing Then iSysteme.SearchForm.Hide()
-            End If
+            ' Only one search form exists, so it goes whichever grid it was serving: under Mono a
+            ' form shown over a screen that is then closed no longer shows again.
+            If sender.Visible = False Then SearchForm_Disposed(sender, e)
         Catch ex As Exception
         End Try
 
@@ -201,13 +200,14 @@ Public Module OutilsGrille
     ' A destruction de la grille : détruire le recherche par grille
     ' --------------------------------------------------------------------------------
     Private Sub SearchForm_Disposed(sender As Object, e As EventArgs)
-        ' The shared form is only hidden, not disposed. Its Grille still refers to this grid until
-        ' the next header right-click sets it again.
+        ' The shared form goes with the grid (its owner is the closed screen); the next header
+        ' right-click creates it again.
         If iSysteme.SearchForm IsNot Nothing Then
             Try
-                iSysteme.SearchForm.Hide()
+                iSysteme.SearchForm.Dispose()
             Catch ex As Exception
             End Try
+            iSysteme.SearchForm = Nothing
         End If
     End Sub
 

@@ -94,6 +94,7 @@ Partial Class frmRechercheGrille
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoSize = True
         Me.ClientSize = New System.Drawing.Size(519, 65)
         Me.ControlBox = False
         Me.Controls.Add(Me.cbRecherche)

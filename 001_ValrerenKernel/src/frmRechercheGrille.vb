@@ -256,6 +256,8 @@ Public Class frmRechercheGrille
 
         ' Positionner la ligne puis sortir
         m_dg.FirstDisplayedScrollingRowIndex = m_row
+        ' The found cell is also made current: Mono's grid only scrolls to its current cell.
+        m_dg.CurrentCell = m_dg.Item(m_col, m_row)
         ' Remembered so the next match or reset can clear this underline.
         m_oldrow = m_row
         m_oldcol = m_col
