@@ -18,11 +18,28 @@ Public Class EcransTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Params.iSysteme.MainForm.MdiChildren
+            f.Close()
+        Next
+        Params.iSysteme.MainForm.Hide()
         Programme.RemettreBaseLivree()
     End Sub
 
     Private Shared Function Compter(ByVal sql As String) As Integer
         Return OutilsBD.CompterElements(sql, Params.iUtilisateur.Base)
+    End Function
+
+    ''' <summary>Ouvre un écran comme le menu l'ouvre, dans la fenêtre principale affichée (sans elle, Mono ne le charge pas).</summary>
+    Private Shared Function Ouvrir(ByVal f As Form) As Form
+        Params.iSysteme.MainForm.Show()
+        f.MdiParent = Params.iSysteme.MainForm
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Clique le bouton Bouton du contrôle Controle de l'écran ; rend les messages affichés (réponse Oui).</summary>
+    Private Shared Function Cliquer(ByVal f As Form, ByVal Controle As String, Optional ByVal Bouton As String = "Button1") As String()
+        Return Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, Controle), Bouton).PerformClick()).ToArray()
     End Function
 
     <Fact>
@@ -82,7 +99,7 @@ Public Class EcransTests
         fiche.Show()
         CType(fiche.Controls.Find("cADR1", True)(0), ctrlSaisie).agValue = "5 rue Pasteur"
         CType(fiche.Controls.Find("cRECTO", True)(0), TextBox).Text = "Allergie"
-        Dialogues.Pendant(Sub() CType(fiche.Controls.Find("btn1", True)(0), Button).PerformClick())
+        Assert.Empty(Dialogues.Pendant(Sub() CType(fiche.Controls.Find("btn1", True)(0), Button).PerformClick()))
         Assert.Equal(1, Compter("select * from agfadm where NOM = 'Leroy Anne' and ADR1 = '5 rue Pasteur' and RECTO = 'Allergie'"))
 
         Dim histo As New frmHistoriqueActes("Bernard Luc")
@@ -113,82 +130,122 @@ Public Class EcransTests
     End Sub
 
     <Fact>
-    Public Sub Une_echeance_d_emprunt_donne_deux_depenses_du_brouillard()
+    Public Sub Une_echeance_d_emprunt_saisie_a_l_ecran_donne_deux_depenses_du_brouillard()
         Dim avant As Integer = Compter("select * from agfbro")
-        Assert.Equal("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt du cabinet", 400, "850200", 52.3, "627000"))
-        Assert.Equal(avant + 2, Compter("select * from agfbro"))
+        Dim f = Ouvrir(New Frmsaisieemprunts(Frmsaisieemprunts.eMODE.Depuismenusaisie, Frmsaisieemprunts.eMODESAISIE.Modification))
+        ' les intérêts sont proposés sur le premier compte des frais financiers
+        Assert.Equal("627000", Zone(Of ctrlListe)(f, "cCPTINTERETS").agValue)
+        Zone(Of ctrlDate)(f, "cDAT").agDateValue = Mars
+        Zone(Of ctrlCpteTres)(f, "cCTP").agValue = "1"
+        Zone(Of TextBox)(f, "txtLIB").Text = "Prêt du cabinet"
+        Zone(Of ctrlListe)(f, "cCPTCAPITAL").agValue = "850200"
+        Zone(Of ctrlMontant)(f, "cCAPITAL").agValue = 400
+        Zone(Of ctrlMontant)(f, "cINTERETS").agValue = 52.3
+        Dim Enregistree = {"L'échéance est enregistrée dans le brouillard des dépenses."}
+        Assert.Equal(Enregistree, Cliquer(f, "cEnregistrer"))
         ' rubrique et pourcentage viennent du compte ; même date, même compte de trésorerie
         Assert.Equal(1, Compter("select * from agfbro where CPT = '850200' and RUB = '62' and PCT = 0 and MTE = 400 and TYP = 'D' and CTP = '1' and LIB = 'Prêt du cabinet' and DAT = #03/05/2026#"))
         Assert.Equal(1, Compter("select * from agfbro where CPT = '627000' and RUB = '31' and PCT = 100 and MTE = 52.3 and TYP = 'D' and CTP = '1'"))
+        Assert.Equal(avant + 2, Compter("select * from agfbro"))
 
-        ' une part nulle n'écrit rien ; une échéance refusée n'écrit rien du tout
-        Assert.Equal("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt du cabinet", 400, "850200", 0, ""))
+        ' l'écran est remis à zéro : une part nulle n'écrit rien, deux parts nulles sont refusées
+        Zone(Of ctrlMontant)(f, "cCAPITAL").agValue = 400
+        Assert.Equal(Enregistree, Cliquer(f, "cEnregistrer"))
+        Assert.Equal({"Saisissez la part de capital et la part d'intérêts de l'échéance."}, Cliquer(f, "cEnregistrer"))
         Assert.Equal(avant + 3, Compter("select * from agfbro"))
-        Assert.Contains("démonstration", Frmsaisieemprunts.EnregistrerRemboursement(New Date(2026, 7, 1), "1", "Prêt", 400, "850200", 50, "627000"))
-        Assert.Contains("exercice 2026", Frmsaisieemprunts.EnregistrerRemboursement(New Date(2025, 12, 5), "1", "Prêt", 400, "850200", 50, "627000"))
-        Assert.Contains("compte de dépenses", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "850200", 50, "700000"))
-        Assert.Contains("inconnu", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "999999", 50, "627000"))
-        Assert.Contains("trésorerie", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "3", "Prêt", 400, "850200", 50, "627000"))
-        Assert.NotEqual("", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 0, "850200", 0, "627000"))
+
+        ' une échéance refusée n'écrit rien du tout
+        Assert.Equal(Ressources.LireChaine("Err00082", False), Frmsaisieemprunts.EnregistrerRemboursement(New Date(2026, 7, 1), "1", "Prêt", 400, "850200", 50, "627000"))
+        Assert.Equal("La date doit appartenir à l'exercice 2026.", Frmsaisieemprunts.EnregistrerRemboursement(New Date(2025, 12, 5), "1", "Prêt", 400, "850200", 50, "627000"))
+        Assert.Equal("Le compte 700000 n'est pas un compte de dépenses.", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "850200", 50, "700000"))
+        Assert.Equal("Compte inconnu dans la nomenclature : 999999", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "1", "Prêt", 400, "999999", 50, "627000"))
+        Assert.Equal("Compte de trésorerie inconnu : 3", Frmsaisieemprunts.EnregistrerRemboursement(Mars, "3", "Prêt", 400, "850200", 50, "627000"))
         Assert.Equal(avant + 3, Compter("select * from agfbro"))
     End Sub
 
     <Fact>
     Public Sub Les_kilometres_d_un_vehicule_deviennent_une_depense_au_tarif_de_sa_fiche()
-        Assert.Equal("", Frmsaisievehicules.EnregistrerVehicule("Clio AB-123-CD", 5, 0.636, "625100"))
-        Assert.Equal("", Frmsaisievehicules.EnregistrerVehicule("Clio AB-123-CD", 6, 0.665, "625100"))
-        Assert.Equal(1, Frmsaisievehicules.LireVehicules().Rows.Count)
-        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("", 5, 0.6, "625100"))
-        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0, "625100"))
-        Assert.NotEqual("", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0.6, "700000"))
+        Dim f = Ouvrir(New Frmsaisievehicules(Frmsaisievehicules.eMODE.Depuismenusaisie))
+        Assert.Equal("625100", Zone(Of ctrlListe)(f, "cCPT").agValue)
+        Zone(Of TextBox)(f, "txtNOM").Text = "Clio AB-123-CD"
+        Zone(Of NumericUpDown)(f, "nudCV").Value = 5
+        Zone(Of ctrlMontant)(f, "cTAUX").agValue = 0.636
+        Assert.Empty(Cliquer(f, "cFiche", "btn2"))
+        ' la fiche modifiée est mise à jour, pas doublée
+        Zone(Of NumericUpDown)(f, "nudCV").Value = 6
+        Zone(Of ctrlMontant)(f, "cTAUX").agValue = 0.665
+        Assert.Empty(Cliquer(f, "cFiche", "btn2"))
+        Assert.Equal({"Clio AB-123-CD"}, Zone(Of ListBox)(f, "lstVehicules").Items.Cast(Of String).ToArray())
+        Assert.Equal(1, Compter("select * from agfsys where CLE = 'VEH' and CODE = 'Clio AB-123-CD' and VALEUR = 6 and MONTANT = 0.665 and TEXTE = '625100'"))
+        Assert.Equal("Le nom du véhicule est obligatoire.", Frmsaisievehicules.EnregistrerVehicule("", 5, 0.6, "625100"))
+        Assert.Equal("Le tarif au kilomètre doit être positif.", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0, "625100"))
+        Assert.Equal("Le compte des frais doit être un compte de dépenses de la nomenclature.", Frmsaisievehicules.EnregistrerVehicule("Kangoo", 5, 0.6, "700000"))
 
-        Assert.Equal("", Frmsaisievehicules.EnregistrerFraisKilometriques("Clio AB-123-CD", Mars, 1000, "9"))
+        ' les kilomètres du véhicule choisi, en opérations diverses (trésorerie 9)
+        Zone(Of ctrlDate)(f, "cDAT").agDateValue = Mars
+        Zone(Of NumericUpDown)(f, "nudKM").Value = 1000
+        Assert.Equal({"Les frais kilométriques sont enregistrés dans le brouillard des dépenses."}, Cliquer(f, "cGenerer"))
         Assert.Equal(1, Compter("select * from agfbro where CPT = '625100' and RUB = '23' and PCT = 100 and MTE = 665 and CTP = '9' and TYP = 'D' and REF = 'KM'"))
-        Assert.NotEqual("", Frmsaisievehicules.EnregistrerFraisKilometriques("Kangoo", Mars, 1000, "9"))
-        Assert.NotEqual("", Frmsaisievehicules.EnregistrerFraisKilometriques("Clio AB-123-CD", Mars, 0, "9"))
+        ' les kilomètres sont remis à zéro : un nouvel enregistrement est refusé
+        Assert.Equal({"Le nombre de kilomètres doit être positif."}, Cliquer(f, "cGenerer"))
+        Assert.Equal("Choisissez un véhicule enregistré.", Frmsaisievehicules.EnregistrerFraisKilometriques("Kangoo", Mars, 1000, "9"))
 
-        Frmsaisievehicules.SupprimerVehicule("Clio AB-123-CD")
+        Assert.Equal({"Voulez-vous supprimer la fiche du véhicule Clio AB-123-CD ?"}, Cliquer(f, "cFiche", "btn3"))
         Assert.Equal(0, Frmsaisievehicules.LireVehicules().Rows.Count)
     End Sub
 
     <Fact>
     Public Sub Un_repas_est_une_depense_a_zero_pour_cent_sur_le_compte_des_repas()
-        Assert.Equal("", Frmsaisiefraisrepas.EnregistrerRepas(Mars, 17.5, "1", "Repas", "601000", "615000"))
-        Assert.Equal(1, Compter("select * from agfbro where CPT = '601000' and PCT = 0 and MTE = 17.5 and TYP = 'D' and RUB = '08'"))
-        Dim total As Double
-        Assert.Equal(1, Frmsaisiefraisrepas.CumulRepas("601000", total))
-        Assert.Equal(17.5, total)
+        Dim f = Ouvrir(New Frmsaisiefraisrepas)
+        Zone(Of ctrlListe)(f, "cCPTREPAS").agValue = "601000"
+        Zone(Of ctrlListe)(f, "cCPTDEDUCTIBLE").agValue = "615000"
+        Zone(Of ctrlDate)(f, "cDAT").agDateValue = Mars
+        Zone(Of ctrlMontant)(f, "cMTE").agValue = 17.5
+        Zone(Of ctrlCpteTres)(f, "cCTP").agValue = "1"
+        Zone(Of TextBox)(f, "txtLIB").Text = "Repas"
+        Assert.Empty(Cliquer(f, "cAjouter"))
+        Assert.Equal(1, Compter("select * from agfbro where CPT = '601000' and PCT = 0 and MTE = 17.5 and TYP = 'D' and RUB = '08' and CTP = '1' and LIB = 'Repas'"))
+        Assert.Equal("Repas de l'exercice sur ce compte : 1, pour " & OutilsConv.MontantPourAffichage(17.5) & " €", Zone(Of Label)(f, "lblCumul").Text)
         ' les comptes choisis sont gardés pour la génération de fin d'exercice
         Assert.Equal("615000", Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "REPAS100", Params.TypeParametre.Texte))
+        ' le montant est remis à zéro : un nouvel ajout est refusé
+        Assert.Equal({"Le montant doit être positif."}, Cliquer(f, "cAjouter"))
 
-        Assert.NotEqual("", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "601000"))
-        Assert.NotEqual("", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "700000"))
-        Assert.NotEqual("", Frmsaisiefraisrepas.EnregistrerRepas(Mars, 0, "1", "Repas", "601000", "615000"))
+        Assert.Equal("Le compte des repas et celui de la part déductible doivent être différents.", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "601000"))
+        Assert.Equal("Choisissez deux comptes de dépenses de la nomenclature.", Frmsaisiefraisrepas.ControlerComptesRepas("601000", "700000"))
     End Sub
 
     <Fact>
     Public Sub Une_fiche_d_immobilisation_compte_dans_le_tableau_des_amortissements()
         Dim dotation = Function() New Report.frmTableauAnnuelDesAmortissements(OutilsReport.eModeImpression.Apercu, Nothing, 2026).MtDotation
         Dim avant As Double = dotation()
-        Dim num As String = ""
-        Assert.Equal("", frmFichesImmobilisations.EnregistrerFiche(num, "Échographe", "Medi", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 3, Nothing, 0))
-        Assert.Equal("003", num)
-        Assert.Equal(1, Compter("select * from agfamo where NUM = '003' and AMO = 3000 and COE = 1 and MOD6 = 'L' and CES is null and SUPPRIME = false"))
+        Dim f = Ouvrir(New frmFichesImmobilisations)
+        ' Nouveau : une fiche vide, linéaire sur 5 ans à 100 %
+        Assert.Empty(Cliquer(f, "cBoutons", "btn1"))
+        Zone(Of TextBox)(f, "txtMAT").Text = "Échographe"
+        Zone(Of TextBox)(f, "txtFOU").Text = "Medi"
+        Zone(Of ctrlDate)(f, "cDAT").agDateValue = New Date(2026, 2, 1)
+        Zone(Of ctrlMontant)(f, "cPRI").agValue = 3000
+        Assert.Empty(Cliquer(f, "cBoutons", "btn2"))
+        Assert.Equal("003", Zone(Of Label)(f, "lblNUM").Text)
+        Assert.Equal(1, Compter("select * from agfamo where NUM = '003' and MAT = 'Échographe' and FOU = 'Medi' and PRI = 3000 and AMO = 3000 and POU = 100 and DUR = 5 and COE = 1 and MOD6 = 'L' and CES is null and SUPPRIME = false"))
         ' linéaire sur 5 ans, prorata de 330 jours sur 360 la première année
         Assert.Equal(avant + 550, dotation(), 2)
 
-        Assert.Equal("", frmFichesImmobilisations.EnregistrerFiche(num, "Échographe", "Medi", New Date(2026, 2, 1), 3000, 2000, 100, 5, "L", 1, Nothing, 0))
+        Zone(Of ctrlMontant)(f, "cAMO").agValue = 2000
+        Assert.Empty(Cliquer(f, "cBoutons", "btn2"))
+        Assert.Equal(1, Compter("select * from agfamo where NUM = '003'"))
         Assert.Equal(1, Compter("select * from agfamo where NUM = '003' and AMO = 2000"))
-        frmFichesImmobilisations.SupprimerFiche(num)
+        Assert.Equal({"Voulez-vous supprimer la fiche d'immobilisation 003  Échographe ?"}, Cliquer(f, "cBoutons", "btn3"))
         Assert.Equal(avant, dotation(), 2)
         Assert.Equal("004", frmFichesImmobilisations.ProchainNumero())
 
-        num = ""
-        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 0))
-        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 4000, 100, 5, "L", 1, Nothing, 0))
-        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "D", 1, Nothing, 0))
-        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, New Date(2026, 1, 1), 0))
-        Assert.NotEqual("", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 500))
+        Dim num As String = ""
+        Assert.Equal("La désignation est obligatoire.", frmFichesImmobilisations.EnregistrerFiche(num, "", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 0))
+        Assert.Equal("La base amortissable doit être comprise entre 0 et le prix d'acquisition.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 4000, 100, 5, "L", 1, Nothing, 0))
+        Assert.Equal("Le coefficient dégressif doit être supérieur à 1.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "D", 1, Nothing, 0))
+        Assert.Equal("La date de cession précède la date d'acquisition.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, New Date(2026, 1, 1), 0))
+        Assert.Equal("Un prix de cession demande une date de cession.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 500))
         Assert.Equal("", num)
     End Sub
 
@@ -216,23 +273,39 @@ Public Class EcransTests
     End Sub
 
     <Fact>
-    Public Sub Le_choix_de_l_exercice_ouvre_l_archive_et_revient_a_l_exercice_en_cours()
+    Public Sub Le_choix_de_l_exercice_ouvre_l_archive_choisie_et_revient_a_l_exercice_en_cours()
         Directory.CreateDirectory(Path.Combine(Programme.Dossier, "00", "2025"))
         File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "2025", "valreren.mdb"))
         Assert.True(Params.ChargerParametresUtilisateur(0))
-        Assert.Equal(New String() {"2025"}, Params.iUtilisateur.ExercicesArchives.Cast(Of String).ToArray())
-
-        Assert.True(frmChangementExercice.ChangerExercice(2025))
+        ' le dialogue ouvert comme le menu Système l'ouvre : la ligne choisie, puis OK ; rend la ligne présélectionnée
+        Dim Choisir = Function(Ligne As Integer) As Integer
+                          Dim Preselection As Integer = -1
+                          Dim Resultat As DialogResult
+                          Dialogues.Fenetres(Sub() Resultat = New frmChangementExercice().ShowDialog(),
+                                             Sub(d)
+                                                 If Preselection >= 0 Then Return
+                                                 Dim Liste = Zone(Of ListBox)(d, "lstExercices")
+                                                 Assert.Equal({"Exercice en cours", "Exercice 2025 (archivé)"}, Liste.Items.Cast(Of String).ToArray())
+                                                 Preselection = Liste.SelectedIndex
+                                                 Liste.SelectedIndex = Ligne
+                                                 Zone(Of Button)(Zone(Of Control)(d, "ctrlOuvrir"), "Button1").PerformClick()
+                                             End Sub)
+                          Assert.Equal(DialogResult.OK, Resultat)
+                          Return Preselection
+                      End Function
+        Assert.Equal(0, Choisir(1))
         Assert.True(Params.iUtilisateur.ModeArchive)
         Assert.Equal(2025, Params.iUtilisateur.ExerciceArchiveEC)
-        Assert.True(frmChangementExercice.ChangerExercice(0))
+        ' l'archive ouverte est présélectionnée ; la première ligne revient à l'exercice en cours
+        Assert.Equal(1, Choisir(0))
         Assert.False(Params.iUtilisateur.ModeArchive)
+        Assert.Equal(2026, Params.iUtilisateur.ExerciceEC)
 
-        ' un exercice sans base : message, et l'exercice en cours reste ouvert
+        ' un exercice sans base : le message de l'erreur de Jet, et l'exercice en cours reste ouvert
         Dim ok As Boolean = True
         Dim messages = Dialogues.Pendant(Sub() ok = frmChangementExercice.ChangerExercice(2019))
         Assert.False(ok)
-        Assert.NotEmpty(messages)
+        Assert.StartsWith("Valreren a rencontré une erreur" & vbCrLf & vbCrLf & "Erreur : 3024" & vbCrLf, Assert.Single(messages))
         Assert.False(Params.iUtilisateur.ModeArchive)
         Assert.Equal(2026, Params.iUtilisateur.ExerciceEC)
     End Sub
@@ -242,7 +315,7 @@ Public Class EcransTests
         Dim cmd As New OleDb.OleDbCommand("insert into agfbro (RUB, CTP, MTE, PCT, LIB, TYP, CPT, MON) values ('08', '1', 10, 100, 'Sans date', 'D', '601000', '2')", Params.iUtilisateur.Base)
         cmd.ExecuteNonQuery()
         Dim journal As String = ""
-        Dialogues.Pendant(Sub() journal = frmReorganisationFichiers.Reorganiser())
+        Assert.Empty(Dialogues.Pendant(Sub() journal = frmReorganisationFichiers.Reorganiser()))
         Assert.Contains("Compactage", journal)
         Assert.Equal(0, Compter("select * from agfbro where DAT is null"))
         Assert.Equal(8, Compter("select * from agfbro"))
