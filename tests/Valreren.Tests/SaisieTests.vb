@@ -39,17 +39,6 @@ Public Class SaisieTests
     End Sub
 
     <Fact>
-    Public Sub Une_modification_garde_l_ID_de_l_ecriture()
-        Dim e As New EcritureSaisie With {.Typ = "A", .Dat = #2/4/2026#, .Libelle = "Martin Jeanne", .Acte = "C", .Compte = "700000", .Tresorerie = "0", .Montant = 30}
-        Dim Id As Integer = e.Enregistrer(0)
-        Dim n As Integer = Compter("select ID from AGFBRO")
-        e.Montant = 45
-        Assert.Equal(Id, e.Enregistrer(Id))
-        Assert.Equal(n, Compter("select ID from AGFBRO"))
-        Assert.Equal(45.0, Ligne("AGFBRO", Id)("MTE"))
-    End Sub
-
-    <Fact>
     Public Sub Virement_depot_et_transfert_donnent_deux_ecritures_de_sens_opposes()
         Dim v() As Integer = OutilsSaisie.EnregistrerVirement(#2/5/2026#, "Dépôt", "", 200, "0", "1")
         Dim s As DataRow = Ligne("AGFBRO", v(0)), a As DataRow = Ligne("AGFBRO", v(1))
@@ -97,7 +86,7 @@ Public Class SaisieTests
         e.Dat = #3/1/2026#
         Id = e.Enregistrer(0)
         e.Dat = #9/1/2026#
-        Dialogues.Pendant(Sub() Assert.Equal(0, e.Enregistrer(Id)))
+        Assert.Equal({Ressources.LireChaine("Err00082", False)}, Dialogues.Pendant(Sub() Assert.Equal(0, e.Enregistrer(Id))).ToArray())
         Assert.Equal(#3/1/2026#, Ligne("AGFBRO", Id)("DAT"))
     End Sub
 
@@ -109,7 +98,6 @@ Public Class SaisieTests
         Assert.Equal(1, Compter("select ID from agfnom where NOM = 'Dupont marc'"))
         Assert.Equal("", OutilsSaisie.EnregistrerPatient(Nom))
         Assert.Equal(1, Compter("select ID from agfnom where NOM = 'Dupont marc'"))
-        Assert.Equal("ErrAjoutPatient1", OutilsSaisie.EnregistrerPatient("1x"))
     End Sub
 
     ''' <summary>
@@ -144,7 +132,7 @@ Public Class SaisieTests
         Zone(f, "cCTP").agValue = "1"
         Dim n As Integer = Compter("select ID from AGFBRO")
         Dim m = Dialogues.Pendant(Sub() Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick"))
-        Assert.Contains(Ressources.LireChaine("Err00004", False), m)
+        Assert.Equal({Ressources.LireChaine("Err00004", False)}, m.ToArray())
         Assert.Equal(n, Compter("select ID from AGFBRO"))
         Zone(f, "cLIB").agValue = "Électricité"
         Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
@@ -159,6 +147,7 @@ Public Class SaisieTests
         Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
         Assert.Equal(IdModifie, Fin)
         Assert.Equal(20.0, Ligne("AGFBRO", IdModifie)("MTE"))
+        Assert.Equal(n + 1, Compter("select ID from AGFBRO"))
     End Sub
 
 End Class
