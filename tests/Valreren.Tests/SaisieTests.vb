@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Valreren.Kernel
 Imports Valreren.Skin1
 
@@ -18,37 +17,62 @@ Public Class SaisieTests
         Return OutilsBD.CompterElements(Sql, Params.iUtilisateur.Base)
     End Function
 
-    ''' <summary>Zone (champ WithEvents) ou procédure privée d'un écran.</summary>
-    Private Shared Function Zone(ByVal f As Form, ByVal Nom As String) As Object
-        Return f.GetType().GetProperty(Nom, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    ''' <summary>Les écritures du brouillard enregistrées après l'ID Avant, dans l'ordre.</summary>
+    Private Shared Function Nouvelles(ByVal Avant As Integer) As DataRow()
+        Return OutilsBD.LireTable("select * from AGFBRO where ID > " & Avant & " order by ID", Params.iUtilisateur.Base).Rows.Cast(Of DataRow).ToArray()
     End Function
-    Private Shared Sub Cliquer(ByVal f As Form, ByVal Procedure As String)
-        f.GetType().GetMethod(Procedure, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+
+    Private Shared Function DernierId() As Integer
+        Return OutilsBD.LireElement("select max(ID) from AGFBRO", Params.iUtilisateur.Base)
+    End Function
+
+    ''' <summary>Remplit des zones d'un écran (nom, valeur, nom, valeur...), clique son bouton Enregistrer et rend les messages affichés.</summary>
+    Private Shared Function Enregistrer(ByVal f As Form, ByVal ParamArray Zones() As Object) As String()
+        For i As Integer = 0 To Zones.Length - 1 Step 2
+            Dim z As Object = Zone(Of Control)(f, CStr(Zones(i)))
+            z.agValue = Zones(i + 1)
+        Next
+        Return Dialogues.Pendant(Sub() Zone(Of Button)(f, "btnEnregistrer").PerformClick()).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Saisie des recettes, ouverte comme frmMain l'ouvre : chaque recette prend type et rubrique de son compte, sa part
+    ''' professionnelle est imposée (100 %, 0 pour les apports 7x), et l'écran reste ouvert pour la suivante.
+    ''' </summary>
+    <Fact>
+    Public Sub L_ecran_des_recettes_prend_type_rubrique_et_part_professionnelle_du_compte()
+        Dim Avant As Integer = DernierId()
+        Dim f As New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Recettes, OutilsSaisie.DateParDefaut("R"), 0, -1)
+        f.Show()
+        Assert.Empty(Enregistrer(f, "cLIB", "Gain", "cMTE", 10, "cCPT", "760000", "cCTP", "1", "cPCT", "50"))
+        Assert.Empty(Enregistrer(f, "cLIB", "Apport", "cMTE", 15, "cCPT", "851100", "cCTP", "1"))
+        f.Close()
+        Assert.Equal({"R|06|760000|1|10|100|Gain", "R|70|851100|1|15|0|Apport"}, Nouvelles(Avant).Select(Function(r) Valeurs(r, "TYP", "RUB", "CPT", "CTP", "MTE", "PCT", "LIB")))
     End Sub
 
+    ''' <summary>
+    ''' Virements internes et transferts de compte à compte, par leurs écrans : deux écritures de sens opposés ; un compte
+    ''' d'arrivée égal au compte de départ est refusé. L'écran se vide pour le virement suivant.
+    ''' </summary>
     <Fact>
-    Public Sub Depense_et_recettes_prennent_type_rubrique_et_part_professionnelle_de_leur_compte()
-        Dim Id As Integer = New EcritureSaisie With {.Dat = #2/3/2026#, .Libelle = "Téléphone", .Compte = "626000", .Tresorerie = "1", .Montant = 40, .Pourcentage = 80}.Enregistrer(0)
-        Dim r As DataRow = Ligne("AGFBRO", Id)
-        Assert.Equal("D|27|1|2|40|80", Valeurs(r, "TYP", "RUB", "CTP", "MON", "MTE", "PCT"))
-        ' recettes : 100 % professionnelles, sauf les rubriques 7x (apports)
-        r = Ligne("AGFBRO", New EcritureSaisie With {.Dat = #2/3/2026#, .Libelle = "Gain", .Compte = "760000", .Tresorerie = "1", .Montant = 10, .Pourcentage = 50}.Enregistrer(0))
-        Assert.Equal("R|06|100", Valeurs(r, "TYP", "RUB", "PCT"))
-        r = Ligne("AGFBRO", New EcritureSaisie With {.Dat = #2/3/2026#, .Libelle = "Apport", .Compte = "851100", .Tresorerie = "1", .Montant = 10}.Enregistrer(0))
-        Assert.Equal("R|70|0", Valeurs(r, "TYP", "RUB", "PCT"))
-    End Sub
-
-    <Fact>
-    Public Sub Virement_depot_et_transfert_donnent_deux_ecritures_de_sens_opposes()
-        Dim v() As Integer = OutilsSaisie.EnregistrerVirement(#2/5/2026#, "Dépôt", "", 200, "0", "1")
-        Dim s As DataRow = Ligne("AGFBRO", v(0)), a As DataRow = Ligne("AGFBRO", v(1))
-        Assert.Equal("D|0|" & Params.iCompta.DefVirInterneRetrait & "|61|200", Valeurs(s, "TYP", "CTP", "CPT", "RUB", "MTE"))
-        Assert.Equal("R|1|" & Params.iCompta.DefVirInterneApport & "|71|200", Valeurs(a, "TYP", "CTP", "CPT", "RUB", "MTE"))
-        ' transfert de compte à compte : retrait du compte de départ, apport au compte d'arrivée, en opérations diverses
-        Dim t() As Integer = OutilsSaisie.EnregistrerTransfert(#2/5/2026#, "Reclassement", "", 25, "601000", "606100")
-        s = Ligne("AGFBRO", t(0)) : a = Ligne("AGFBRO", t(1))
-        Assert.Equal("D|9|601000|-25", Valeurs(s, "TYP", "CTP", "CPT", "MTE"))
-        Assert.Equal("D|9|606100|25", Valeurs(a, "TYP", "CTP", "CPT", "MTE"))
+    Public Sub Les_ecrans_de_virement_et_de_transfert_donnent_deux_ecritures_de_sens_opposes()
+        Dim Avant As Integer = DernierId()
+        Dim f As Form = New frmVirementsInternes(frmVirementsInternes.eMode.VirementsInternes)
+        f.Show()
+        Assert.Equal({Ressources.LireChaine("Err00083", False)}, Enregistrer(f, "cMTE", 200, "cDEP", "0", "cARR", "0"))
+        Assert.Empty(Nouvelles(Avant))
+        Assert.Empty(Enregistrer(f, "cARR", "1"))
+        Assert.Equal(0.0, Zone(Of ctrlMontant)(f, "cMTE").agValue)
+        f.Close()
+        Dim v() As DataRow = Nouvelles(Avant)
+        Assert.Equal({"D|0|" & Params.iCompta.DefVirInterneRetrait & "|61|200|Virement interne", "R|1|" & Params.iCompta.DefVirInterneApport & "|71|200|Virement interne"},
+                     v.Select(Function(r) Valeurs(r, "TYP", "CTP", "CPT", "RUB", "MTE", "LIB")))
+        ' transfert : retrait du compte de départ, apport au compte d'arrivée, en opérations diverses
+        f = New frmTransfertCaC()
+        f.Show()
+        Assert.Empty(Enregistrer(f, "cLIB", "Reclassement", "cMTE", 25, "cDEP", "601000", "cARR", "606100"))
+        f.Close()
+        Assert.Equal({"D|9|601000|-25", "D|9|606100|25"}, Nouvelles(v(1)("ID")).Select(Function(r) Valeurs(r, "TYP", "CTP", "CPT", "MTE")))
     End Sub
 
     <Fact>
@@ -109,42 +133,40 @@ Public Class SaisieTests
         Dim f As New frmSaisieActes(#2/9/2026#, 0, -1)
         Try
             f.Show()
-            Zone(f, "cLIB").agValue = "Martin Jeanne"
-            Dim Acte As Control = Zone(f, "cACT")
+            Zone(Of ctrlSaisie)(f, "cLIB").agValue = "Martin Jeanne"
+            Dim Acte As Control = Zone(Of Control)(f, "cACT")
             f.ActiveControl = Acte
             Acte.Controls("Saisie").Text = "V"
-            Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
+            Assert.Empty(Enregistrer(f))
             f.Close()
-            Assert.Equal("V|40", Valeurs(Ligne("AGFBRO", OutilsBD.LireElement("select max(ID) from AGFBRO", Params.iUtilisateur.Base)), "ACT", "MTE"))
+            Assert.Equal("V|40", Valeurs(Ligne("AGFBRO", DernierId()), "ACT", "MTE"))
         Finally
             Programme.RemettreBaseLivree()
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Saisie des dépenses : une zone obligatoire vide est refusée ; la dépense prend type et rubrique de son compte et garde
+    ''' la part professionnelle saisie ; modifiée par l'écran, elle garde son ID (aucune écriture ajoutée).
+    ''' </summary>
     <Fact>
     Public Sub L_ecran_de_saisie_refuse_une_zone_obligatoire_vide_puis_enregistre_et_modifie()
         Dim Fin As Integer = -1
         Dim f As New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, #2/7/2026#, 0, -1)
         AddHandler f.agSaisieTerminee, Sub(Id) Fin = Id
         f.Show()
-        Zone(f, "cMTE").agValue = 13
-        Zone(f, "cCPT").agValue = "606100"
-        Zone(f, "cCTP").agValue = "1"
         Dim n As Integer = Compter("select ID from AGFBRO")
-        Dim m = Dialogues.Pendant(Sub() Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick"))
-        Assert.Equal({Ressources.LireChaine("Err00004", False)}, m.ToArray())
+        Assert.Equal({Ressources.LireChaine("Err00004", False)}, Enregistrer(f, "cMTE", 13, "cCPT", "626000", "cCTP", "1", "cPCT", "80"))
         Assert.Equal(n, Compter("select ID from AGFBRO"))
-        Zone(f, "cLIB").agValue = "Électricité"
-        Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
+        Assert.Empty(Enregistrer(f, "cLIB", "Téléphone"))
         f.Close()
-        Assert.Equal("D|20|Électricité|13", Valeurs(Ligne("AGFBRO", Fin), "TYP", "RUB", "LIB", "MTE"))
+        Assert.Equal("D|27|1|Téléphone|13|80", Valeurs(Ligne("AGFBRO", Fin), "TYP", "RUB", "CTP", "LIB", "MTE", "PCT"))
         ' la même écriture modifiée par l'écran garde son ID
         Dim IdModifie As Integer = Fin
         f = New frmSaisieDepensesRecettes(frmSaisieDepensesRecettes.eMODE.Depenses, Today, IdModifie, 3)
         AddHandler f.agSaisieTerminee, Sub(Id) Fin = Id
         f.Show()
-        Zone(f, "cMTE").agValue = 20
-        Cliquer(f, "CtrlEnregistrerAnnuler1_agEnregistrerclick")
+        Assert.Empty(Enregistrer(f, "cMTE", 20))
         Assert.Equal(IdModifie, Fin)
         Assert.Equal(20.0, Ligne("AGFBRO", IdModifie)("MTE"))
         Assert.Equal(n + 1, Compter("select ID from AGFBRO"))
