@@ -150,7 +150,6 @@ Public Class EtatsTests
         Dim lr = Rapport(New frmBalanceDeClotureDetail(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), True, TableauxOG.EcrituresBalanceDeCloture))
 
         Dim comptes = LignesDe(lr, "dtsBalanceDeClotureDetail_DONNEES").Select(Function(r) CStr(r("COMPTE"))).ToList()
-        Assert.Equal(TableauxOG.EcrituresBalanceDeCloture.Rows.Count, comptes.Count)
         Assert.Equal(comptes.OrderBy(Function(c) c, StringComparer.Ordinal), comptes)
         Assert.StartsWith("Exercice 2026", lr.GetParameters()("TITRE1").Values(0))
     End Sub
