@@ -18,20 +18,24 @@ Public Class EtatsTests
         Return lr
     End Function
 
+    ''' <summary>Mène une action ; l'état qu'elle ouvre en modal est lu puis fermé (Nothing si elle n'en ouvre pas).</summary>
+    Private Shared Function EtatOuvert(ByVal Action As Action) As LocalReport
+        Dim lr As LocalReport = Nothing
+        Dialogues.Fenetres(Action, Sub(f)
+                                       Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
+                                       If rv IsNot Nothing Then lr = rv.LocalReport : f.DialogResult = DialogResult.Cancel
+                                   End Sub)
+        Return lr
+    End Function
+
     ''' <summary>Lance l'aperçu d'un écran de sélection ; l'état qu'il ouvre en modal est lu puis fermé.</summary>
     Private Shared Function Apercu(ByVal Ecran As Form) As LocalReport
-        Dim lr As LocalReport = Nothing
         Ecran.Show()
         Try
-            Dialogues.Fenetres(Sub() Controle(Of ctrlPreviewPrint)(Ecran).agRaisePreview(),
-                               Sub(f)
-                                   Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
-                                   If rv IsNot Nothing Then lr = rv.LocalReport : f.DialogResult = DialogResult.Cancel
-                               End Sub)
+            Return EtatOuvert(Sub() Controle(Of ctrlPreviewPrint)(Ecran).agRaisePreview())
         Finally
             Ecran.Close()
         End Try
-        Return lr
     End Function
 
     Private Shared Function Controle(Of T As Control)(ByVal c As Control) As T
@@ -76,28 +80,42 @@ Public Class EtatsTests
         Assert.Equal(Ressources.LireChaine("rptLib00040"), lr.GetParameters()("TITRE2").Values(0))
     End Sub
 
+    ''' <summary>
+    ''' Statistiques ▸ Chiffre d'affaires journalier ▸ Impression : l'écran de sélection ouvert par le menu, ses dates
+    ''' tapées, son option et son bouton d'aperçu ; une période sans écriture ne donne que le message.
+    ''' </summary>
     <Fact>
-    Public Sub Le_chiffre_d_affaires_journalier_reprend_actes_et_recettes_de_la_periode()
-        Dim lr = Rapport(New frmEditionCAJournalier(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2026, 1, 1), New Date(2026, 12, 31), False))
+    Public Sub Le_chiffre_d_affaires_journalier_imprime_par_son_menu_reprend_actes_et_recettes_des_dates_tapees()
+        Using w As New FenetrePrincipale("00")
+            w.Menu("ImpressionToolStripMenuItem1").PerformClick()
+            Dim ecran = w.Main.MdiChildren.OfType(Of frmEditionSelectionDates)().Single()
+            Dim lr As LocalReport = Nothing
+            Dim apercu = Function(Debut As String, Fin As String)
+                             Zone(Of TextBox)(Zone(Of ctrlDate)(ecran, "DateDeb"), "Saisie").Text = Debut
+                             Zone(Of TextBox)(Zone(Of ctrlDate)(ecran, "DateFin"), "Saisie").Text = Fin
+                             Return Dialogues.Pendant(Sub() lr = EtatOuvert(Sub() Zone(Of Button)(ecran, "ButtonApercu").PerformClick())).ToList()
+                         End Function
 
-        Dim lignes = LignesDe(lr, "dtsCAJournalier_DONNEES")
-        ' ni l'apport personnel (rubrique 70) ni les dépenses ; triées par jour
-        Assert.Equal(355.0, lignes.Sum(Function(r) CDbl(r("MTE"))), 2)
-        Assert.DoesNotContain(lignes, Function(r) r("TYP") = "D" Or r("RUB") = "70")
-        Assert.Equal(lignes.OrderBy(Function(r) CDate(r("DAT"))).Select(Function(r) r("ID")), lignes.Select(Function(r) r("ID")))
-        Assert.Equal("Période du 01/01/2026 au 31/12/2026", lr.GetParameters()("TITRE2").Values(0))
+            Zone(Of CheckBox)(ecran, "cbOption").Checked = True
+            Assert.Empty(apercu("05/01/2026", "08/01/2026"))
+            ' par jour et compte de trésorerie, les actes et recettes du 05 au 08/01 : ni les dépenses du 05, ni l'apport
+            ' personnel (rubrique 70) du 06, ni les actes du 03 et du 09
+            Dim lignes = LignesDe(lr, "dtsCAJournalier_DONNEES")
+            Assert.Equal({"Martin Jeanne", "Durand Paul", "Remise de chèques", "Bernard Luc"}, lignes.Select(Function(r) CStr(r("LIB"))))
+            Assert.Equal(210.0, lignes.Sum(Function(r) CDbl(r("MTE"))), 2)
+            Assert.Equal("Période du 05/01/2026 au 08/01/2026", lr.GetParameters()("TITRE2").Values(0))
+            Assert.Equal("True", lr.GetParameters()("SANSDETAIL").Values(0))
+
+            Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, apercu("01/01/2020", "31/01/2020"))
+            Assert.Null(lr)
+        End Using
     End Sub
 
     <Fact>
-    Public Sub Une_periode_sans_ecriture_donne_le_message_aucune_donnee()
-        Dim etat As frmEditionCAJournalier = Nothing
-        Dim messages = Dialogues.Pendant(Sub() etat = New frmEditionCAJournalier(OutilsReport.eModeImpression.Apercu, Nothing, New Date(2020, 1, 1), New Date(2020, 1, 31), False))
-        Assert.True(etat.NoRecord)
-        Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, messages)
-
-        ' aucun tiers payant traité dans le jeu d'essai : l'écran ne montre que le message
+    Public Sub Sans_tiers_payant_traite_l_edition_des_traites_ne_donne_que_le_message_aucune_donnee()
+        ' aucun tiers payant traité dans le jeu d'essai
         Dim lr As LocalReport = Nothing
-        messages = Dialogues.Pendant(Sub() lr = Apercu(New frmEditionTP(frmEditionTP.eMode.Traites)))
+        Dim messages = Dialogues.Pendant(Sub() lr = Apercu(New frmEditionTP(frmEditionTP.eMode.Traites)))
         Assert.Null(lr)
         Assert.Equal({Ressources.LireChaine("ErrRptNoRecord")}, messages)
     End Sub
