@@ -83,7 +83,7 @@ Public Class ParametresTests
         Assert.Empty(Enregistrer(Sub(f)
                                      Dim c = Zone(Of ctrlListe)(f, "cCPTTIE")
                                      Taper(c, "700000")
-                                     Assert.NotEqual("", CType(f.GetType().GetProperty("ErrorProvider1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ErrorProvider).GetError(c))
+                                     Assert.Equal(Ressources.LireChaine("ErrCodeInconnu"), CType(f.GetType().GetProperty("ErrorProvider1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ErrorProvider).GetError(c))
                                      Taper(c, "900000")
                                      Zone(Of CheckBox)(f, "cbESCQ").Checked = False
                                  End Sub))
@@ -121,7 +121,7 @@ Public Class ParametresTests
         f.Show()
         Zone(Of TextBox)(Zone(Of ctrlListe)(f, "ctrlAPPEXP"), "Saisie").Text = "999999"
         Zone(Of CheckBox)(f, "cbESCQ").Checked = False
-        Dialogues.Pendant(Sub() Zone(Of Button)(f, "btn1").PerformClick())
+        Assert.Empty(Dialogues.Pendant(Sub() Zone(Of Button)(f, "btn1").PerformClick()))
         Assert.True(f.Visible)
         Assert.Equal("851100", Params.iCompta.DefExploitantApport)
         Assert.True(Params.iEcran.QuitterSurEsc)

@@ -86,7 +86,7 @@ Public Class TablesTests
             ' choisie de nouveau, elle est supprimée après confirmation
             Saisir(f, "ctrlLIB", "abonnement internet")
             Assert.Equal(29.99, Zone(Of ctrlMontant)(f, "ctrlMTE").agValue)
-            Assert.Single(Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, "CtrlTroisBoutons1"), "btn2").PerformClick()))
+            Assert.Equal({Ressources.LireChaine("Msg000036").Replace("%1", "Abonnement internet")}, Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, "CtrlTroisBoutons1"), "btn2").PerformClick()))
             Assert.Equal(2, OutilsBD.CompterElements("select * from agflib", Params.iUtilisateur.Base))
         Finally
             f.Close()
@@ -108,7 +108,7 @@ Public Class TablesTests
             Assert.Equal("Ordonnance", liste.SelectedRows(0).Cells(2).Value)
             Assert.Contains("O", Zone(Of TabControl)(f, "TabControl1").TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
 
-            Assert.Single(Dialogues.Pendant(Sub() Zone(Of Button)(f, "ButtonSupprimer").PerformClick()))
+            Assert.Equal({Ressources.LireChaine("Msg000090").Replace("%MC", "Ordonnance")}, Dialogues.Pendant(Sub() Zone(Of Button)(f, "ButtonSupprimer").PerformClick()))
             Assert.Equal(0, OutilsBD.CompterElements("select * from agflex where MOT = 'Ordonnance'", Params.iUtilisateur.Base))
             Assert.Equal(5, liste.Rows.Count)
         Finally
