@@ -129,32 +129,36 @@ Public Class ParametresTests
     End Sub
 
     ''' <summary>
-    ''' L'éditeur des tables (Tables ▸ Codes actes médicaux, Nomenclature comptable …) : un code d'acte saisi dans la
-    ''' dernière ligne de la grille et un libellé changé sont enregistrés à la fermeture, sans les lignes restées vides.
+    ''' Tables ▸ Codes actes médicaux : après l'avertissement, l'éditeur des tables ouvert par le menu sur AGFSYS ; un code
+    ''' d'acte tapé dans la dernière ligne de la grille et le libellé d'un compte de trésorerie changé sont enregistrés à la
+    ''' fermeture, sans les lignes restées vides, et les comptes de trésorerie relus.
     ''' </summary>
     <Fact>
-    Public Sub L_editeur_de_tables_enregistre_la_ligne_ajoutee_et_la_ligne_modifiee()
-        Dim f As New frmMaintenanceModifTable(Params.iUtilisateur.Base, Params.iUtilisateur.CheminBase, "AGFSYS")
-        f.Show()
-        Dim g = Zone(Of DataGridView)(f, "dgvTable")
-        ' la table se charge au premier tic de la minuterie de l'écran
-        Dim Fin As Date = Now.AddSeconds(5)
-        While g.Rows.Count = 0 And Now < Fin
-            Application.DoEvents()
-        End While
-        Dim Acte As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("CLE").Value = "ACT" And r.Cells("CODE").Value = "C").Index
-        Dim Nouvelle As Integer = g.Rows.Count - 1
-        For Each Saisie In {({Nouvelle, "CLE", "ACT"}), ({Nouvelle, "CODE", "K"}), ({Nouvelle, "LIBELLE", "Acte en K"}), ({Acte, "LIBELLE", "Consultation au cabinet"})}
-            g.CurrentCell = g(Saisie(1), Saisie(0))
-            g.BeginEdit(True)
-            g.EditingControl.Text = Saisie(2)
-            g.EndEdit()
-        Next
-        g.CurrentCell = g(0, 0)
-        Dim Messages = Dialogues.Pendant(Sub() f.Close())
-        Assert.Equal({Ressources.LireChaine("Msg000031").Replace("%TABLE", "AGFSYS").Replace("%1", "1").Replace("%2", "0").Replace("%3", "1")}, Messages)
-        Assert.True(f.IsDisposed)
-        Assert.Equal(2, OutilsBD.CompterElements("select * from agfsys where CLE = 'ACT' and (CODE = 'K' and LIBELLE = 'Acte en K' or CODE = 'C' and LIBELLE = 'Consultation au cabinet')", Params.iUtilisateur.Base))
+    Public Sub L_editeur_de_tables_ouvert_par_le_menu_enregistre_la_ligne_ajoutee_et_la_ligne_modifiee()
+        Using w As New FenetrePrincipale("00")
+            Assert.Equal({Ressources.LireChaine("Msg000127")}, Dialogues.Pendant(AddressOf w.Menu("CodesactesMédicauxToolStripMenuItem").PerformClick))
+            Dim f = w.Main.MdiChildren.OfType(Of frmMaintenanceModifTable)().Single()
+            Dim g = Zone(Of DataGridView)(f, "dgvTable")
+            ' la table se charge au premier tic de la minuterie de l'écran
+            Dim Fin As Date = Now.AddSeconds(5)
+            While g.Rows.Count = 0 And Now < Fin
+                Application.DoEvents()
+            End While
+            Dim Compte As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("CLE").Value = "MOD" And r.Cells("CODE").Value = "2").Index
+            Dim Nouvelle As Integer = g.Rows.Count - 1
+            For Each Saisie In {({Nouvelle, "CLE", "ACT"}), ({Nouvelle, "CODE", "K"}), ({Nouvelle, "LIBELLE", "Acte en K"}), ({Compte, "LIBELLE", "CCP La Poste"})}
+                g.CurrentCell = g(Saisie(1), Saisie(0))
+                g.BeginEdit(True)
+                g.EditingControl.Text = Saisie(2)
+                g.EndEdit()
+            Next
+            g.CurrentCell = g(0, 0)
+            Dim Messages = Dialogues.Pendant(Sub() f.Close())
+            Assert.Equal({Ressources.LireChaine("Msg000031").Replace("%TABLE", "AGFSYS").Replace("%1", "1").Replace("%2", "0").Replace("%3", "1")}, Messages)
+            Assert.True(f.IsDisposed)
+            Assert.Equal(2, OutilsBD.CompterElements("select * from agfsys where CLE = 'ACT' and CODE = 'K' and LIBELLE = 'Acte en K' or CLE = 'MOD' and CODE = '2' and LIBELLE = 'CCP La Poste'", Params.iUtilisateur.Base))
+            Assert.Equal("CCP La Poste", Params.iCompta.ComptesTresorerie(2).Libelle)
+        End Using
     End Sub
 
 End Class
