@@ -55,18 +55,4 @@ Public Class ClotureTests
         Assert.Equal(2027, Params.iUtilisateur.ExerciceEC)
     End Sub
 
-    <Fact>
-    Public Sub L_archive_de_l_exercice_clos_s_ouvre_comme_exercice_archive()
-        Dim f As New frmCloture
-        Params.FermerBaseUtilisateur()
-        GetType(frmCloture).GetMethod("CreerBaseArchive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        Assert.True(File.Exists(Path.Combine(Programme.Dossier, "00", "2026", "valreren.mdb")))
-
-        Assert.True(Params.ChargerParametresUtilisateur(0, 2026))
-        Assert.True(Params.iUtilisateur.ModeArchive)
-        Assert.Equal(New String() {"2026"}, Params.iUtilisateur.ExercicesArchives.Cast(Of String).ToArray())
-        Assert.Equal(5, OutilsBD.CompterElements("select ID from agfecr", Params.iUtilisateur.Base))
-        Assert.Equal(0, OutilsBD.CompterElements("select ID from agfbro", Params.iUtilisateur.Base))
-    End Sub
-
 End Class

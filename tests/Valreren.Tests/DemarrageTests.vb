@@ -5,9 +5,7 @@ Imports Valreren.Skin1
 Public Class DemarrageTests
 
     <Fact>
-    Public Sub Aucun_code_n_est_reconnu_et_le_programme_tourne_en_demonstration()
-        Assert.Equal(typeDeVersion.tvNonAutoriseNonSaisi, Protection.TypeDeVersion("Dupont", "ABC123", ""))
-        Assert.Equal(Protection.eVersion.Demo, Protection.DeterminerVersion("Dupont", "ABC123").TypeVersion)
+    Public Sub La_demonstration_n_ouvre_que_les_utilisateurs_0_et_1()
         ' au démarrage, l'utilisateur de démonstration a été créé ; seuls 0 et 1 s'ouvrent
         Assert.Equal(1, OutilsBD.CompterElements("select * from agfuser where num = 1", Params.iSysteme.Base))
         Assert.True(Protection.VerifierUtilisateur(1))

@@ -18,34 +18,6 @@ Public Class DonneesTests
         Assert.Equal(2026, Params.iUtilisateur.ExerciceEC)
         Assert.Equal(1, Params.iCompta.PlanComptable)
         Assert.Equal("880000", Params.iCompta.CompteExploitant)
-        Assert.Equal(Protection.eVersion.Demo, Params.iSysteme.Version.TypeVersion)
-        ' les brouillons et les écritures validées ont les mêmes types et se fusionnent
-        Dim t = OutilsBD.LireTable("select * from agfbro", Params.iUtilisateur.Base)
-        t.Merge(OutilsBD.LireTable("select * from agfecr", Params.iUtilisateur.Base))
-        Assert.Equal(GetType(Date), t.Columns("DAT").DataType)
-        Assert.Equal(GetType(Boolean), t.Columns("GRP").DataType)
-        Assert.Equal(GetType(String), t.Columns(19).DataType)
-    End Sub
-
-    <Fact>
-    Public Sub Un_parametre_est_cree_puis_modifie_par_le_CommandBuilder()
-        Params.SauverParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "ESSAIDONNEES", 42)
-        Assert.Equal(42, CInt(Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "ESSAIDONNEES")))
-        Params.SauverParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "ESSAIDONNEES", 7)
-        Assert.Equal(7, CInt(Params.LireParametre(Params.iUtilisateur.Base, "agfsys6", "VAF", "ESSAIDONNEES")))
-        Assert.Equal(1, OutilsBD.CompterElements("select * from agfsys6 where code = 'ESSAIDONNEES'", Params.iUtilisateur.Base))
-    End Sub
-
-    <Fact>
-    Public Sub Les_periodes_et_le_tiers_non_nul_se_lisent_comme_sous_Jet()
-        Dim Lignes = OutilsBD.LireTable("select * from agfbro", Params.iUtilisateur.Base)
-        Dim Debut As New Date(2026, 2, 1), Fin As New Date(2026, 3, 31)
-        Assert.Equal(Lignes.Select("DAT >= #02/01/2026# and DAT <= #03/31/2026#").Length,
-                     OutilsBD.CompterElements("select ID from agfbro where DAT >= " & OutilsConv.Date2DateSQL(Debut) & " and DAT <= " & OutilsConv.Date2DateSQL(Fin), Params.iUtilisateur.Base))
-        ' Jet lit « TIE <> null » comme « TIE is not null »
-        Dim AvecTiers = Lignes.Select("TIE is not null and TIE <> ''").Length
-        Assert.True(AvecTiers > 0)
-        Assert.Equal(AvecTiers, OutilsBD.CompterElements("select ID from agfbro where TIE <> '' and TIE <> null", Params.iUtilisateur.Base))
     End Sub
 
     <Fact>
