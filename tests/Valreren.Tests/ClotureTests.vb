@@ -37,7 +37,8 @@ Public Class ClotureTests
         Zone(Of RadioButton)(f, "rbbakn").PerformClick()
         ' confirmation de la clôture : Oui ; impression du journal de clôture : Non
         Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(f, "btnCloture").PerformClick(), DialogResult.Yes, DialogResult.No)
-        Assert.Equal(2, messages.Count)
+        Assert.Equal({Ressources.LireChaine("Msg000082", False).Replace("%EX", "2026").Replace("%ARC", Ressources.LireChaine("Lib00115", False)),
+                      Ressources.LireChaine("Msg000084", False)}, messages)
 
         ' exercice suivant ; soldes de trésorerie : caisse 150 + 60, banque 2500 - 1250 - 320 + 500 + 120
         Assert.Equal(2027, Params.iUtilisateur.ExerciceEC)

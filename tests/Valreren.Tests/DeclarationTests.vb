@@ -33,11 +33,11 @@ Public Class DeclarationTests
 
     ''' <summary>
     ''' Mène une action d'un écran ; les états qu'elle ouvre en modal sont lus puis fermés (rendus dans l'ordre), l'écran
-    ''' de saisie du tableau OG24 est validé tel quel, les messages reçoivent Oui.
+    ''' de saisie du tableau OG24 est validé tel quel ; aucun message ne doit s'afficher.
     ''' </summary>
     Friend Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
         Dim lus As New List(Of LocalReport)
-        Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
+        Dim messages = Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
                                                                Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
                                                                If rv IsNot Nothing Then
                                                                    lus.Add(rv.LocalReport) : f.DialogResult = DialogResult.Cancel
@@ -45,6 +45,7 @@ Public Class DeclarationTests
                                                                    Zone(Of Button)(Zone(Of Control)(f, "btnContinuer"), "Button1").PerformClick()
                                                                End If
                                                            End Sub))
+        Assert.Empty(messages)
         Return lus
     End Function
 
@@ -101,10 +102,11 @@ Public Class DeclarationTests
             ' l'onglet du tableau OG31
             Zone(Of TabControl)(f, "TabControl1").SelectedIndex = 2
             Dim bouton = Zone(Of Button)(f, "btnParamDefautOG31")
-            Dialogues.Pendant(Sub() bouton.PerformClick(), DialogResult.No)
+            Dim question = Ressources.LireChaine("Msg000125", False).Replace("%T%", "OG31")
+            Assert.Equal({question}, Dialogues.Pendant(Sub() bouton.PerformClick(), DialogResult.No))
             Assert.Equal("850200", compte())
             Dim messages = Dialogues.Pendant(Sub() bouton.PerformClick(), DialogResult.Yes, DialogResult.OK)
-            Assert.Equal(2, messages.Count)
+            Assert.Equal({question, Ressources.LireChaine("Msg000126", False).Replace("%T%", "OG31")}, messages)
             Assert.Equal("850100", compte())
             Assert.Equal(2, OutilsBD.CompterElements("select * from PARAMOG where Tableau = 'OG31'", Params.iUtilisateur.Base))
             Assert.Equal("850100", Zone(Of ctrlListe)(f, "cAZ1").agValue)
@@ -184,10 +186,12 @@ Public Class DeclarationTests
         f.Show()
         Try
             ' le dossier proposé est celui de l'utilisateur, sous le nom de chaque fichier ; il est retenu pour la fois suivante
-            For Each b In {"cExportBC", "cExportBT"}
-                Assert.Single(Repondre(Sub() Zone(Of Button)(Zone(Of Control)(f, b), "Button1").PerformClick(), New String() {Nothing}))
+            Dim dossier = Path.Combine(Programme.Dossier, "00").Replace("/", "\")
+            For Each b In {"C", "T"}
+                Dim message = Assert.Single(Repondre(Sub() Zone(Of Button)(Zone(Of Control)(f, "cExportB" & b), "Button1").PerformClick(), New String() {Nothing}))
+                Assert.Equal(Ressources.LireChaine(If(b = "C", "Msg000110", "Msg000111"), False).Replace("%FILE", dossier & "\balance" & b.ToLower & ".txt"), message.Replace("/", "\"))
+                Assert.Equal(dossier, Params.LireParametrePoste("CHEMIN_EXPORT_BALANCE_" & b, 0).Replace("/", "\"))
             Next
-            Assert.NotEqual("", Params.LireParametrePoste("CHEMIN_EXPORT_BALANCE_T", 0))
         Finally
             f.Close()
             File.WriteAllText(configuration, avant)

@@ -40,7 +40,7 @@ Public Class DemarrageTests
                                                  Assert.True(Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082"))
                                                  Assert.True(Protection.VerifierLimite(Protection.eTypeLimite.ecrituresDansPeriode, "Err00082"))
                                              End Sub)
-            Assert.Equal(2, Messages.Count)
+            Assert.Equal({Ressources.LireChaine("Err00082"), Ressources.LireChaine("Err00082")}, Messages)
         Finally
             Call New OleDb.OleDbCommand("delete from agfbro where DAT > #06/30/2026#", Params.iUtilisateur.Base).ExecuteNonQuery()
         End Try

@@ -112,7 +112,8 @@ Public Class SauvegardeTests
                 Assert.Equal({"Achat refuse", "", "10"}, {Etat.dt.Rows(0)("LIB"), Etat.dt.Rows(0)("MON"), Etat.dt.Rows(0)("MTE")})
             End Using
             Using Motifs As New Valreren.Report.frmEditionMotifsImportation(OutilsReport.eModeImpression.Apercu, Nothing, Refusees.Copy)
-                Assert.False(Motifs.NoRecord)
+                Assert.Equal({"A " & Ressources.LireChaine("rptMotifRefusA", False), "E " & Ressources.LireChaine("rptMotifRefusE", False)},
+                             DeclarationTests.Lignes(Zone(Of Microsoft.Reporting.WinForms.ReportViewer)(Motifs, "ReportViewer1").LocalReport).Select(Function(r) CStr(r("ACT")) & " " & CStr(r("LIB"))))
             End Using
         Finally
             Executer("delete from agfbro where REF = '1234502'")
@@ -133,7 +134,8 @@ Public Class SauvegardeTests
         File.Copy(Params.iUtilisateur.CheminBase, Copie, True)
         Try
             Dim Avant = Tables.Select(AddressOf Contenu).ToList()
-            Assert.Equal(2, Dialogues.Pendant(Sub() Assert.True(Reprise.Access2Foxpro())).Count)
+            Assert.Equal({Ressources.LireChaine("Msg000117", False).Replace("%1", (Dossier & "\").Replace("/", "\")), Ressources.LireChaine("Lib00168", False)},
+                         Dialogues.Pendant(Sub() Assert.True(Reprise.Access2Foxpro())).Select(Function(m) m.Replace("/", "\")))
             Dim Erreurs As Boolean
             Assert.Empty(Dialogues.Pendant(Sub() Assert.True(Reprise.Foxpro2Access(Dossier, Tables, Params.iUtilisateur.CheminBase, True, ErreursRencontrees:=Erreurs))))
             Assert.False(Erreurs)

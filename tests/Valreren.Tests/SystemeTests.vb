@@ -25,7 +25,7 @@ Public Class SystemeTests
             Dim Regenerer As Action = AddressOf w.Menu("RegénérationDujeuDessaiToolStripMenuItem").PerformClick
             Assert.Equal({Ressources.LireChaine("MsgRegenJeuEssai")}, Dialogues.Pendant(Regenerer, DialogResult.No))
             Assert.Equal(0, Compter("select * from agfbro"))
-            Dialogues.Pendant(Regenerer, DialogResult.Yes)
+            Assert.Equal({Ressources.LireChaine("MsgRegenJeuEssai")}, Dialogues.Pendant(Regenerer, DialogResult.Yes))
             ' la base est recopiée de la base de référence et rouverte
             Assert.Equal(Nombre, Compter("select * from agfbro"))
             Assert.Equal(0, Params.iUtilisateur.Numero)
@@ -40,13 +40,14 @@ Public Class SystemeTests
         Next
         Using w As New FenetrePrincipale("00")
             Dim Purger As Action = AddressOf w.Menu("PurgeDeLexerciceLePlusAncienToolStripMenuItem").PerformClick
-            Assert.Contains("2024", Assert.Single(Dialogues.Pendant(Purger, DialogResult.No)))
+            Dim Question = Function(Annee As String) Ressources.LireChaine("MsgPurgeExercice2") & Annee & " ?" & vbCrLf & Ressources.LireChaine("MsgPurgeExercice3")
+            Assert.Equal({Question("2024")}, Dialogues.Pendant(Purger, DialogResult.No))
             Assert.True(Directory.Exists(Dossier("00", "2024")))
-            Dialogues.Pendant(Purger, DialogResult.Yes)
+            Assert.Equal({Question("2024")}, Dialogues.Pendant(Purger, DialogResult.Yes))
             Assert.False(Directory.Exists(Dossier("00", "2024")))
             Assert.Equal({"2025"}, Params.iUtilisateur.ExercicesArchives.Cast(Of String))
             ' la dernière archive purgée, choix de l'exercice et purge sont désactivés
-            Dialogues.Pendant(Purger, DialogResult.Yes)
+            Assert.Equal({Question("2025")}, Dialogues.Pendant(Purger, DialogResult.Yes))
             Assert.False(Directory.Exists(Dossier("00", "2025")))
             Assert.Equal({False, False}, w.Actifs("PurgeDeLexerciceLePlusAncienToolStripMenuItem", "ChoixDeLexerciceactifArchivéToolStripMenuItem"))
         End Using
@@ -67,9 +68,7 @@ Public Class SystemeTests
                                                      f.CancelButton.PerformClick()
                                                  End Sub}}, DialogResult.Yes, DialogResult.OK)
                 Assert.Equal({"frmImportationDeVersion5"}, w.Ecrans.Skip(3))
-                Assert.Equal(2, Messages.Count)
-                Assert.Contains("01 - Démonstration", Messages(0))
-                Assert.Equal(Ressources.LireChaine("Err00082"), Messages(1))
+                Assert.Equal({Ressources.LireChaine("Msg000101").Replace("%UTIL", "01 - Démonstration") & Ressources.LireChaine("Msg000102"), Ressources.LireChaine("Err00082")}, Messages)
                 Assert.Equal(Avant, File.ReadAllBytes(Params.iUtilisateur.CheminBase))
                 ' et la base de l'utilisateur reste ouverte
                 Assert.Equal(8, Compter("select * from agfbro"))
