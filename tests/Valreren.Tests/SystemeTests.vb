@@ -96,9 +96,11 @@ Public Class SystemeTests
                 {"frmMaintenanceModifTable", Sub(f)
                                                  ' fermé une fois sa liste des tables chargée (son minuteur de chargement ne reste pas armé)
                                                  Dim Tables = DirectCast(FenetrePrincipale.Zone(f, "cbTable"), ComboBox)
-                                                 Do While Tables.Items.Count = 0
+                                                 Dim Limite = Now.AddSeconds(10)
+                                                 Do While Tables.Items.Count = 0 And Now < Limite
                                                      Application.DoEvents()
                                                  Loop
+                                                 Assert.NotEmpty(Tables.Items)
                                                  f.Close()
                                              End Sub}})
             Assert.True(Refuse)
