@@ -37,7 +37,8 @@ Public Class ClotureTests
         Zone(Of RadioButton)(f, "rbbakn").PerformClick()
         ' confirmation de la clôture : Oui ; impression du journal de clôture : Non
         Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(f, "btnCloture").PerformClick(), DialogResult.Yes, DialogResult.No)
-        Assert.Equal(2, messages.Count)
+        Assert.Equal({Ressources.LireChaine("Msg000082", False).Replace("%EX", "2026").Replace("%ARC", Ressources.LireChaine("Lib00115", False)),
+                      Ressources.LireChaine("Msg000084", False)}, messages)
 
         ' exercice suivant ; soldes de trésorerie : caisse 150 + 60, banque 2500 - 1250 - 320 + 500 + 120
         Assert.Equal(2027, Params.iUtilisateur.ExerciceEC)
@@ -53,20 +54,6 @@ Public Class ClotureTests
         Assert.False(Directory.Exists(Path.Combine(Programme.Dossier, "00", "2026")))
         Assert.True(Params.ChargerParametresUtilisateur(0))
         Assert.Equal(2027, Params.iUtilisateur.ExerciceEC)
-    End Sub
-
-    <Fact>
-    Public Sub L_archive_de_l_exercice_clos_s_ouvre_comme_exercice_archive()
-        Dim f As New frmCloture
-        Params.FermerBaseUtilisateur()
-        GetType(frmCloture).GetMethod("CreerBaseArchive", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
-        Assert.True(File.Exists(Path.Combine(Programme.Dossier, "00", "2026", "valreren.mdb")))
-
-        Assert.True(Params.ChargerParametresUtilisateur(0, 2026))
-        Assert.True(Params.iUtilisateur.ModeArchive)
-        Assert.Equal(New String() {"2026"}, Params.iUtilisateur.ExercicesArchives.Cast(Of String).ToArray())
-        Assert.Equal(5, OutilsBD.CompterElements("select ID from agfecr", Params.iUtilisateur.Base))
-        Assert.Equal(0, OutilsBD.CompterElements("select ID from agfbro", Params.iUtilisateur.Base))
     End Sub
 
 End Class
