@@ -64,31 +64,58 @@ Public Class EcransTests
         Assert.Equal(1, Compter("select * from agfnom where NOM = 'Dupont marc' and SUPPRIME = false"))
     End Sub
 
-    ''' <summary>Un clic droit sur l'en-tête d'une colonne d'une grille ouvre une fois la recherche sur cette colonne.</summary>
+    ''' <summary>
+    ''' Un clic droit sur l'en-tête d'une colonne ouvre une fois la recherche sur cette colonne ; la ligne trouvée devient
+    ''' la ligne courante (la grille la montre) ; l'écran fermé, l'écran suivant a une recherche neuve.
+    ''' </summary>
     <Fact>
-    Public Sub Un_clic_droit_sur_l_en_tete_d_une_grille_ouvre_une_fois_sa_recherche()
+    Public Sub La_recherche_d_une_grille_montre_la_ligne_trouvee_et_revient_sur_l_ecran_suivant()
+        For i = 1 To 25
+            Assert.Equal("", frmListePatients.AjouterPatient("Aa " & i.ToString("00")))
+        Next
+        Dim ClicDroit = Sub(Grille As DataGridView, Colonne As Integer)
+                            Dim r = Grille.GetCellDisplayRectangle(Colonne, -1, False)
+                            Grille.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grille, {New MouseEventArgs(MouseButtons.Right, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
+                        End Sub
+        Dim Patients As New frmListePatients(450, "", frmListePatients.eMode.FichierPatients)
+        Patients.Show()
+        Dim liste = Zone(Of DataGridView)(Patients, "liste")
+        ClicDroit(liste, liste.Columns("colNOM").Index)
+        Dim Premiere = Params.iSysteme.SearchForm
+        Assert.True(Premiere.Visible)
+        Dim Chercher = Sub(Texte As String) Zone(Of ComboBox)(Premiere, "cbRecherche").Text = Texte
+        Dim Cliquer = Sub(Bouton As String) Zone(Of Button)(Premiere, Bouton).PerformClick()
+        Chercher("mar")
+        Cliquer("btnSuivant")
+        Assert.Equal("Martin Jeanne", liste.CurrentCell.Value)
+        Assert.Equal(liste.CurrentCell.RowIndex, liste.FirstDisplayedScrollingRowIndex)
+        Assert.Equal({Ressources.LireChaine("Msg000096", False)}, Dialogues.Pendant(Sub() Cliquer("btnSuivant")))
+        Chercher("aa 2")
+        Cliquer("btnSuivant")
+        Cliquer("btnSuivant")
+        Assert.Equal("Aa 21", liste.CurrentCell.Value)
+        Cliquer("btnPrecedent")
+        Assert.Equal("Aa 20", liste.CurrentCell.Value)
+        Patients.Close()
+        Assert.True(Premiere.IsDisposed)
+
         Dim Ecran As New frmRechercheEcritures()
         Ecran.Show()
-        CType(Ecran.Controls.Find("cLIB", True)(0), ctrlSaisie).agValue = "Bernard"
+        Zone(Of ctrlSaisie)(Ecran, "cLIB").agValue = "Bernard"
         Ecran.GetType().GetMethod("TimerRecherche_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ecran, {Ecran, EventArgs.Empty})
-        Dim dg = CType(Ecran.Controls.Find("dg", True)(0), DataGridView)
+        Dim dg = Zone(Of DataGridView)(Ecran, "dg")
         Dim Colonnes = dg.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).Select(Function(c) c.Index).ToArray()
-        Dim ClicDroit = Sub(Colonne As Integer)
-                            Dim r = dg.GetCellDisplayRectangle(Colonne, -1, False)
-                            dg.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dg, {New MouseEventArgs(MouseButtons.Right, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
-                        End Sub
-        ClicDroit(Colonnes(0))
+        ClicDroit(dg, Colonnes(0))
         Dim Recherche = Params.iSysteme.SearchForm
-        Assert.True(Recherche IsNot Nothing AndAlso Recherche.Visible)
+        Assert.True(Recherche.Visible)
         Dim Ouvertures As Integer = 0
         Dim Compter As EventHandler = Sub() If Recherche.Visible Then Ouvertures += 1
         AddHandler Recherche.VisibleChanged, Compter
-        ClicDroit(Colonnes(1))
+        ClicDroit(dg, Colonnes(1))
         RemoveHandler Recherche.VisibleChanged, Compter
         Assert.Equal(1, Ouvertures)
         Assert.Same(dg, Recherche.Grille)
         Assert.Equal(Colonnes(1), Recherche.Colonne)
-        Recherche.Hide()
         Ecran.Close()
     End Sub
 
