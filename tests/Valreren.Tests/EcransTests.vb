@@ -29,14 +29,6 @@ Public Class EcransTests
         Return OutilsBD.CompterElements(sql, Params.iUtilisateur.Base)
     End Function
 
-    ''' <summary>Ouvre un écran comme le menu l'ouvre, dans la fenêtre principale affichée (sans elle, Mono ne le charge pas).</summary>
-    Private Shared Function Ouvrir(ByVal f As Form) As Form
-        Params.iSysteme.MainForm.Show()
-        f.MdiParent = Params.iSysteme.MainForm
-        f.Show()
-        Return f
-    End Function
-
     ''' <summary>Clique le bouton Bouton du contrôle Controle de l'écran ; rend les messages affichés (réponse Oui).</summary>
     Private Shared Function Cliquer(ByVal f As Form, ByVal Controle As String, Optional ByVal Bouton As String = "Button1") As String()
         Return Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, Controle), Bouton).PerformClick()).ToArray()

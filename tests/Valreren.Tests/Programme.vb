@@ -114,4 +114,12 @@ Friend Module Ecrans
     Friend Function Zone(Of T As Control)(ByVal f As Control, ByVal Nom As String) As T
         Return DirectCast(f.Controls.Find(Nom, True)(0), T)
     End Function
+
+    ''' <summary>Ouvre un écran comme le menu l'ouvre, dans la fenêtre principale affichée (sans elle, Mono ne le charge pas).</summary>
+    Friend Function Ouvrir(ByVal f As Form) As Form
+        Params.iSysteme.MainForm.Show()
+        f.MdiParent = Params.iSysteme.MainForm
+        f.Show()
+        Return f
+    End Function
 End Module

@@ -14,14 +14,6 @@ Public Class TablesTests
         Programme.RemettreBaseLivree()
     End Sub
 
-    ''' <summary>Ouvre un écran comme le menu l'ouvre, dans la fenêtre principale affichée (sans elle, Mono ne le charge pas).</summary>
-    Private Shared Function Ouvrir(ByVal f As Form) As Form
-        Params.iSysteme.MainForm.Show()
-        f.MdiParent = Params.iSysteme.MainForm
-        f.Show()
-        Return f
-    End Function
-
     ''' <summary>Tape un texte dans la zone d'un contrôle de saisie et termine la saisie, comme en sortant de la zone.</summary>
     Private Shared Sub Saisir(ByVal f As Control, ByVal nom As String, ByVal texte As String)
         Dim c = Zone(Of Control)(f, nom)
