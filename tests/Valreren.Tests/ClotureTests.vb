@@ -8,15 +8,7 @@ Imports Valreren.Skin1
 ''' </summary>
 <Collection("Programme")>
 Public Class ClotureTests
-    Implements IDisposable
-
-    Public Sub New()
-        Programme.RemettreBaseLivree()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Programme.RemettreBaseLivree()
-    End Sub
+    Inherits SurLaBaseLivree
 
     Private Shared Function Lire(ByVal sql As String) As Object
         Return OutilsBD.LireElement(sql, Params.iUtilisateur.Base, Nothing)

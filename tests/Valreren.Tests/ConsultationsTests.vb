@@ -12,15 +12,7 @@ Imports Valreren.Skin1
 ''' </summary>
 <Collection("Programme")>
 Public Class ConsultationsTests
-    Implements IDisposable
-
-    Public Sub New()
-        Programme.RemettreBaseLivree()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Programme.RemettreBaseLivree()
-    End Sub
+    Inherits SurLaBaseLivree
 
     ''' <summary>Un champ privé de l'écran (variable ou composant WithEvents).</summary>
     Friend Shared Function Champ(ByVal f As Object, ByVal Nom As String) As Object

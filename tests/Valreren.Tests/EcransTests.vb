@@ -9,20 +9,16 @@ Imports Valreren.Skin1
 ''' </summary>
 <Collection("Programme")>
 Public Class EcransTests
-    Implements IDisposable
+    Inherits SurLaBaseLivree
 
     Private Shared ReadOnly Mars As New Date(2026, 3, 5)
 
-    Public Sub New()
-        Programme.RemettreBaseLivree()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         For Each f In Params.iSysteme.MainForm.MdiChildren
             f.Close()
         Next
         Params.iSysteme.MainForm.Hide()
-        Programme.RemettreBaseLivree()
+        MyBase.Dispose()
     End Sub
 
     Private Shared Function Compter(ByVal sql As String) As Integer

@@ -8,16 +8,12 @@ Imports Valreren.Skin1
 ''' </summary>
 <Collection("Programme")>
 Public Class ParametresTests
-    Implements IDisposable
+    Inherits SurLaBaseLivree
 
-    Public Sub New()
-        Programme.RemettreBaseLivree()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Dim cmd As New OleDb.OleDbCommand("update agfuser set mot = null, med = null where num = 0", Params.iSysteme.Base)
         cmd.ExecuteNonQuery()
-        Programme.RemettreBaseLivree()
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Ouvre l'écran, applique les changements et clique sur OK ; rend les messages affichés.</summary>

@@ -62,6 +62,19 @@ Public Class Programme
     End Sub
 End Class
 
+''' <summary>Un test qui part de la base livrée de l'utilisateur 0 et la remet en place à la fin.</summary>
+Public MustInherit Class SurLaBaseLivree
+    Implements IDisposable
+
+    Public Sub New()
+        Programme.RemettreBaseLivree()
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Programme.RemettreBaseLivree()
+    End Sub
+End Class
+
 ''' <summary>
 ''' Ferme les boîtes de message que le programme affiche pendant une action, en notant leur texte et en
 ''' donnant les réponses prévues (Oui par défaut).
@@ -72,19 +85,12 @@ Public Class Dialogues
     Public Shared Function Pendant(ByVal Action As Action, ParamArray Reponses() As DialogResult) As List(Of String)
         Messages.Clear()
         Dim aDonner As New Queue(Of DialogResult)(Reponses)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                   Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                   f.DialogResult = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Action()
-        Finally
-            t.Stop()
-        End Try
+        AvecMinuteur(50, Sub()
+                             For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                 f.DialogResult = If(aDonner.Count > 0, aDonner.Dequeue(), DialogResult.Yes)
+                             Next
+                         End Sub, Action)
         Return Messages
     End Function
 
@@ -93,12 +99,17 @@ Public Class Dialogues
     ''' à chaque passage du minuteur tant qu'elle reste ouverte : Traiter la lit, y répond ou la ferme.
     ''' </summary>
     Public Shared Sub Fenetres(ByVal Action As Action, ByVal Traiter As Action(Of Form))
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
-                                   Traiter(f)
-                               Next
-                           End Sub
+        AvecMinuteur(100, Sub()
+                              For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal And x.GetType().Name <> "MessageBoxForm").ToList()
+                                  Traiter(f)
+                              Next
+                          End Sub, Action)
+    End Sub
+
+    ''' <summary>Mène une action pendant qu'un minuteur appelle Tick (les fenêtres modales de l'action le laissent tourner).</summary>
+    Private Shared Sub AvecMinuteur(ByVal Intervalle As Integer, ByVal Tick As Action, ByVal Action As Action)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = Intervalle}
+        AddHandler t.Tick, Sub() Tick()
         t.Start()
         Try
             Action()

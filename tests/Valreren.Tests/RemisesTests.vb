@@ -8,15 +8,7 @@ Imports Valreren.Tests.ConsultationsTests
 ''' </summary>
 <Collection("Programme")>
 Public Class RemisesTests
-    Implements IDisposable
-
-    Public Sub New()
-        Programme.RemettreBaseLivree()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Programme.RemettreBaseLivree()
-    End Sub
+    Inherits SurLaBaseLivree
 
     Private Shared Function Compter(ByVal Sql As String) As Integer
         Return OutilsBD.CompterElements(Sql, Params.iUtilisateur.Base)
