@@ -159,9 +159,9 @@ Public Module OutilsConv
     ''' 08/12/2010  Remplacement du format de date par date US => obligatoire pour VFP
     ''' </history>
     Public Function Date2DateSQL(ByVal d As DateTime) As String
-        ' The '#' delimiters and month-first order are kept literally. The '/' follows the current
-        ' culture's date separator. Example: 5 March 2024 gives #03/05/2024#.
-        Dim s As String = d.ToString("#MM/dd/yyyy#")
+        ' The '#' delimiters and month-first order are kept literally. The '/' is always a
+        ' culture-independent slash. Example: 5 March 2024 gives #03/05/2024#.
+        Dim s As String = d.ToString("#MM/dd/yyyy#", System.Globalization.CultureInfo.InvariantCulture)
         Return s
     End Function
     ''' <summary>
