@@ -168,7 +168,7 @@ Public Module OutilsEcran
       If Not IsNothing(ep) And Not IsNothing(ControlEnErreur) Then
          ep.SetError(ControlEnErreur, m)
       End If
-      Return MsgBox(m, MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, t)
+      Return MsgBox(m, MsgBoxStyle.Critical Or MsgBoxStyle.OkCancel, t)
 
    End Function
 
@@ -240,7 +240,7 @@ Public Module OutilsEcran
       If ChangerFond Then
          frm.BackColor = couleurEcrans
       End If
-      If ChangerTitre Then
+      If ChangerTitre AndAlso TypeOf frm Is Form Then
          'Vérifier si le titre doit être en majuscules
          If Params.iEcran.TitresMajuscules Then
             'Mettre le titre en majuscules
