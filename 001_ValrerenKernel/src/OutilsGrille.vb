@@ -14,6 +14,9 @@ Public Module OutilsGrille
     Private m_colonnetri_DataGridView As Integer = -1
     Private m_ordretri_DataGridView As Windows.Forms.SortOrder = Windows.Forms.SortOrder.None
 
+    ' Police partagée des en-têtes triés
+    Private ReadOnly m_policeTri As New System.Drawing.Font(System.Drawing.FontFamily.GenericSansSerif, 8, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+
     ' Sélectionner toutes les lignes
     ' --------------------------------------------------------------------
     Public Sub SelectionnerTout(dg As DataGridView)
@@ -95,9 +98,10 @@ Public Module OutilsGrille
             If Not IsDBNull(dg.Rows(i).Cells(colid).Value) Then
                 If CLng(dg.Rows(i).Cells(colid).Value) = Id Then
                     ' Earlier selections are not cleared, and every row holding the ID is
-                    ' selected. The current cell ends on column 0 of the last match.
+                    ' selected. The current cell ends on the first visible column of the last match.
                     dg.Rows(i).Selected = True
-                    dg.CurrentCell = dg.Rows(i).Cells(0)
+                    Dim colVisible As DataGridViewColumn = dg.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    If colVisible IsNot Nothing Then dg.CurrentCell = dg.Rows(i).Cells(colVisible.Index)
                 End If
             End If
         Next
@@ -367,7 +371,7 @@ Public Module OutilsGrille
 
             For i = 0 To dg.Columns.Count - 1
                 If i = ForcerColonneNo Then
-                    dg.Columns(i).HeaderCell.Style.Font = New System.Drawing.Font(System.Drawing.FontFamily.GenericSansSerif, 8, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+                    dg.Columns(i).HeaderCell.Style.Font = m_policeTri
                 Else
                     ' Nothing makes the header fall back to the grid's inherited header font.
                     dg.Columns(i).HeaderCell.Style.Font = Nothing
@@ -378,7 +382,7 @@ Public Module OutilsGrille
 
             For Each c As DataGridViewColumn In dg.Columns
                 If c Is dg.SortedColumn And Not EffacerTout Then
-                    c.HeaderCell.Style.Font = New System.Drawing.Font(System.Drawing.FontFamily.GenericSansSerif, 8, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point)
+                    c.HeaderCell.Style.Font = m_policeTri
                 Else
                     c.HeaderCell.Style.Font = Nothing
                 End If
