@@ -26,16 +26,19 @@ Public Module OutilsSauvegardeEtExport
     'http://www.icsharpcode.net/opensource/sharpziplib/download.aspx
     Public Sub ZipperDossier(ByVal source As String, ByVal dest As String, ByVal selection As String)
         Dim output As ZipOutputStream = Nothing
+        Dim termine As Boolean = False
         Try
             ' File.Create overwrites an existing archive at dest.
             output = New ZipOutputStream(File.Create(dest))
             ZipperDossierCourant(output, source, "", selection)
+            termine = True
         Finally
-            ' Any error while closing is swallowed, so it cannot replace an exception thrown by
-            ' the zipping above.
+            ' An error while closing is swallowed only when the zipping above failed, so it cannot
+            ' replace the exception thrown by that zipping.
             Try
                 output.Close()
             Catch
+                If termine Then Throw
             End Try
         End Try
     End Sub
@@ -705,11 +708,12 @@ Public Module OutilsSauvegardeEtExport
 
 
         'Ecriture dans le fichier d'export
+        Dim sour As StreamWriter = Nothing
         Try
             If File.Exists(r) Then
                 File.Delete(r)
             End If
-            Dim sour As New StreamWriter(r, False, System.Text.Encoding.Default)
+            sour = New StreamWriter(r, False, System.Text.Encoding.Default)
             Dim enteteentete As String = ""
 
             enteteentete = ""
@@ -787,7 +791,7 @@ Public Module OutilsSauvegardeEtExport
                 enteteentete = enteteentete & c & ligne("CompAuxNum") & c & sep
                 enteteentete = enteteentete & c & ligne("CompAuxLib") & c & sep
 
-                If ligne("PieceRef") <> "" Then
+                If DBnullDonneVide(ligne("PieceRef")) <> "" Then
                     enteteentete = enteteentete & c & ligne("PieceRef") & c & sep
                 Else
                     ' An empty piece reference is written as "AUCUNE".
@@ -830,6 +834,10 @@ Public Module OutilsSauvegardeEtExport
             f.Cursor = Cursors.Default
             MsgBox("Ecritures comptables exportées vers le fichier : " + r)
         Catch ex As Exception
+            Try
+                If sour IsNot Nothing Then sour.Close()
+            Catch
+            End Try
             f.Cursor = Cursors.Default
             MsgBox("Erreur lors de l'exportation : " + ex.Message)
         End Try
@@ -889,9 +897,8 @@ Public Module OutilsSauvegardeEtExport
         CatCompte = IIf(comptetres = "", OutilsCompta.LireTypeNomenclature(compte, TableLectureTypeCompte), "DEP")
         ' Nothing is written when both amounts are zero.
         If montant = 0 And soldeini = 0 Then Exit Sub
-        ' Single keeps about seven significant digits, so cents print exactly only for balances
-        ' below about 100000.
-        Dim solde As Single
+        ' Double keeps enough significant digits for the cents of any realistic balance.
+        Dim solde As Double
         If CatCompte = "DEP" Then
             solde = -soldeini
         Else
