@@ -71,6 +71,7 @@ Public Module OutilsUtilisateur
                 ' temp_reorg_07.mdb.
                 DossierDest += "temp_reorg_" & Format(AccesUtilisateur, "00") & ".mdb"
 
+                Dim Connexion As OleDbConnection = Nothing
                 Try
                     Dim MyJet As JRO.JetEngine = New JRO.JetEngine
                     ' CompactDatabase refuses an existing destination, so a temp file left by an
@@ -80,7 +81,6 @@ Public Module OutilsUtilisateur
                     End If
                     Journal("Reorganisation des fichiers de l'utilisateur " & Format(AccesUtilisateur, "00"), True)
 
-                    Dim Connexion As OleDbConnection
                     Connexion = New OleDbConnection(iSysteme.Connexion & src)
 
                     Dim NbElements As Integer = 0
@@ -187,6 +187,10 @@ Public Module OutilsUtilisateur
                     Continue For
                 Catch excpt As Exception
                     AfficherException(excpt, "", "")
+                Finally
+                    If Connexion IsNot Nothing Then
+                        Connexion.Close()
+                    End If
                 End Try
 
             End If
@@ -281,6 +285,7 @@ Public Module OutilsUtilisateur
                     End If
                 End If
                 ' Integrite des comptes presents sur les ecritures
+                NbComptesErreurs = 0
                 NbComptes = CompterElements("SELECT DISTINCT CPT, RUB FROM agfbro WHERE CPT IS NOT NULL AND CPT<>''", iUtilisateur.Base)
                 If NbComptes > 0 Then
                     ' On interroge agfbro
@@ -419,6 +424,8 @@ Public Module OutilsUtilisateur
             Connexion.Close()
         Catch excpt As Exception
             AfficherException(excpt, "", "")
+        Finally
+            Connexion.Close()
         End Try
     End Sub
 
@@ -483,6 +490,9 @@ Public Module OutilsUtilisateur
             Return True
         Catch excpt As Exception
             AfficherException(excpt, "", "")
+        Finally
+            Connexion.Close()
+            Connexion.Dispose()
         End Try
 
         Return IIf(NombreComptes = 0, False, True)
@@ -554,9 +564,9 @@ Public Module OutilsUtilisateur
         Try
             BaseUtil.Open()
 
-            ' Indexes 0 to 5 are copied, so the seventh pair, agusys6 to agfsys6, is not copied by
+            ' Indexes 0 to 6 are copied, so the seventh pair, agusys6 to agfsys6, is also copied by
             ' this loop.
-            For NumeroTable = 0 To 5
+            For NumeroTable = 0 To 6
                 CommandeLecture = New OleDbDataAdapter("select * from " & TablesUtilisateur(NumeroTable), BaseApp)
                 MaTableUtil = New DataTable
                 CommandeLecture.Fill(MaTableUtil)
@@ -702,6 +712,8 @@ Public Module OutilsUtilisateur
         Catch excpt As Exception
             AfficherException(excpt, "", "")
             Return False
+        Finally
+            BaseUtil.Close()
         End Try
 
         Return True
