@@ -392,6 +392,7 @@ Public Module Params
     Public Function ChargerParametresUtilisateur(ByVal NoUtil As Int32, Optional ByVal ExerciceArchive As Int32 = 0) As Boolean
         ' A fresh instance resets every user field, including the archive list and the mode flags,
         ' before the new user is loaded.
+        FermerBaseUtilisateur()
         iUtilisateur = New ParametresUtilisateur
         iUtilisateur.Numero = NoUtil
         'verifie que la base de l'utilisateur existe
@@ -792,7 +793,7 @@ Public Module Params
                 ' with False.
                 If LireErreurOleDB(ex2) = "3343" Then
                     If Confirmer("", "MsgErreur", "", "MsgBrokenDatabase", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        If Not CompacterMDB(iUtilisateur.CheminBase, False) Then
+                        If Not CompacterMDB(If(ExerciceArchive = 0, iUtilisateur.CheminBase, iUtilisateur.CheminBaseArchive), False) Then
                             Confirmer("", "MsgErreur", "", "MsgDeadDatabase", MsgBoxStyle.Critical)
                         End If
                     End If
