@@ -108,6 +108,7 @@ Public Module Reprise
             BaseFoxPro.Open()
         Catch ex As Exception
             AfficherException(ex, "", "")
+            If Not IsNothing(base) Then base.Close()
             ' The connections failing to open is the only case that returns False.
             Return False
         End Try
@@ -503,13 +504,18 @@ Public Module Reprise
             Next
             iBase1.Close()
         Catch ex As Exception
+            AfficherException(ex, "", "")
+        Finally
+            If Not IsNothing(iBase1) Then iBase1.Close()
+            If Not IsNothing(iBase2) Then iBase2.Close()
         End Try
     End Sub
 
     'Recherche si l'image de fond des fiches de paies se trouve dans le dossier Wag2035, et organise son chemin d'accès
     Public Sub TraiterImageFond(ByVal base As String)
+        Dim iBase1 As OleDbConnection = Nothing
         Try
-            Dim iBase1 As New OleDbConnection(Params.iSysteme.Connexion & base)
+            iBase1 = New OleDbConnection(Params.iSysteme.Connexion & base)
             iBase1.Open()
             Dim sRequete As String = "select texte from agfsys where cle = 'VAF' and code = 'IMAFOND'"
             Dim appli As String = LireElement(sRequete, iBase1, Nothing)
@@ -536,6 +542,9 @@ Public Module Reprise
             End If
             iBase1.Close()
         Catch ex As Exception
+            AfficherException(ex, "", "")
+        Finally
+            If Not IsNothing(iBase1) Then iBase1.Close()
         End Try
     End Sub
 
@@ -558,6 +567,7 @@ Public Module Reprise
             If File.Exists(vCheminDestination) Then File.Delete(vCheminDestination)
             If File.Exists(vCheminOrigine) Then File.Copy(vCheminOrigine, vCheminDestination)
         Catch ex As Exception
+            AfficherException(ex, "", "")
         End Try
     End Sub
 
