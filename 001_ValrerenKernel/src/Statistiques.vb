@@ -21,15 +21,16 @@ Public Module Statistiques
         For cptEx = 0 To Params.iUtilisateur.ExercicesArchives.Count - 1
             Dim exercice_Archive As String
             exercice_Archive = Params.iUtilisateur.ExercicesArchives.Item(cptEx).ToString
-            Dim cxe As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Params.iUtilisateur.DossierUtilisateur & "\" & exercice_Archive & "\valreren.mdb")
-            cxe.Open()
-            ' Archives reuse the AGFECR query built above, so only that table is read from each
-            ' archived year's database.
-            Dim daEX As New OleDb.OleDbDataAdapter(strsql, cxe)
-            Dim dtEX As New DataTable
-            daEX.Fill(dtEX)
-            If dtEX.Rows.Count > 0 Then dtRet.Merge(dtEX)
-            cxe.Close()
+            Using cxe As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Params.iUtilisateur.DossierUtilisateur & "\" & exercice_Archive & "\valreren.mdb")
+                cxe.Open()
+                ' Archives reuse the AGFECR query built above, so only that table is read from each
+                ' archived year's database.
+                Dim daEX As New OleDb.OleDbDataAdapter(strsql, cxe)
+                Dim dtEX As New DataTable
+                daEX.Fill(dtEX)
+                If dtEX.Rows.Count > 0 Then dtRet.Merge(dtEX)
+                cxe.Close()
+            End Using
         Next
         Dim TabCols() As Integer = {4, 10}
         ' Runs after every source is merged, so archived rows are converted as well.
