@@ -218,207 +218,212 @@ Public Module StructureBase
 
         ' DAO opens both files again, in shared mode, while the OleDb connections from
         ' VerifierStructureBase are still open.
-        mydbref = DAODBEngine_definst.OpenDatabase(CheminBaseReference, False, False)
-        mydbold = DAODBEngine_definst.OpenDatabase(CheminBase, False, False)
+        mydbref = Nothing
+        mydbold = Nothing
+        Try
+            mydbref = DAODBEngine_definst.OpenDatabase(CheminBaseReference, False, False)
+            mydbold = DAODBEngine_definst.OpenDatabase(CheminBase, False, False)
 
-        If Not IsNothing(zonegauge) Then
-            ' Both passes below step the gauge once per reference TableDef, system tables
-            ' included. With 11 TableDefs the maximum is 20 while 22 steps are attempted; the
-            ' bound checks stop it at 20.
-            zonegauge.Maximum = (mydbref.TableDefs.Count - 1) * 2
-            zonegauge.Value = 0
-        End If
-        Application.DoEvents()
-        For i = 0 To mydbref.TableDefs.Count - 1
-            ' Access system tables (MSys prefix) are never compared or copied.
-            If Left$(mydbref.TableDefs(i).Name, 4) <> "MSys" Then
-                Call afficherzonemessage(zonemessage, "Contrôle de la table : " & mydbref.TableDefs(i).Name)
-                append = False
-                'Comparaison des noms
-                s = mydbref.TableDefs(i).Name
-                l = Len(s)
-                ' This clears any tempo table left in the base, so it is never scanned as a
-                ' candidate match below.
-                delete_table("tempo", zonetexte)
-                For k = 0 To mydbold.TableDefs.Count - 1
-                    ii = Len(mydbold.TableDefs(k).Name)
-                    tbold = mydbold.TableDefs(k).Name
-                    If ii > l Then
-                        ' A base table matches a reference table when the names are equal or
-                        ' when it starts with the reference name plus "_". So reference
-                        ' "CLIENT" updates both "CLIENT" and "CLIENT_B", and one reference
-                        ' table can drive several base tables.
-                        ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name Or _
-                                    Left$(mydbold.TableDefs(k).Name, l + 1) = s & "_")
-                    Else
-                        ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name)
-                    End If
-                    'trouve il compare les champs
-                    If ok <> 0 Then
-                        append = True
-
-                        'verifie les champs
-                        For j = 0 To mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields.Count - 1
-                            trouvechamp = False
-                            ' Field names are matched case-insensitively.
-                            For jj = 0 To mydbold.TableDefs(tbold).Fields.Count - 1
-                                If UCase$(mydbold.TableDefs(tbold).Fields(jj).Name) = UCase$(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Name) Then
-                                    trouvechamp = True
-                                    modif = 0
-                                    ' A field is only ever enlarged, never shrunk. Sizes are
-                                    ' compared as numbers through Val.
-                                    If Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Size) > Val(mydbold.TableDefs(tbold).Fields(jj).Size) Then
-                                        'agrandir le champ
-                                        modif = True
-                                    End If
-                                    If Val(mydbold.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Type) = 10 Or Val(mydbold.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Type) = 12 Then
-                                        'champ texte ou memo 
-                                        If mydbold.TableDefs(mydbref.TableDefs(i).Name).Fields(j).AllowZeroLength <> True Then
-                                            mydbold.TableDefs(mydbref.TableDefs(i).Name).Fields(j).AllowZeroLength = True
-                                        End If
-
-                                    End If
-                                    If modif Then
-                                        ' modif_table rebuilds the whole table from the
-                                        ' reference definition and keeps its rows. The
-                                        ' TableDefs collection is refreshed afterwards so
-                                        ' later lookups see the recreated table.
-                                        modif_table(Trim(mydbref.TableDefs(i).Name), zonetexte)
-                                        mydbold.TableDefs.Refresh()
-                                        jj = 0
-                                    End If
-                                    Exit For
-                                End If
-                            Next jj
-                            If Not trouvechamp Then
-                                'ajouter le champ  
-                                ajout_champ(Trim(tbold),
-                                            Trim(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Name),
-                                            Trim(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Type),
-                                            Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Size),
-                                            Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Attributes),
-                                            mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).AllowZeroLength,
-                                            zonetexte)
-                            End If
-                        Next
-                    End If
-                Next k
-                ' The reference table is created in the base only when no base table matched
-                ' by name or prefix.
-                If append = False Then
-                    ajout_table(Trim(mydbref.TableDefs(i).Name), Trim(mydbref.TableDefs(i).Name), zonetexte)
-                End If
-            End If
             If Not IsNothing(zonegauge) Then
-                If zonegauge.Value + 1 <= zonegauge.Maximum Then
-                    zonegauge.Value = zonegauge.Value + 1
-                End If
+                ' Both passes below step the gauge once per reference TableDef, system tables
+                ' included. With 11 TableDefs the maximum is 20 while 22 steps are attempted; the
+                ' bound checks stop it at 20.
+                zonegauge.Maximum = (mydbref.TableDefs.Count - 1) * 2
+                zonegauge.Value = 0
             End If
             Application.DoEvents()
-        Next i
-        Call afficherzonemessage(zonemessage, "+++++ Fin de la comparaison des tables")
-        Call afficherzonemessage(zonemessage, "+++++ Début de la comparaison des index")
-        mydbref.TableDefs.Refresh()
-        mydbold.TableDefs.Refresh()
-        ' This index pass runs only after every table has been added or rebuilt. SELECT INTO
-        ' in modif_table creates no indexes, and this pass puts back the ones the reference
-        ' has.
-        For i = 0 To mydbref.TableDefs.Count - 1
+            For i = 0 To mydbref.TableDefs.Count - 1
+                ' Access system tables (MSys prefix) are never compared or copied.
+                If Left$(mydbref.TableDefs(i).Name, 4) <> "MSys" Then
+                    Call afficherzonemessage(zonemessage, "Contrôle de la table : " & mydbref.TableDefs(i).Name)
+                    append = False
+                    'Comparaison des noms
+                    s = mydbref.TableDefs(i).Name
+                    l = Len(s)
+                    ' This clears any tempo table left in the base, so it is never scanned as a
+                    ' candidate match below.
+                    delete_table("tempo", zonetexte)
+                    For k = 0 To mydbold.TableDefs.Count - 1
+                        ii = Len(mydbold.TableDefs(k).Name)
+                        tbold = mydbold.TableDefs(k).Name
+                        If ii > l Then
+                            ' A base table matches a reference table when the names are equal or
+                            ' when it starts with the reference name plus "_". So reference
+                            ' "CLIENT" updates both "CLIENT" and "CLIENT_B", and one reference
+                            ' table can drive several base tables.
+                            ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name Or _
+                                        Left$(mydbold.TableDefs(k).Name, l + 1) = s & "_")
+                        Else
+                            ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name)
+                        End If
+                        'trouve il compare les champs
+                        If ok <> 0 Then
+                            append = True
 
-            If Left$(mydbref.TableDefs(i).Name, 4) <> "MSys" Then
-                'comparaison des index 
-                Call afficherzonemessage(zonemessage, "Contrôle des index de la table : " & mydbref.TableDefs(i).Name)
-                ajoute = 0
-                'Comparaison des noms
-                s = mydbref.TableDefs(i).Name
-                l = Len(s)
-                For k = 0 To mydbold.TableDefs.Count - 1
-                    ii = Len(mydbold.TableDefs(k).Name)
-                    tbold = mydbold.TableDefs(k).Name
-                    If ii > l Then
-                        'verif aussi  si table_nouveau contient la table (servnt ajout)
-                        ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name Or _
-                                    Left$(mydbold.TableDefs(k).Name, l + 1) = s & "_")
-                    Else
-                        ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name)
-                    End If
-                    'trouve on compare les index
-                    If ok = -1 Then
-                        ' Despite the names, tableold comes from the reference database and
-                        ' tableref from the base being updated. Indexes are copied from
-                        ' tableold into tableref.
-                        tableold = mydbref.TableDefs(mydbref.TableDefs(i).Name)
-                        tableref = mydbold.TableDefs(mydbold.TableDefs(k).Name)
-
-                        For idx = 0 To tableold.Indexes.Count - 1
-                            trouve = 0
-                            For m = 0 To tableref.Indexes.Count - 1
-                                ' Index names are compared case-insensitively, except
-                                ' PrimaryKey, which must match exactly.
-                                If (UCase$(tableold.Indexes(idx).Name) = UCase$(tableref.Indexes(m).Name) And UCase$(tableref.Indexes(m).Name) <> "PRIMARYKEY") Or _
-                                   (tableold.Indexes(idx).Name = tableref.Indexes(m).Name And UCase$(tableref.Indexes(m).Name) = "PRIMARYKEY") Then
-
-                                    trouve = -1 'existe le meme index
-                                    Exit For
-                                End If
-                            Next m
-                            If trouve = 0 Then
-                                ajouterzonetexte(zonetexte, "      Ajout de l'index " & (tableold.Indexes(idx).Name) & " dans " & tbold)
-                                'index absent dans ancienne table
-                                nouvelIndex = tableref.CreateIndex(tableold.Indexes(idx).Name)
-                                'remplir avec les attributs de l'index de reference
-                                If tableold.Indexes(idx).Primary Then
-                                    For ip = 0 To tableref.Indexes.Count - 1
-                                        If tableref.Indexes(ip).Primary Then
-                                            tableref.Indexes.Delete(tableref.Indexes(ip).Name)
-                                            Exit For
+                            'verifie les champs
+                            For j = 0 To mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields.Count - 1
+                                trouvechamp = False
+                                ' Field names are matched case-insensitively.
+                                For jj = 0 To mydbold.TableDefs(tbold).Fields.Count - 1
+                                    If UCase$(mydbold.TableDefs(tbold).Fields(jj).Name) = UCase$(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Name) Then
+                                        trouvechamp = True
+                                        modif = 0
+                                        ' A field is only ever enlarged, never shrunk. Sizes are
+                                        ' compared as numbers through Val.
+                                        If Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Size) > Val(mydbold.TableDefs(tbold).Fields(jj).Size) Then
+                                            'agrandir le champ
+                                            modif = True
                                         End If
-                                    Next ip
-                                    nouvelIndex.Primary = True
-                                Else
-                                    nouvelIndex.Primary = False
-                                End If
+                                        If Val(mydbold.TableDefs(tbold).Fields(jj).Type) = 10 Or Val(mydbold.TableDefs(tbold).Fields(jj).Type) = 12 Then
+                                            'champ texte ou memo 
+                                            If mydbold.TableDefs(tbold).Fields(jj).AllowZeroLength <> True Then
+                                                mydbold.TableDefs(tbold).Fields(jj).AllowZeroLength = True
+                                            End If
 
-                                If tableold.Indexes(idx).Unique Then
-                                    nouvelIndex.Unique = True
-                                Else
-                                    nouvelIndex.Unique = False
+                                        End If
+                                        If modif Then
+                                            ' modif_table rebuilds the whole table from the
+                                            ' reference definition and keeps its rows. The
+                                            ' TableDefs collection is refreshed afterwards so
+                                            ' later lookups see the recreated table.
+                                            modif_table(Trim(mydbref.TableDefs(i).Name), Trim(tbold), zonetexte)
+                                            mydbold.TableDefs.Refresh()
+                                            jj = 0
+                                        End If
+                                        Exit For
+                                    End If
+                                Next jj
+                                If Not trouvechamp Then
+                                    'ajouter le champ  
+                                    ajout_champ(Trim(tbold),
+                                                Trim(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Name),
+                                                Trim(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Type),
+                                                Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Size),
+                                                Val(mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).Attributes),
+                                                mydbref.TableDefs(mydbref.TableDefs(i).Name).Fields(j).AllowZeroLength,
+                                                zonetexte)
                                 End If
-                                If tableold.Indexes(idx).Required Then
-                                    nouvelIndex.Required = True
-                                Else
-                                    nouvelIndex.Required = False
-                                End If
-                                If tableold.Indexes(idx).IgnoreNulls Then
-                                    nouvelIndex.IgnoreNulls = True
-                                Else
-                                    nouvelIndex.IgnoreNulls = False
-                                End If
-                                If tableold.Indexes(idx).Clustered Then
-                                    nouvelIndex.Clustered = True
-                                Else
-                                    nouvelIndex.Clustered = False
-                                End If
-                                ' The new index takes the field list of the reference index,
-                                ' so those fields must already exist in the base table. The
-                                ' table pass above guarantees this.
-                                nouvelIndex.Fields = tableold.Indexes(idx).Fields
-
-                                tableref.Indexes.Append(nouvelIndex)
-                            End If
-                        Next idx
+                            Next
+                        End If
+                    Next k
+                    ' The reference table is created in the base only when no base table matched
+                    ' by name or prefix.
+                    If append = False Then
+                        ajout_table(Trim(mydbref.TableDefs(i).Name), Trim(mydbref.TableDefs(i).Name), zonetexte)
                     End If
-                Next k
-            End If
-            If Not IsNothing(zonegauge) Then
-                If zonegauge.Value + 1 <= zonegauge.Maximum Then
-                    zonegauge.Value = zonegauge.Value + 1
                 End If
-            End If
-            Application.DoEvents()
-        Next i
-        mydbold.Close()
-        mydbref.Close()
+                If Not IsNothing(zonegauge) Then
+                    If zonegauge.Value + 1 <= zonegauge.Maximum Then
+                        zonegauge.Value = zonegauge.Value + 1
+                    End If
+                End If
+                Application.DoEvents()
+            Next i
+            Call afficherzonemessage(zonemessage, "+++++ Fin de la comparaison des tables")
+            Call afficherzonemessage(zonemessage, "+++++ Début de la comparaison des index")
+            mydbref.TableDefs.Refresh()
+            mydbold.TableDefs.Refresh()
+            ' This index pass runs only after every table has been added or rebuilt. SELECT INTO
+            ' in modif_table creates no indexes, and this pass puts back the ones the reference
+            ' has.
+            For i = 0 To mydbref.TableDefs.Count - 1
+
+                If Left$(mydbref.TableDefs(i).Name, 4) <> "MSys" Then
+                    'comparaison des index 
+                    Call afficherzonemessage(zonemessage, "Contrôle des index de la table : " & mydbref.TableDefs(i).Name)
+                    ajoute = 0
+                    'Comparaison des noms
+                    s = mydbref.TableDefs(i).Name
+                    l = Len(s)
+                    For k = 0 To mydbold.TableDefs.Count - 1
+                        ii = Len(mydbold.TableDefs(k).Name)
+                        tbold = mydbold.TableDefs(k).Name
+                        If ii > l Then
+                            'verif aussi  si table_nouveau contient la table (servnt ajout)
+                            ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name Or _
+                                        Left$(mydbold.TableDefs(k).Name, l + 1) = s & "_")
+                        Else
+                            ok = CShort(mydbold.TableDefs(k).Name = mydbref.TableDefs(i).Name)
+                        End If
+                        'trouve on compare les index
+                        If ok = -1 Then
+                            ' Despite the names, tableold comes from the reference database and
+                            ' tableref from the base being updated. Indexes are copied from
+                            ' tableold into tableref.
+                            tableold = mydbref.TableDefs(mydbref.TableDefs(i).Name)
+                            tableref = mydbold.TableDefs(mydbold.TableDefs(k).Name)
+
+                            For idx = 0 To tableold.Indexes.Count - 1
+                                trouve = 0
+                                For m = 0 To tableref.Indexes.Count - 1
+                                    ' Index names are compared case-insensitively, except
+                                    ' PrimaryKey, which must match exactly.
+                                    If (UCase$(tableold.Indexes(idx).Name) = UCase$(tableref.Indexes(m).Name) And UCase$(tableref.Indexes(m).Name) <> "PRIMARYKEY") Or _
+                                       (tableold.Indexes(idx).Name = tableref.Indexes(m).Name And UCase$(tableref.Indexes(m).Name) = "PRIMARYKEY") Then
+
+                                        trouve = -1 'existe le meme index
+                                        Exit For
+                                    End If
+                                Next m
+                                If trouve = 0 Then
+                                    ajouterzonetexte(zonetexte, "      Ajout de l'index " & (tableold.Indexes(idx).Name) & " dans " & tbold)
+                                    'index absent dans ancienne table
+                                    nouvelIndex = tableref.CreateIndex(tableold.Indexes(idx).Name)
+                                    'remplir avec les attributs de l'index de reference
+                                    If tableold.Indexes(idx).Primary Then
+                                        For ip = 0 To tableref.Indexes.Count - 1
+                                            If tableref.Indexes(ip).Primary Then
+                                                tableref.Indexes.Delete(tableref.Indexes(ip).Name)
+                                                Exit For
+                                            End If
+                                        Next ip
+                                        nouvelIndex.Primary = True
+                                    Else
+                                        nouvelIndex.Primary = False
+                                    End If
+
+                                    If tableold.Indexes(idx).Unique Then
+                                        nouvelIndex.Unique = True
+                                    Else
+                                        nouvelIndex.Unique = False
+                                    End If
+                                    If tableold.Indexes(idx).Required Then
+                                        nouvelIndex.Required = True
+                                    Else
+                                        nouvelIndex.Required = False
+                                    End If
+                                    If tableold.Indexes(idx).IgnoreNulls Then
+                                        nouvelIndex.IgnoreNulls = True
+                                    Else
+                                        nouvelIndex.IgnoreNulls = False
+                                    End If
+                                    If tableold.Indexes(idx).Clustered Then
+                                        nouvelIndex.Clustered = True
+                                    Else
+                                        nouvelIndex.Clustered = False
+                                    End If
+                                    ' The new index takes the field list of the reference index,
+                                    ' so those fields must already exist in the base table. The
+                                    ' table pass above guarantees this.
+                                    nouvelIndex.Fields = tableold.Indexes(idx).Fields
+
+                                    tableref.Indexes.Append(nouvelIndex)
+                                End If
+                            Next idx
+                        End If
+                    Next k
+                End If
+                If Not IsNothing(zonegauge) Then
+                    If zonegauge.Value + 1 <= zonegauge.Maximum Then
+                        zonegauge.Value = zonegauge.Value + 1
+                    End If
+                End If
+                Application.DoEvents()
+            Next i
+        Finally
+            If Not IsNothing(mydbold) Then mydbold.Close()
+            If Not IsNothing(mydbref) Then mydbref.Close()
+        End Try
         Call afficherzonemessage(zonemessage, "+++++ Fin de la comparaison des index")
         Call afficherzonemessage(zonemessage, "")
         AjouterAuJournal("***** Fin de la comparaison de structure")
@@ -461,7 +466,12 @@ Public Module StructureBase
             newField.AllowZeroLength = vallowZeroLength
         End If
 
-        mydbold.TableDefs(vtable).Fields.Append(newField)
+        Try
+            mydbold.TableDefs(vtable).Fields.Append(newField)
+        Catch
+            DAODBEngine_definst.Rollback()
+            Throw
+        End Try
         DAODBEngine_definst.CommitTrans()
     End Sub
 
@@ -490,6 +500,7 @@ Public Module StructureBase
             If i > 150 Then
                 'Il y a trop de champs... on arrete
                 AjouterAuJournal("Trop de champs dans la table " & vtable)
+                Exit For
             End If
             m(i).Name = mydbref.TableDefs(vtablem).Fields(i).Name
             m(i).Type = mydbref.TableDefs(vtablem).Fields(i).Type
@@ -508,7 +519,12 @@ Public Module StructureBase
             Exit Sub
         End If
 
-        mydbold.TableDefs.Append(td)
+        Try
+            mydbold.TableDefs.Append(td)
+        Catch
+            DAODBEngine_definst.Rollback()
+            Throw
+        End Try
         DAODBEngine_definst.CommitTrans()
     End Sub
 
@@ -535,19 +551,22 @@ Public Module StructureBase
             Do Until rs1.EOF
 
                 DAODBEngine_definst.BeginTrans()
-                rs2.AddNew()
-                Dim i As Integer
-                ' Values are copied by the field names of vtable1, so vtable2 must contain
-                ' every one of those fields.
-                For i = 0 To mydbold.TableDefs(vtable1).Fields.Count - 1
-                    rs2.Fields(mydbold.TableDefs(vtable1).Fields(i).Name).Value = rs1.Fields(mydbold.TableDefs(vtable1).Fields(i).Name).Value
-                Next i
-                ' A row whose Update fails is reported and the copy moves on to the next row.
+                ' A row whose copy or Update fails is reported, its transaction is rolled back
+                ' and the copy stops.
                 Try
+                    rs2.AddNew()
+                    Dim i As Integer
+                    ' Values are copied by the field names of vtable1, so vtable2 must contain
+                    ' every one of those fields.
+                    For i = 0 To mydbold.TableDefs(vtable1).Fields.Count - 1
+                        rs2.Fields(mydbold.TableDefs(vtable1).Fields(i).Name).Value = rs1.Fields(mydbold.TableDefs(vtable1).Fields(i).Name).Value
+                    Next i
                     rs2.Update(UpdateTypeEnum.dbUpdateRegular)
                     DAODBEngine_definst.CommitTrans()
                 Catch ex As Exception
+                    DAODBEngine_definst.Rollback()
                     AfficherException(ex, "", "")
+                    Throw
                 End Try
                 rs1.MoveNext()
             Loop
@@ -591,11 +610,12 @@ nodelete:
     ''' Concerne uniquement la suppression et l'insertion de champ(s) 
     ''' Oblige par la suite  de recreer toutes les contraintes de la table 
     ''' Paramètres: 
-    ''' vtref           : table à modifier
+    ''' vtref           : table de référence
+    ''' vtold           : table à modifier
     ''' Ztext           : texte à afficher 
     ''' La procedure ne gere pas les index
     '''</param>
-    Private Sub modif_table(ByRef vtref As String, ByRef ztext As Control)
+    Private Sub modif_table(ByRef vtref As String, ByRef vtold As String, ByRef ztext As Control)
         ' Order matters here. tempo is built from the reference definition, the rows are
         ' copied into it, the original is dropped and then recreated by SELECT INTO from
         ' tempo, and tempo is removed. Indexes are not carried over; compare_bd's index pass
@@ -603,11 +623,11 @@ nodelete:
         Dim sql As String
         delete_table(Trim("tempo"), ztext)
         ajout_table(Trim(vtref), Trim("tempo"), ztext)
-        Call ajouterzonetexte(ztext, "      Copie des données de la table " & vtref & " dans tempo")
-        copy_table(Trim(vtref), Trim("tempo"), ztext)
-        delete_table(Trim(vtref), ztext)
-        Call ajouterzonetexte(ztext, "      Création de la table " & vtref & " à partir de tempo")
-        sql = "SELECT * INTO  [" & vtref & "] FROM TEMPO"
+        Call ajouterzonetexte(ztext, "      Copie des données de la table " & vtold & " dans tempo")
+        copy_table(Trim(vtold), Trim("tempo"), ztext)
+        delete_table(Trim(vtold), ztext)
+        Call ajouterzonetexte(ztext, "      Création de la table " & vtold & " à partir de tempo")
+        sql = "SELECT * INTO  [" & vtold & "] FROM TEMPO"
         mydbold.Execute(sql)
         delete_table(Trim("tempo"), ztext)
 
