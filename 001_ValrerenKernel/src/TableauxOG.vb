@@ -794,9 +794,9 @@ Public Module TableauxOG
                         '///////////////////////////////////////////////////////////////////
                         '// Achats de marchandises
                         '//////////////////////////////////////////////////////////////////
+                        If Code <> "" AndAlso IsDBNull(r(r2("Donnee"))) Then r(r2("Donnee")) = 0
                         If Code.ToUpper = "Q1" Then
-                            ' Unlike the generic branch below, there is no DBNull check here, so
-                            ' the target column must already hold a number.
+                            ' The target column was set to 0 just above when it was DBNull.
                             r(r2("Donnee")) += Arrondi(Balances.q1, 2)
 
                         ElseIf Code.ToUpper = "Q2" Then
@@ -823,7 +823,6 @@ Public Module TableauxOG
                             '// Autres 
                             '//////////////////////////////////////////////////////////////////
                         ElseIf Code <> "" Then
-                            If IsDBNull(r(r2("Donnee"))) Then r(r2("Donnee")) = 0
                             ' Any other code reads the column "MT" plus the code from the first
                             ' row of DonneesBrouillon2035; code "12" reads "MT12".
                             r(r2("Donnee")) += DonneesBrouillon2035.Rows(0)("MT" & Code)
@@ -876,8 +875,9 @@ Public Module TableauxOG
                     If Not IsNothing(ListeCode) Then
                         For Each Code In ListeCode
                             If Code = "" Then Continue For
+                            Dim ValeurPCT As String = NombreSql(Code)
                             If FiltrePCT <> "" Then FiltrePCT &= " OR "
-                            FiltrePCT &= "PCT = " & NombreSql(Code)
+                            FiltrePCT &= "PCT = " & ValeurPCT
                         Next
                     End If
                 Catch ex As Exception
@@ -919,8 +919,9 @@ Public Module TableauxOG
                     If Not IsNothing(ListeCode) Then
                         For Each Code In ListeCode
                             If Code = "" Then Continue For
+                            Dim ValeurPCT As String = NombreSql(Code)
                             If FiltreDEPENSE <> "" Then FiltreDEPENSE &= " AND "
-                            FiltreDEPENSE &= "PCT <> " & NombreSql(Code)
+                            FiltreDEPENSE &= "PCT <> " & ValeurPCT
                         Next
                     End If
                 Catch ex As Exception
@@ -1804,19 +1805,19 @@ Public Module TableauxOG
 
         Try
             If IO.File.Exists(FichierDetailBalance) Then IO.File.Delete(FichierDetailBalance)
-            Dim EcritureDetailBalance As New IO.StreamWriter(FichierDetailBalance, False, System.Text.Encoding.Default)
-            For Each r As DataRow In EcrituresBalanceDeCloture.Rows
-                ligne = ""
-                ligne += "" & Chr(34) & r("COMPTE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & r("COMPTETRESORERIE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLECOMPTE")) & Chr(34) & ";"
-                ligne += "" & Chr(34) & r("COMPTEECRITURE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLEECRITURE")) & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTCREDIT")), "0.00") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTDEBIT")), "0.00") & Chr(34)
-                EcritureDetailBalance.Write(ligne & vbCrLf)
-            Next
-            EcritureDetailBalance.Close()
+            Using EcritureDetailBalance As New IO.StreamWriter(FichierDetailBalance, False, System.Text.Encoding.Default)
+                For Each r As DataRow In EcrituresBalanceDeCloture.Rows
+                    ligne = ""
+                    ligne += "" & Chr(34) & r("COMPTE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & r("COMPTETRESORERIE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLECOMPTE")) & Chr(34) & ";"
+                    ligne += "" & Chr(34) & r("COMPTEECRITURE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLEECRITURE")) & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTCREDIT")), "0.00") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTDEBIT")), "0.00") & Chr(34)
+                    EcritureDetailBalance.Write(ligne & vbCrLf)
+                Next
+            End Using
 
 
             If IO.File.Exists(fichierCumulsBalance) Then IO.File.Delete(fichierCumulsBalance)
@@ -1826,145 +1827,145 @@ Public Module TableauxOG
             Dim MontantSoldeDebit As Double = 0
             Dim MontantSoldeCredit As Double = 0
 
-            Dim EcrituresoldeBalance As New IO.StreamWriter(fichierCumulsBalance, False, System.Text.Encoding.Default)
-            For Each r As DataRow In DonneesBalanceDeCloture.Rows
-                ligne = ""
-                ligne += "" & Chr(34) & r("COMPTE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & r("COMPTETRESORERIE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLECOMPTE")) & Chr(34) & ";"
-                ligne += "" & Chr(34) & r("TYPECOMPTE") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDEDEBUT")), "0.00") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTDEBIT")), "0.00") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTCREDIT")), "0.00") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDEDEBIT")), "0.00") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDECREDIT")), "0.00") & Chr(34)
+            Using EcrituresoldeBalance As New IO.StreamWriter(fichierCumulsBalance, False, System.Text.Encoding.Default)
+                For Each r As DataRow In DonneesBalanceDeCloture.Rows
+                    ligne = ""
+                    ligne += "" & Chr(34) & r("COMPTE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & r("COMPTETRESORERIE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & TraiterChainePourExportCSV(r("LIBELLECOMPTE")) & Chr(34) & ";"
+                    ligne += "" & Chr(34) & r("TYPECOMPTE") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDEDEBUT")), "0.00") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTDEBIT")), "0.00") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANTCREDIT")), "0.00") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDEDEBIT")), "0.00") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("SOLDECREDIT")), "0.00") & Chr(34)
 
-                MontantSoldeDeb += r("SOLDEDEBUT")
-                MontantDeb += r("MONTANTDEBIT")
-                MontantCred += r("MONTANTCREDIT")
-                MontantSoldeDebit += r("SOLDEDEBIT")
-                MontantSoldeCredit += r("SOLDECREDIT")
+                    MontantSoldeDeb += r("SOLDEDEBUT")
+                    MontantDeb += r("MONTANTDEBIT")
+                    MontantCred += r("MONTANTCREDIT")
+                    MontantSoldeDebit += r("SOLDEDEBIT")
+                    MontantSoldeCredit += r("SOLDECREDIT")
+                    EcrituresoldeBalance.Write(ligne & vbCrLf)
+                Next
+                ' The TOTAL line sums the raw column values of all rows, not the formatted text.
+                ligne = ""
+                ligne += "" & Chr(34) & "TOTAL:" & Chr(34) & ";"
+                ligne += "" & Chr(34) & "" & Chr(34) & ";"
+                ligne += "" & Chr(34) & "" & Chr(34) & ";"
+                ligne += "" & Chr(34) & "" & Chr(34) & ";"
+                ligne += "" & Chr(34) & Format(MontantSoldeDeb, "0.00") & Chr(34) & ";"
+                ligne += "" & Chr(34) & Format(MontantDeb, "0.00") & Chr(34) & ";"
+                ligne += "" & Chr(34) & Format(MontantCred, "0.00") & Chr(34) & ";"
+                ligne += "" & Chr(34) & Format(MontantSoldeDebit, "0.00") & Chr(34) & ";"
+                ligne += "" & Chr(34) & Format(MontantSoldeCredit, "0.00") & Chr(34)
                 EcrituresoldeBalance.Write(ligne & vbCrLf)
-            Next
-            ' The TOTAL line sums the raw column values of all rows, not the formatted text.
-            ligne = ""
-            ligne += "" & Chr(34) & "TOTAL:" & Chr(34) & ";"
-            ligne += "" & Chr(34) & "" & Chr(34) & ";"
-            ligne += "" & Chr(34) & "" & Chr(34) & ";"
-            ligne += "" & Chr(34) & "" & Chr(34) & ";"
-            ligne += "" & Chr(34) & Format(MontantSoldeDeb, "0.00") & Chr(34) & ";"
-            ligne += "" & Chr(34) & Format(MontantDeb, "0.00") & Chr(34) & ";"
-            ligne += "" & Chr(34) & Format(MontantCred, "0.00") & Chr(34) & ";"
-            ligne += "" & Chr(34) & Format(MontantSoldeDebit, "0.00") & Chr(34) & ";"
-            ligne += "" & Chr(34) & Format(MontantSoldeCredit, "0.00") & Chr(34)
-            EcrituresoldeBalance.Write(ligne & vbCrLf)
-            EcrituresoldeBalance.Close()
+            End Using
 
             '//Tableau OG24
             '************************************************************
             '///////////////////////////////////////////////////////////
             If IO.File.Exists(FichierOG24) Then IO.File.Delete(FichierOG24)
-            Dim EcritureOG24 As New IO.StreamWriter(FichierOG24, False, System.Text.Encoding.Default)
-            For Each r As DataRow In DonneesTableauOG24.Rows
-                ' Each FX row is preceded by a GA label line, so an FX entry takes four lines.
-                ' Every other row takes three: amount, mode and reintegrated amount.
-                If r("CODE1") = "FX" Then
+            Using EcritureOG24 As New IO.StreamWriter(FichierOG24, False, System.Text.Encoding.Default)
+                For Each r As DataRow In DonneesTableauOG24.Rows
+                    ' Each FX row is preceded by a GA label line, so an FX entry takes four lines.
+                    ' Every other row takes three: amount, mode and reintegrated amount.
+                    If r("CODE1") = "FX" Then
+                        ligne = ""
+                        ligne += "" & Chr(34) & "GA" & Chr(34) & ";"
+                        ligne += "" & Chr(34) & r("LIBELLE") & Chr(34) & ""
+                        EcritureOG24.Write(ligne & vbCrLf)
+                    End If
+
                     ligne = ""
-                    ligne += "" & Chr(34) & "GA" & Chr(34) & ";"
-                    ligne += "" & Chr(34) & r("LIBELLE") & Chr(34) & ""
+                    ligne += "" & Chr(34) & r("CODE1") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANT")), "0.00") & Chr(34) & ""
                     EcritureOG24.Write(ligne & vbCrLf)
-                End If
 
-                ligne = ""
-                ligne += "" & Chr(34) & r("CODE1") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANT")), "0.00") & Chr(34) & ""
-                EcritureOG24.Write(ligne & vbCrLf)
+                    ligne = ""
+                    ligne += "" & Chr(34) & r("CODE2") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & r("MODE") & Chr(34) & ""
+                    EcritureOG24.Write(ligne & vbCrLf)
 
-                ligne = ""
-                ligne += "" & Chr(34) & r("CODE2") & Chr(34) & ";"
-                ligne += "" & Chr(34) & r("MODE") & Chr(34) & ""
-                EcritureOG24.Write(ligne & vbCrLf)
+                    ligne = ""
+                    ligne += "" & Chr(34) & r("CODE3") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("REINTEG")), "0.00") & Chr(34) & ""
+                    EcritureOG24.Write(ligne & vbCrLf)
 
-                ligne = ""
-                ligne += "" & Chr(34) & r("CODE3") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("REINTEG")), "0.00") & Chr(34) & ""
-                EcritureOG24.Write(ligne & vbCrLf)
-
-            Next
-            EcritureOG24.Close()
+                Next
+            End Using
 
             '//Tableau OG27
             '************************************************************
             '///////////////////////////////////////////////////////////
             If IO.File.Exists(FichierOG27) Then IO.File.Delete(FichierOG27)
-            Dim EcritureOG27 As New IO.StreamWriter(FichierOG27, False, System.Text.Encoding.Default)
-            For Each r As DataRow In DonneesTableauOG27.Rows
-                ligne = ""
+            Using EcritureOG27 As New IO.StreamWriter(FichierOG27, False, System.Text.Encoding.Default)
+                For Each r As DataRow In DonneesTableauOG27.Rows
+                    ligne = ""
 
-                ' Only rows with a CODE1 (AH, AK, AQ) get a label line; a DBNull CODE1 gives ""
-                ' through ToString.
-                If r("CODE1").ToString <> "" Then
-                    ligne += "" & Chr(34) & r("CODE1") & Chr(34) & ";"
-                    ligne += "" & Chr(34) & r("LIBELLE") & Chr(34) & ""
+                    ' Only rows with a CODE1 (AH, AK, AQ) get a label line; a DBNull CODE1 gives ""
+                    ' through ToString.
+                    If r("CODE1").ToString <> "" Then
+                        ligne += "" & Chr(34) & r("CODE1") & Chr(34) & ";"
+                        ligne += "" & Chr(34) & r("LIBELLE") & Chr(34) & ""
+                        EcritureOG27.Write(ligne & vbCrLf)
+                    End If
+
+                    ligne = ""
+                    ligne += "" & Chr(34) & r("CODE2") & Chr(34) & ";"
+                    ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANT")), "0.00") & Chr(34) & ""
                     EcritureOG27.Write(ligne & vbCrLf)
-                End If
-
-                ligne = ""
-                ligne += "" & Chr(34) & r("CODE2") & Chr(34) & ";"
-                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r("MONTANT")), "0.00") & Chr(34) & ""
-                EcritureOG27.Write(ligne & vbCrLf)
-            Next
-            EcritureOG27.Close()
+                Next
+            End Using
 
 
             '//Tableau OG31
             '************************************************************
             '///////////////////////////////////////////////////////////
             If IO.File.Exists(FichierOG31) Then IO.File.Delete(FichierOG31)
-            Dim EcritureOG31 As New IO.StreamWriter(FichierOG31, False, System.Text.Encoding.Default)
+            Using EcritureOG31 As New IO.StreamWriter(FichierOG31, False, System.Text.Encoding.Default)
 
-            If DonneesTableauOG31.Rows.Count > 0 Then
-                Dim r As DataRow = DonneesTableauOG31.Rows(0)
-                ' Columns are written in the order they were added in CalculerTableauOG31. Only
-                ' two-letter boxes are written as amounts; LIBCTPn, AAn and AJn are not exported.
-                For Each c As DataColumn In DonneesTableauOG31.Columns
-                    If Left(c.ColumnName, 5) = "LIBAZ" Then
-                        If r(c.ColumnName).ToString <> "" Then
-                            ligne = ""
-                            ligne += "" & Chr(34) & "BA" & Chr(34) & ";"
-                            ligne += "" & Chr(34) & r(c.ColumnName) & Chr(34) & ""
-                            EcritureOG31.Write(ligne & vbCrLf)
+                If DonneesTableauOG31.Rows.Count > 0 Then
+                    Dim r As DataRow = DonneesTableauOG31.Rows(0)
+                    ' Columns are written in the order they were added in CalculerTableauOG31. Only
+                    ' two-letter boxes are written as amounts; LIBCTPn, AAn and AJn are not exported.
+                    For Each c As DataColumn In DonneesTableauOG31.Columns
+                        If Left(c.ColumnName, 5) = "LIBAZ" Then
+                            If r(c.ColumnName).ToString <> "" Then
+                                ligne = ""
+                                ligne += "" & Chr(34) & "BA" & Chr(34) & ";"
+                                ligne += "" & Chr(34) & r(c.ColumnName) & Chr(34) & ""
+                                EcritureOG31.Write(ligne & vbCrLf)
+
+                                ligne = ""
+                                ligne += "" & Chr(34) & "AZ" & Chr(34) & ";"
+                                ' "LIBAZ1".Substring(3, 3) is "AZ1", the amount column paired with the
+                                ' label. An AZ or BC amount with an empty label is not exported.
+                                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName.Substring(3, 3))), "0.00") & Chr(34) & ""
+                                EcritureOG31.Write(ligne & vbCrLf)
+                            End If
+                        ElseIf Left(c.ColumnName, 5) = "LIBBC" Then
+                            If r(c.ColumnName).ToString <> "" Then
+                                ligne = ""
+                                ligne += "" & Chr(34) & "BB" & Chr(34) & ";"
+                                ligne += "" & Chr(34) & r(c.ColumnName) & Chr(34) & ""
+                                EcritureOG31.Write(ligne & vbCrLf)
+
+                                ligne = ""
+                                ligne += "" & Chr(34) & "BC" & Chr(34) & ";"
+                                ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName.Substring(3, 3))), "0.00") & Chr(34) & ""
+                                EcritureOG31.Write(ligne & vbCrLf)
+                            End If
+                        ElseIf c.ColumnName.Length = 2 Then
 
                             ligne = ""
-                            ligne += "" & Chr(34) & "AZ" & Chr(34) & ";"
-                            ' "LIBAZ1".Substring(3, 3) is "AZ1", the amount column paired with the
-                            ' label. An AZ or BC amount with an empty label is not exported.
-                            ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName.Substring(3, 3))), "0.00") & Chr(34) & ""
+                            ligne += "" & Chr(34) & c.ColumnName & Chr(34) & ";"
+                            ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName)), "0.00") & Chr(34) & ""
                             EcritureOG31.Write(ligne & vbCrLf)
                         End If
-                    ElseIf Left(c.ColumnName, 5) = "LIBBC" Then
-                        If r(c.ColumnName).ToString <> "" Then
-                            ligne = ""
-                            ligne += "" & Chr(34) & "BB" & Chr(34) & ";"
-                            ligne += "" & Chr(34) & r(c.ColumnName) & Chr(34) & ""
-                            EcritureOG31.Write(ligne & vbCrLf)
+                    Next
+                End If
 
-                            ligne = ""
-                            ligne += "" & Chr(34) & "BC" & Chr(34) & ";"
-                            ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName.Substring(3, 3))), "0.00") & Chr(34) & ""
-                            EcritureOG31.Write(ligne & vbCrLf)
-                        End If
-                    ElseIf c.ColumnName.Length = 2 Then
-
-                        ligne = ""
-                        ligne += "" & Chr(34) & c.ColumnName & Chr(34) & ";"
-                        ligne += "" & Chr(34) & Format(DBnullDonneDoubleZero(r(c.ColumnName)), "0.00") & Chr(34) & ""
-                        EcritureOG31.Write(ligne & vbCrLf)
-                    End If
-                Next
-            End If
-
-            EcritureOG31.Close()
+            End Using
 
         Catch ex As Exception
             AfficherException(ex, "", "")
