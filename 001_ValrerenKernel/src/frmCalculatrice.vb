@@ -6,6 +6,7 @@ Public Class frmCalculatrice
     Dim m_controleassocie As Control = Nothing
     Dim m_formatcontrole As String = "0.00"
     Dim m_couleurcontrole As Drawing.Color
+    Dim m_attente As Boolean = False
 
     Const ERREUR As String = "ERREUR"
 
@@ -51,6 +52,7 @@ Public Class frmCalculatrice
             m_courant = CType(m_courant, Double)
         Catch ex As Exception
             m_courant = ""
+            m_attente = True
         End Try
 
         m_controleassocie = ControleAssocie
@@ -109,12 +111,13 @@ Public Class frmCalculatrice
             If InStr(m_courant, ",") = 0 And InStr(m_courant, ".") = 0 Then
                 ' The digit is the last character of the sender's name, so digit buttons must stay
                 ' named b0 to b9.
-                m_courant = CType(m_courant, Double) * 10 + Val(Strings.Right(sender.name, 1))
+                m_courant = CType(m_courant, Double) * 10 + If(Strings.Left(m_courant, 1) = "-", -1, 1) * Val(Strings.Right(sender.name, 1))
             Else
                 ' After the separator, digits are appended as text so trailing zeros such as "1,0"
                 ' survive.
                 m_courant = m_courant & Strings.Right(sender.name, 1)
             End If
+            m_attente = False
         Catch ex As Exception
             EnErreur(True)
         End Try
@@ -181,6 +184,7 @@ Public Class frmCalculatrice
             ' Both separators are checked because the entry may hold either after conversion.
             m_courant &= ","
             m_courant = OutilsConv.TraiterSeparateurDecimal(m_courant)
+            m_attente = False
         End If
         Print()
     End Sub
@@ -282,7 +286,9 @@ Public Class frmCalculatrice
                     End If
                     m_courant = ""
                 Case "/"
-                    If CType(m_courant, Double) <> 0 Then
+                    If m_attente Then
+                        ' No entry since the last operation: the result is kept.
+                    ElseIf CType(m_courant, Double) <> 0 Then
                         m_resultat = CType(m_resultat, Double) / CType(m_courant, Double)
                     Else
                         EnErreur(True)
@@ -290,7 +296,7 @@ Public Class frmCalculatrice
                         Exit Sub
                     End If
                 Case "x"
-                    m_resultat = CType(m_resultat, Double) * CType(m_courant, Double)
+                    If Not m_attente Then m_resultat = CType(m_resultat, Double) * CType(m_courant, Double)
                 Case "-"
                     m_resultat = CType(m_resultat, Double) - CType(m_courant, Double)
                 Case "+"
@@ -298,6 +304,7 @@ Public Class frmCalculatrice
             End Select
             m_operation = " "
             m_courant = ""
+            m_attente = True
         Catch ex As Exception
             EnErreur(True)
         End Try
