@@ -20,6 +20,7 @@ Public Class frmMaintenanceModifTable
 
     Private m_dontmove As Boolean = False
     Private m_curindex As Integer = -1
+    Private m_baseouverteici As Boolean = False
 
     Private Sub frmMaintenance_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) _
         Handles MyBase.FormClosing
@@ -27,6 +28,15 @@ Public Class frmMaintenanceModifTable
         ' A cancelled prompt or a failed save keeps the form open.
         If DemanderSiEnregistrer() = MsgBoxResult.Cancel Then
             e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub frmMaintenance_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) _
+        Handles MyBase.FormClosed
+
+        ' Only the connection opened by this form from the file dialog is released here.
+        If m_baseouverteici AndAlso m_base IsNot Nothing Then
+            m_base.Dispose()
         End If
     End Sub
 
@@ -98,8 +108,11 @@ Public Class frmMaintenanceModifTable
             Exit Sub
         End If
 
-        AffichageTable()
-        m_dontmove = False
+        Try
+            AffichageTable()
+        Finally
+            m_dontmove = False
+        End Try
 
     End Sub
 
@@ -179,7 +192,7 @@ Public Class frmMaintenanceModifTable
                     MsgBox(ex.Message, MsgBoxStyle.Critical)
                     ' Refreshes each row's error text in the grid, and Cancel keeps this table and
                     ' its pending changes open.
-                    For i As Integer = 0 To m_dt.Rows.Count - 1
+                    For i As Integer = 0 To dgvTable.Rows.Count - 1
                         dgvTable.UpdateRowErrorText(i)
                     Next
                     DemanderSiEnregistrer = MsgBoxResult.Cancel
@@ -228,6 +241,7 @@ Public Class frmMaintenanceModifTable
             ofd.FileName = ""
             If ofd.ShowDialog = DialogResult.OK Then
                 m_base = New OleDbConnection(Params.iSysteme.Connexion & ofd.FileName)
+                m_baseouverteici = True
                 Try
                     m_base.Open()
                     ChargerListeTables()
