@@ -60,6 +60,7 @@ Public Class frmRechercheGrille
         Set(ByVal Value As DataGridView)
             ' m_dg must be set before Colonne, since that resets scrolling and reads the column
             ' header.
+            EnleverGras()
             m_dg = Value
 
             ' recommence de la première colonne
@@ -144,7 +145,7 @@ Public Class frmRechercheGrille
                 ' Both sides formatted with two decimals and the same length, so this is an
                 ' equality test: 12.499 and 12.5 both give "12.50".
                 Champ = Format(m_dg.Item(m_col, iLigne).Value, "0.00")
-                texte = Format(Val(cbRecherche.Text), "0.00")
+                texte = Format(Val(cbRecherche.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")), "0.00")
             ElseIf rbDansChamp.Checked And TypeOf m_dg.Item(m_col, iLigne).Value Is Double Then
                 Champ = Format(m_dg.Item(m_col, iLigne).Value, "0.00")
                 ' The typed text is looked for inside the two-decimal form of the cell, so "2"
@@ -152,7 +153,7 @@ Public Class frmRechercheGrille
                 texte = OutilsConv.TraiterSeparateurDecimal(cbRecherche.Text.ToUpper)
             Else
                 ' Both sides upper-cased, so text search ignores case.
-                Champ = m_dg.Item(m_col, iLigne).Value.ToString.ToUpper
+                Champ = Convert.ToString(m_dg.Item(m_col, iLigne).Value).ToUpper
                 texte = cbRecherche.Text.ToUpper
             End If
             If (rbDebutChamp.Checked And Microsoft.VisualBasic.Left(Champ, Len(texte)) = texte) Then
@@ -194,12 +195,12 @@ Public Class frmRechercheGrille
             For iLigne As Integer = m_row - 1 To 0 Step -1
                 If rbDebutChamp.Checked And TypeOf m_dg.Item(m_col, iLigne).Value Is Double Then
                     Champ = Format(m_dg.Item(m_col, iLigne).Value, "0.00")
-                    texte = Format(Val(cbRecherche.Text), "0.00")
+                    texte = Format(Val(cbRecherche.Text.Replace(System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ".")), "0.00")
                 ElseIf rbDansChamp.Checked And TypeOf m_dg.Item(m_col, iLigne).Value Is Double Then
                     Champ = Format(m_dg.Item(m_col, iLigne).Value, "0.00")
                     texte = OutilsConv.TraiterSeparateurDecimal(cbRecherche.Text.ToUpper)
                 Else
-                    Champ = m_dg.Item(m_col, iLigne).Value.ToString.ToUpper
+                    Champ = Convert.ToString(m_dg.Item(m_col, iLigne).Value).ToUpper
                     texte = cbRecherche.Text.ToUpper
                 End If
                 If (rbDebutChamp.Checked And Microsoft.VisualBasic.Left(Champ, Len(texte)) = texte) Then
