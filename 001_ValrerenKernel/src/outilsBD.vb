@@ -99,8 +99,9 @@ Public Module OutilsBD
         Else
             comm = New OleDbCommand(sql, conn, tr)
         End If
-        Dim reader As OleDbDataReader = comm.ExecuteReader
-        Return reader.Read
+        Using reader As OleDbDataReader = comm.ExecuteReader
+            Return reader.Read
+        End Using
     End Function
 
     Public Function CompterElements(ByVal sql As String, ByVal conn As OleDbConnection) As Integer
@@ -122,10 +123,11 @@ Public Module OutilsBD
     Public Function LireElement(ByVal sql As String, ByVal conn As OleDbConnection, Optional ByVal tr As OleDbTransaction = Nothing) As Object
         Dim comm As New OleDbCommand(sql, conn)
         If tr IsNot Nothing Then comm.Transaction = tr
-        Dim reader As OleDbDataReader = comm.ExecuteReader
-        ' Gives Nothing when there is no row, and DBNull.Value when the first column is null.
-        If reader.Read = False Then Return Nothing
-        Return reader(0)
+        Using reader As OleDbDataReader = comm.ExecuteReader
+            ' Gives Nothing when there is no row, and DBNull.Value when the first column is null.
+            If reader.Read = False Then Return Nothing
+            Return reader(0)
+        End Using
     End Function
 
     Public Function LireTable(ByVal sql As String, ByVal conn As OleDbConnection, Optional ByVal tr As OleDbTransaction = Nothing) As DataTable
