@@ -37,10 +37,11 @@ Public Class frmHistoriqueActes
             ' ignored, so that year's rows are simply left out.
             If IO.File.Exists(CheminDeLaBase) = True Then
                 Try
-                    Dim dbArchive As New OleDbConnection(Params.iSysteme.Connexion & CheminDeLaBase)
-                    dbArchive.Open()
-                    ChargerEcritures(dbArchive, True)
-                    dbArchive.Close()
+                    Using dbArchive As New OleDbConnection(Params.iSysteme.Connexion & CheminDeLaBase)
+                        dbArchive.Open()
+                        ChargerEcritures(dbArchive, True)
+                        dbArchive.Close()
+                    End Using
                 Catch ex As Exception
 
                 End Try
@@ -111,6 +112,7 @@ Public Class frmHistoriqueActes
         Dim daLibActes = New OleDbDataAdapter("select * from AGFSYS where CLE = 'ACT'", db)
         daLibActes.Fill(m_actes)
 
+        Dim debut As Integer = m_dt.Rows.Count
         Dim da As OleDbDataAdapter
         If ModeArchive = False Then 'charger les reports a nouveau
             ' Pending rows from agfbro are read only from the current database, never from
@@ -129,9 +131,10 @@ Public Class frmHistoriqueActes
         da.Fill(m_dt)
         Dim rw As DataRow
         Dim ligne As DataRow()
-        ' This runs over every row gathered so far, not just this database's rows, so earlier rows
-        ' are relabelled with the act labels of the database loaded last.
-        For Each rw In m_dt.Rows
+        ' This runs only over the rows read from this database, so each row keeps the act labels
+        ' of the database it came from.
+        For iLigne As Integer = debut To m_dt.Rows.Count - 1
+            rw = m_dt.Rows(iLigne)
             ligne = m_actes.Select("CODE = '" & rw.Item("ACT") & "'")
             If ligne.Length = 0 Then
                 rw("LIBACTE") = rw.Item("ACT")
