@@ -54,8 +54,9 @@ Public Class Test
             ' This replaces the shared mode, so the open below asks Jet for the file with
             ' Mode=Deny.
             strCon = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=c:\valreren\valreren.mdb;Mode=Deny;"
-            Dim cn As OleDbConnection = New OleDbConnection(strCon)
-            cn.Open()
+            Using cn As OleDbConnection = New OleDbConnection(strCon)
+                cn.Open()
+            End Using
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
