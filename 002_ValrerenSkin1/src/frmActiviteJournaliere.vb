@@ -471,12 +471,14 @@ Public Class frmActiviteJournaliere
             fc = New Font(e.Font, FontStyle.Regular)
         End If
         e.Graphics.DrawString(s, fc, b, rect, stringF)
+        fc.Dispose()
+        stringF.Dispose()
 
     End Sub
 
     ''' <summary>
-    ''' Tab 31 always exists. Picking a day past the month end puts the tab back to the last valid
-    ''' one, which N remembers. IsReady is False during that so the nested event exits. Example: in
+    ''' Tab 31 always exists. Picking a day past the month end puts the tab back to the current
+    ''' day. IsReady is False during that so the nested event exits. Example: in
     ''' April, index 30 is above 29, so the tab reverts.
     ''' </summary>
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -486,11 +488,8 @@ Public Class frmActiviteJournaliere
         If m_jourf <= 0 Then Exit Sub
 
         Me.IsReady = False
-        Static N As Integer = 1
         If Me.TabControl1.SelectedIndex > m_jourf - 1 Then
-            Me.TabControl1.SelectedIndex = N
-        Else
-            N = Me.TabControl1.SelectedIndex
+            Me.TabControl1.SelectedIndex = m_date.Day - 1
         End If
         Me.IsReady = True
 
@@ -541,6 +540,7 @@ Public Class frmActiviteJournaliere
         Titre &= " " & D
         frm = New frmTotaux(Titre, 3, 2, dg.DataSource, "")
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 #End Region
@@ -715,11 +715,11 @@ Public Class frmActiviteJournaliere
             R = R.Replace("%1", GrpTie)
         End If
 
-        If OutilsEcran.Confirmer("", "Titre00008", R, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
+        If OutilsEcran.Confirmer("", "Titre00008", R, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
             Try
                 ' A group with confirmed removal deletes the GRAP rows of AGFECR and the grouped
-                ' AGFBRO rows sharing the REF. Every other case deletes only the AGFBRO row with
-                ' that ID.
+                ' AGFBRO rows sharing the REF. Every other row deletes only the row with that ID,
+                ' from AGFECR when it is validated, from AGFBRO otherwise.
                 If Grouper And SoldeVireZero Then
                     Dim Cmd As New OleDb.OleDbCommand("delete from agfecr where TIE = 'GRAP' and REF = ?", Params.iUtilisateur.Base)
                     Cmd.Parameters.AddWithValue("@REF", RefGroupe)
@@ -727,8 +727,12 @@ Public Class frmActiviteJournaliere
                     Dim Cmd1 As New OleDb.OleDbCommand("delete from agfbro where GRP = True and REF = ?", Params.iUtilisateur.Base)
                     Cmd1.Parameters.AddWithValue("@REF", RefGroupe)
                     Call Cmd1.ExecuteNonQuery()
-                Else
+                ElseIf Trim(Me.dg.Rows(Me.m_ligneEC).Cells(13).Value) = "" Then
                     Dim Cmd As New OleDb.OleDbCommand("delete from AGFBRO where ID = " & Me.m_idEC, Params.iUtilisateur.Base)
+                    Call Cmd.ExecuteNonQuery()
+                Else
+                    Dim Cmd As New OleDb.OleDbCommand("delete from AGFECR where ID = ?", Params.iUtilisateur.Base)
+                    Cmd.Parameters.AddWithValue("@ID", Me.m_idEC)
                     Call Cmd.ExecuteNonQuery()
                 End If
             Catch ex As Exception
@@ -897,9 +901,11 @@ Public Class frmActiviteJournaliere
             If m_mode = eMode.JournalActiviteMedicale Then
                 Dim frm As New Valreren.Report.frmEditionJournalActiviteMedicale(Imprimante, Me, Me.m_date, Me.m_date, False, Tri)
                 If frm.NoRecord = False Then frm.ShowDialog()
+                frm.Dispose()
             Else
                 Dim frm As New Valreren.Report.frmEditionCAJournalier(Imprimante, Me, Me.m_date, Me.m_date, False, Tri)
                 If frm.NoRecord = False Then frm.ShowDialog()
+                frm.Dispose()
             End If
         Catch ex As Exception
             Call Outils.AfficherException(ex, "", "")
