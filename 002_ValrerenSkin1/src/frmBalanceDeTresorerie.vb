@@ -126,6 +126,7 @@ Public Class frmBalanceDeTresorerie
             With New Valreren.Report.frmBalanceSoldeCaisseEtBanque(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, Balances.wfbal3)
                 ' The dialog opens only when the report found records.
                 If Not .NoRecord Then .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             AfficherException(ex, "", "")
@@ -151,6 +152,7 @@ Public Class frmBalanceDeTresorerie
             CalculerBalance()
             With New Valreren.Report.frmBalanceDeTresorerie(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, Balances.wfbal1)
                 If Not .NoRecord Then .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             AfficherException(ex, "", "")
@@ -176,6 +178,7 @@ Public Class frmBalanceDeTresorerie
             ' This report reads wfbal2 plus fdnp, while the others read wfbal3 and wfbal1.
             With New Valreren.Report.frmBalanceReconstitutionResultatFiscal(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, Balances.wfbal2, Balances.fdnp)
                 If Not .NoRecord Then .ShowDialog()
+                .Dispose()
             End With
         Catch ex As Exception
             AfficherException(ex, "", "")
