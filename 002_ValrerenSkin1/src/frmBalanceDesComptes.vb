@@ -205,19 +205,20 @@ Public Class frmBalanceDesComptes
                 m_balanceOK = True
             End If
 
-            Dim frm As Valreren.Report.frmBalanceDesComptes = New Valreren.Report.frmBalanceDesComptes(mode, _
+            Using frm As Valreren.Report.frmBalanceDesComptes = New Valreren.Report.frmBalanceDesComptes(mode, _
                                                 Me, _
                                                 CDate(DateDeb.agDateValue), _
                                                 CDate(DateFin.agDateValue), _
                                                 bro_ecr2.Checked, _
                                                 Balances.wfbac)
 
-            ' The report dialog opens only when there is at least one record.
-            If frm.NoRecord = False Then
+                ' The report dialog opens only when there is at least one record.
+                If frm.NoRecord = False Then
 
-                frm.ShowDialog()
+                    frm.ShowDialog()
 
-            End If
+                End If
+            End Using
 
 
         Catch ex As Exception
