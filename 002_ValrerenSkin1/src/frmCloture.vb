@@ -414,13 +414,14 @@ Public Class frmCloture
             ' with D counted negative. The inner join drops entries whose CPT has no AGFPLC row.
             Dim curcode As String = "SELECT agfecr.MON, agfecr.MTE, agfplc.PATRIM, agfecr.CPT, agfecr.TYP, agfplc.LIBELLE, agfecr.TIE FROM (agfecr INNER JOIN agfplc ON agfecr.CPT = agfplc.CODE) WHERE (agfplc.PATRIM = false) AND (agfecr.TIE = '' or agfecr.TIE IS NULL) and DAT <= " & Valreren.Kernel.OutilsConv.Date2DateSQL(m_datefin)
             Dim commandcurcode As New OleDbCommand(curcode, iUtilisateur.Base)
-            Dim readercurcode As OleDbDataReader = commandcurcode.ExecuteReader
-            While readercurcode.Read()
-                mtt = IIf(readercurcode("MON") = 1,
-                                Valreren.Kernel.OutilsCompta.Francs2Euros(readercurcode("MTE")), readercurcode("MTE"))
+            Using readercurcode As OleDbDataReader = commandcurcode.ExecuteReader
+                While readercurcode.Read()
+                    mtt = IIf(readercurcode("MON") = 1,
+                                    Valreren.Kernel.OutilsCompta.Francs2Euros(readercurcode("MTE")), readercurcode("MTE"))
 
-                m_resultat += mtt * IIf(readercurcode("TYP") = "D", -1, 1)
-            End While
+                    m_resultat += mtt * IIf(readercurcode("TYP") = "D", -1, 1)
+                End While
+            End Using
 
             'Récupérer solde des comptes "Placard"
             'Placard de dépenses
@@ -532,13 +533,13 @@ Public Class frmCloture
         dt = OutilsBD.LireTable("select * from AGFECR where REF = '" & m_reference & "' order by CPT,ID", iUtilisateur.Base, Nothing)
         Dim f As New frmEditionJournalDeCloture(OutilsReport.eModeImpression.Impression, Me, dt, New Date(iUtilisateur.ExerciceEC, 1, 1))
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub CreerBaseArchive()
         Try
             Dim DossierExercice As String
             Dim c As OleDbCommand
-            Dim c1 As OleDbConnection
 
             DossierExercice = Valreren.Kernel.Params.iUtilisateur.DossierUtilisateur & "\" & iUtilisateur.ExerciceEC
             If Not System.IO.Directory.Exists(DossierExercice) Then System.IO.Directory.CreateDirectory(DossierExercice)
@@ -548,19 +549,18 @@ Public Class frmCloture
             ' This overwrites any archive already in this year's folder.
             System.IO.File.Copy(iUtilisateur.CheminBase, nouveaunom, True)
 
-            c1 = New OleDbConnection(Params.iSysteme.Connexion & nouveaunom)
-            c1.Open()
+            Using c1 As New OleDbConnection(Params.iSysteme.Connexion & nouveaunom)
+                c1.Open()
 
-            c = New OleDbCommand("DELETE from AGFBRO", c1)
-            c.ExecuteNonQuery()
-            ' The copy keeps only entries up to m_datefin, including the closing entries, and
-            ' empties AGFBRO and AGFRAP.
-            c = New OleDbCommand("DELETE from AGFECR where (DAT > " & Valreren.Kernel.OutilsConv.Date2DateSQL(m_datefin) & ")", c1)
-            c.ExecuteNonQuery()
-            c = New OleDbCommand("DELETE from AGFRAP", c1)
-            c.ExecuteNonQuery()
-
-            c1.Close()
+                c = New OleDbCommand("DELETE from AGFBRO", c1)
+                c.ExecuteNonQuery()
+                ' The copy keeps only entries up to m_datefin, including the closing entries, and
+                ' empties AGFBRO and AGFRAP.
+                c = New OleDbCommand("DELETE from AGFECR where (DAT > " & Valreren.Kernel.OutilsConv.Date2DateSQL(m_datefin) & ")", c1)
+                c.ExecuteNonQuery()
+                c = New OleDbCommand("DELETE from AGFRAP", c1)
+                c.ExecuteNonQuery()
+            End Using
 
         Catch ex As Exception
             AfficherException(ex, "", "")
