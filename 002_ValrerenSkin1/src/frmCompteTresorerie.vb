@@ -397,7 +397,11 @@ Public Class frmCompteTresorerie
                 Return False
             End If
         End If
-        Enregistrer()
+        Try
+            Enregistrer()
+        Catch
+            Return False
+        End Try
         ' When leaving the record, the table is reloaded from the database. When staying
         ' (navigation), the index and m_dt are kept as they are.
         If Not ResterSurEnregistrement Then
@@ -424,8 +428,9 @@ Public Class frmCompteTresorerie
                 m_da.Update(m_dt)
             Catch ex As Exception
                 AfficherException(ex, "", "")
+                Row.RejectChanges()
                 ' If Update fails, the owner's opening balance is not touched.
-                Exit Sub
+                Throw
             End Try
             ' The owner's opening balance is recomputed when the amount changed, and always for
             ' code 9.
