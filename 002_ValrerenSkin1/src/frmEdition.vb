@@ -111,21 +111,25 @@ Public Class frmEdition
                 With New frmListeFichesImmo(mode, Me)
                     ' The preview or print dialog opens only when the report found records.
                     If Not .NoRecord Then .ShowDialog()
+                    .Dispose()
                 End With
             Case eMode.EcrituresRefuseesImportation
                 ' Impression des écritures refusées à l'importation
                 With New frmEditionEcrituresRefuseesImportation(mode, Me, m_ecrRefusees.Copy())
                     If Not .NoRecord Then .ShowDialog()
+                    .Dispose()
                 End With
             Case eMode.MotifsDeRefusImportation
                 ' Impression des motifs de refus à l'importation
                 With New frmEditionMotifsImportation(mode, Me, m_ecrRefusees.Copy())
                     If Not .NoRecord Then .ShowDialog()
+                    .Dispose()
                 End With
             Case eMode.EditionDesFichesImmo
                 ' Impression des fiches immo
                 With New frmFicheImmo(mode, Me, New Date(Params.iUtilisateur.ExerciceEC, 1, 1), 0)
                     If Not .NoRecord Then .ShowDialog()
+                    .Dispose()
                 End With
         End Select
 	End Sub
