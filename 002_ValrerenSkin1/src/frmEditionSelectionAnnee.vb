@@ -99,14 +99,11 @@ Public Class frmEditionSelectionAnnee
         If bEnCours Then Exit Sub
         bEnCours = True
 
-        ' When any year may be typed, no range error is set here, so only an existing error blocks
-        ' the buttons.
-        If Me.m_modedate <> eModeDate.ToutesAnnees Then
-            If Not AnneeOK() Then
-                OutilsEcran.Erreur(Ressources.LireChaine("Err00053", False), "", Me.ErrorProvider1, Me.cmbAnnee)
-            Else
-                OutilsEcran.Erreur("", "", Me.ErrorProvider1, Me.cmbAnnee)
-            End If
+        ' The year is checked in every mode, as the combo's change handlers already do.
+        If Not AnneeOK() Then
+            OutilsEcran.Erreur(Ressources.LireChaine("Err00053", False), "", Me.ErrorProvider1, Me.cmbAnnee)
+        Else
+            OutilsEcran.Erreur("", "", Me.ErrorProvider1, Me.cmbAnnee)
         End If
         Me.CtrlPreviewPrint1.agPreviewActif = False
         Me.CtrlPreviewPrint1.agPrintActif = False
@@ -144,12 +141,15 @@ Public Class frmEditionSelectionAnnee
                         ' below shows that error.
                         Dim fecca As New frmEditionCumulCoefficientActes(mode, Me, New Date(CInt(Val(cmbAnnee.Text)), 1, 1))
                         If Not fecca.NoRecord Then fecca.ShowDialog()
+                        fecca.Dispose()
                     Case eMode.TableauAnnuelCumulsActes
                         Dim fecna As New frmEditionCumulNombreActes(mode, Me, New Date(CInt(Val(cmbAnnee.Text)), 1, 1))
                         If Not fecna.NoRecord Then fecna.ShowDialog()
+                        fecna.Dispose()
                     Case eMode.TableauAnnuelParCompte
                         Dim fecma As New frmEditionCumulMontantActes(mode, Me, New Date(CInt(Val(cmbAnnee.Text)), 1, 1))
                         If Not fecma.NoRecord Then fecma.ShowDialog()
+                        fecma.Dispose()
                     Case eMode.TableauAnnuelAmortissements
                         Dim fetaa As New frmTableauAnnuelDesAmortissements(mode, Me, CInt(Val(cmbAnnee.Text)))
                         If Not fetaa.NoRecord Then
@@ -165,9 +165,11 @@ Public Class frmEditionSelectionAnnee
                                 ' closed, so the user does not come back to the year choice.
                                 Me.Hide()
                                 fgea.ShowDialog()
+                                fgea.Dispose()
                                 Me.Close()
                             End If
                         End If
+                        fetaa.Dispose()
                 End Select
 
 
