@@ -252,6 +252,8 @@ Public Class frmExportation
                     Sw.Write(vbNewLine)
                 Next
 
+                Sw.Flush()
+
                 'Purge
                 Req = New OleDb.OleDbCommand("delete from AGFBRO", iUtilisateur.Base)
                 ' Both deletes sit after the write loop inside the same Try, so any exception
