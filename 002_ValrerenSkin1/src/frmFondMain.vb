@@ -57,6 +57,7 @@ Public Class frmFondMain
 
             ' The ImageList bitmap stays the default unless AGLOGO.gif exists in the application
             ' folder and loads without error.
+            Dim imgAncienne As Image = Me.BackPicture.Image
             Dim imgFondDefaut As Bitmap = Me.ImageList1.Images(0)
             Try
                 Dim sChemin As String = iSysteme.CheminApplication
@@ -93,6 +94,12 @@ Public Class frmFondMain
                 Me.BackPicture.Image = imgFondDefaut
                 Me.BackPicture.Visible = True
             End Try
+            If imgAncienne IsNot Nothing AndAlso imgAncienne IsNot Me.BackPicture.Image Then
+                imgAncienne.Dispose()
+            End If
+            If Me.BackPicture.Image IsNot imgFondDefaut Then
+                imgFondDefaut.Dispose()
+            End If
 
             ' Example: ExerciceDeclaration2035 = 2023 gives "1990-2024". Only the first signed-in
             ' refresh finds "9999"; later calls leave the year as it is.
