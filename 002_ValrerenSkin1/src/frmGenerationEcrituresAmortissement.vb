@@ -132,10 +132,11 @@ Public Class frmGenerationEcrituresAmortissement
                     Mt = RechercherEcriture("agfecr", rub(Pos), ctp(Pos), [lib](Pos), typ(Pos), cpte(Pos), 100.0, dateImputation)
                     If Mt = Double.MinValue Then
                         'Absente
-                        CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos))
-                        ' The date in the message is built from the year so that it matches
-                        ' dateImputation.
-                        OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                        If CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos)) Then
+                            ' The date in the message is built from the year so that it matches
+                            ' dateImputation.
+                            OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                        End If
                     Else
                         'Variante
                         If Mt = mte(Pos) Then
@@ -146,8 +147,9 @@ Public Class frmGenerationEcrituresAmortissement
                             ' one, since CreerEcriture only inserts.
                             ExistanteMais_ = Ressources.LireChaine("Msg000079", False).Replace("%LIB", [lib](Pos).ToLower)
                             If OutilsEcran.Confirmer("", "MsgAttention", "", ExistanteMais_, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos))
-                                OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                                If CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos)) Then
+                                    OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                                End If
                             End If
                         End If
                     End If
@@ -158,8 +160,9 @@ Public Class frmGenerationEcrituresAmortissement
                     Else
                         ExistanteMais_ = Ressources.LireChaine("Msg000081", False).Replace("%LIB", [lib](Pos).ToLower)
                         If OutilsEcran.Confirmer("", "MsgAttention", "", ExistanteMais_, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                            CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos))
-                            OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                            If CreerEcriture("agfbro", dateImputation, rub(Pos), ctp(Pos), mte(Pos), 100.0, [lib](Pos), typ(Pos), cpte(Pos), ref(Pos)) Then
+                                OutilsEcran.MessageInformation("Titre00116", "", "", [lib](Pos) + Ressources.LireChaine("Msg000077", False).Replace("%DATE", "31/12/" + CType(m_exercice, String)))
+                            End If
                         End If
                     End If
                 End If
