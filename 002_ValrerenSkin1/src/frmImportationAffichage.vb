@@ -50,15 +50,13 @@ Public Class frmImportationAffichage
     End Sub
 
     Private Sub frmImportationAffichage_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' The constants are the designer heights and positions. Controls move only when the form
-        ' is taller than 217, so shrinking never goes below the designed layout.
-        Dim delta As Integer = Me.Height - 217
-        If delta > 0 Then
-            dg.Height = 88 + delta
-            btnImporter.Top = 132 + delta
-            CtrlExit1.Top = 132 + delta
-            Label1.Top = 140 + delta
-        End If
+        ' The constants are the designer heights and positions. At a height of 217 or below the
+        ' designed layout is restored, so shrinking never goes below the designed layout.
+        Dim delta As Integer = Math.Max(0, Me.Height - 217)
+        dg.Height = 88 + delta
+        btnImporter.Top = 132 + delta
+        CtrlExit1.Top = 132 + delta
+        Label1.Top = 140 + delta
     End Sub
 
     Private Sub frmImportationAffichage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
