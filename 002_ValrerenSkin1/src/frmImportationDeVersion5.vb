@@ -240,10 +240,14 @@ Public Class frmImportationDeVersion5
                     Dim dt As DataTable
 
                     cnx = New OleDbConnection("Provider=vfpoledb.1;Data Source=" & m_dossierAg5 & ";Collating Sequence=machine")
-                    cnx.Open()
-                    da = New OleDbDataAdapter("select * from agfuser", cnx)
-                    dt = New DataTable
-                    da.Fill(dt)
+                    Try
+                        cnx.Open()
+                        da = New OleDbDataAdapter("select * from agfuser", cnx)
+                        dt = New DataTable
+                        da.Fill(dt)
+                    Finally
+                        cnx.Dispose()
+                    End Try
                     For Each r As DataRow In dt.Rows
                         Me.lbUsers.Items.Add(Strings.Format(r("NUM"), "00") & " - " & r("NOM"))
                         ' The current user's number is preselected, and step 3 is enabled only
@@ -263,6 +267,7 @@ Public Class frmImportationDeVersion5
                 End If
             Catch ex As Exception
                 Me.grp2.Enabled = False
+                Outils.AfficherException(ex, "", "")
                 Exit Sub
             End Try
             Me.grp4.Visible = False
