@@ -269,7 +269,7 @@ Partial Class frmJournalEcrituresParComptesTresorerie
         Me.pnt2.Size = New System.Drawing.Size(159, 18)
         Me.pnt2.TabIndex = 1
         Me.pnt2.TabStop = True
-        Me.pnt2.Text = "Ecritures non pointées au Ecritures non pointées au "
+        Me.pnt2.Text = "Ecritures non pointées au "
         Me.ToolTip1.SetToolTip(Me.pnt2, "Edition incluant uniquement les écritures non pointées à la date donnée")
         '
         'DatePoint
