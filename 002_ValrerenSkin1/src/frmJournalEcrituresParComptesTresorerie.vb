@@ -398,12 +398,13 @@ Public Class frmJournalEcrituresParComptesTresorerie
 
             Try
 
-                Dim f As New Report.frmJournalDetailleEcrituresParComptes(Me, Affich, DCEC, CDate(DateDeb.agDateValue), CDate(DateFin.agDateValue), _
+                Using f As New Report.frmJournalDetailleEcrituresParComptes(Me, Affich, DCEC, CDate(DateDeb.agDateValue), CDate(DateFin.agDateValue), _
                                                                       ListeNumerosCT, DCBR, CDate(DatePoint.agDateValue))
-                ' The report window opens only if the report found records.
-                If f.NoRecord = False Then
-                    f.ShowDialog()
-                End If
+                    ' The report window opens only if the report found records.
+                    If f.NoRecord = False Then
+                        f.ShowDialog()
+                    End If
+                End Using
             Catch ex As Exception
                 Outils.AfficherException(ex, "", "")
             End Try
@@ -412,11 +413,12 @@ Public Class frmJournalEcrituresParComptesTresorerie
         ElseIf Me.cond.Checked Then
             Try
 
-                Dim f As New Report.frmJournalCondenseEcrituresParComptes(Me, Affich, DCEC, CDate(DateDeb.agDateValue), CDate(DateFin.agDateValue), _
+                Using f As New Report.frmJournalCondenseEcrituresParComptes(Me, Affich, DCEC, CDate(DateDeb.agDateValue), CDate(DateFin.agDateValue), _
                                                                         ListeNumerosCT, DCBR, cumuls1.Checked, CDate(DatePoint.agDateValue))
-                If f.NoRecord = False Then
-                    f.ShowDialog()
-                End If
+                    If f.NoRecord = False Then
+                        f.ShowDialog()
+                    End If
+                End Using
             Catch ex As Exception
                 Outils.AfficherException(ex, "", "")
             End Try
