@@ -254,12 +254,13 @@ Public Class frmJournalTresorerie
                 eRegroup = frmListeEcrituresParDate.eRegroupement.Aucun
             End If
 
-            Dim frm As New frmListeEcrituresParDate(mode, Me, eTypeEcr, DateDeb.agDateValue, DateFin.agDateValue, eTypeEtat, eDE_RE, eRegroup)
+            Using frm As New frmListeEcrituresParDate(mode, Me, eTypeEcr, DateDeb.agDateValue, DateFin.agDateValue, eTypeEtat, eDE_RE, eRegroup)
 
-            ' The listing dialog is not opened when frm.NoRecord is True.
-            If Not frm.NoRecord Then
-                frm.ShowDialog()
-            End If
+                ' The listing dialog is not opened when frm.NoRecord is True.
+                If Not frm.NoRecord Then
+                    frm.ShowDialog()
+                End If
+            End Using
 
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
