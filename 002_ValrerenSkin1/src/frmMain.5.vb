@@ -114,6 +114,7 @@ Partial Public Class frmMain
       Params.SauverParametresUtilisateur(Me)
       Dim myF As New frmChangementExercice
       myDialogResult = myF.ShowDialog()
+      myF.Dispose()
 
       ' Only OK refreshes the screen; any other result leaves menus as they were.
       If myDialogResult = DialogResult.OK Then
@@ -179,6 +180,8 @@ Partial Public Class frmMain
         myF.ShowDialog()
       Catch ex As Exception
         Outils.AfficherException(ex, "", "")
+      Finally
+        myF.Dispose()
       End Try
     Else
       Params.iUtilisateur.MdpPersoOK = True
@@ -195,6 +198,7 @@ Partial Public Class frmMain
       ' The patient list is modal, so it gets no MdiParent, as WinForms does not show an MDI
       ' child with ShowDialog. The FormClosed handler still reopens the last menu afterwards.
       myF.ShowDialog()
+      myF.Dispose()
     End If
 
   End Sub
@@ -609,7 +613,9 @@ Partial Public Class frmMain
     Dim msgLocale As String = Ressources.LireChaine("Lib00103", False)
     Dim d As New frmContinuerQuitter(frmContinuerQuitter.eMode.ContinuerOuQuitter, 480, 200, Ressources.LireChaine("Titre00102", False), msgLocale, Ressources.LireChaine("Aide00015", False))
 
-    If d.ShowDialog() = DialogResult.OK Then
+    Dim resultat As DialogResult = d.ShowDialog()
+    d.Dispose()
+    If resultat = DialogResult.OK Then
       ' The limit check follows the confirmation, so the user confirms before learning the
       ' screen is blocked.
       If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") = True Then Exit Sub
