@@ -153,7 +153,7 @@ Partial Public Class frmMain
                         ' the chooser opens.
                         EtapeSuivante = 1
                     ElseIf Res = DialogResult.No Then
-                        If UtilisateurDemo And DonneesReelles Then
+                        If UtilisateurDemo And BaseUtilisateurSlcExistante And Not DonneesReelles Then
                             EtapeSuivante = 25
                         Else
                             EtapeSuivante = 20
@@ -208,6 +208,7 @@ Partial Public Class frmMain
                         'Création du fichier impossible, on quitte !
                         Kernel.OutilsEcran.MessageErreur("MsgAttention", "MsgRODatabase1", "", "", Nothing, Nothing)
                         EtapeSuivante = 0
+                        Exit Select
                     End If
 
 
