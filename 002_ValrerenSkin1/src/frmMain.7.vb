@@ -26,16 +26,18 @@ Partial Public Class frmMain
     Dim frm As New frmLexique(450, "", frmLexique.eMode.Fichier, Nothing)
     AddHandler frm.FormClosed, AddressOf AllFormClosed
     frm.ShowDialog()
+    frm.Dispose()
   End Sub
 
   Private Sub ImporterUneComptabilitéDeVersionInférieureÀ6ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImporterUneComptabilitéDeVersionInférieureÀ6ToolStripMenuItem.Click
     Dim s As String = Ressources.LireChaine("Msg000101").Replace("%UTIL", Strings.Format(Params.iUtilisateur.Numero, "00") & " - " & Params.iUtilisateur.Nom) & Ressources.LireChaine("Msg000102")
-    If OutilsEcran.Confirmer("", "MsgAttention", s, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+    If OutilsEcran.Confirmer("", "MsgAttention", s, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
       Dim frm As New frmImportationDeVersion5
       If frm.ShowDialog() = DialogResult.OK Then
         'traitement du reload
         RechargerUtilisateur()
       End If
+      frm.Dispose()
     End If
   End Sub
 
@@ -43,6 +45,7 @@ Partial Public Class frmMain
     Dim frm As New frmEdition(frmEdition.eMode.EditionDesFichesImmo, Nothing)
     AddHandler frm.FormClosed, AddressOf AllFormClosed
     frm.ShowDialog()
+    frm.Dispose()
   End Sub
 
   Private Sub ExportationDeLaBalanceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportationDeLaBalanceToolStripMenuItem.Click
@@ -128,8 +131,12 @@ Partial Public Class frmMain
       MsgBox("N° de version invalide.")
       Exit Sub
     End If
-    Dim Vmin As Integer = tbl(tbl.Length - 2)
-    Dim Vmaj As Integer = tbl(tbl.Length - 1)
+    Dim Vmin As Integer
+    Dim Vmaj As Integer
+    If Not Integer.TryParse(tbl(tbl.Length - 2), Vmin) OrElse Not Integer.TryParse(tbl(tbl.Length - 1), Vmaj) Then
+      MsgBox("N° de version invalide.")
+      Exit Sub
+    End If
     MsgBox("Date de la version [" & Vmin & "." & Vmaj & "] : " & Outils.GetDateFromVersion(Vmin, Vmaj, True), , "Calcul d'une date en fonction du N° de version")
   End Sub
 
@@ -258,6 +265,8 @@ Partial Public Class frmMain
       "Confirmez votre n° SIREN sur 9 caracteres", "Exportation des ecritures", rep)
     If rep <> "" Then
       nbchars = Outils.WritePrivateProfileString("general", "siren", rep, dossierUtilisateur & "2035.ini")
+    Else
+      Exit Sub
     End If
 
     Valreren.Kernel.OutilsSauvegardeEtExport.ExporterDonneespourcontrolefiscal(Me, dossierUtilisateur & rep & "FEC" & Params.iUtilisateur.ExerciceEC & "1231.txt", CStr(Params.iUtilisateur.ExerciceEC), vbTab)
