@@ -78,12 +78,12 @@ Public Class frmMaintenance
                 Me.Close()
             Else
                 m_tentatives += 1
-                ' The attempt count is appended to the key, so resources CodeTechnicienInvalide1
-                ' to CodeTechnicienInvalide3 must exist.
-                Call Valreren.Kernel.OutilsEcran.Erreur(Valreren.Kernel.Ressources.LireChaine("CodeTechnicienInvalide" & m_tentatives, False), "", Nothing, Nothing)
                 ' Clearing the text stops the LostFocus handler from checking the same wrong code
                 ' again.
                 TextBox1.Text = ""
+                ' The attempt count is appended to the key, so resources CodeTechnicienInvalide1
+                ' to CodeTechnicienInvalide3 must exist.
+                Call Valreren.Kernel.OutilsEcran.Erreur(Valreren.Kernel.Ressources.LireChaine("CodeTechnicienInvalide" & m_tentatives, False), "", Nothing, Nothing)
                 Me.ActiveControl = TextBox1
                 If m_tentatives = 3 Then
                     Me.Close()
