@@ -462,7 +462,7 @@ Public Class frmPointage
         End If
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             ModifierEcriture(e.RowIndex, e.ColumnIndex)
-            If e.RowIndex <> -1 Then dg.CurrentCell = dg.Rows(e.RowIndex).Cells(e.ColumnIndex)
+            If e.RowIndex <> -1 AndAlso e.ColumnIndex <> -1 Then dg.CurrentCell = dg.Rows(e.RowIndex).Cells(e.ColumnIndex)
         Else
             If e.Button = MouseButtons.Left Then
                 If e.RowIndex = -1 Then Exit Sub
@@ -541,7 +541,7 @@ Public Class frmPointage
         If Not ForcerPointer And Not ForcerDepointer Then
             ' Cell indexes follow the designer column order: 0 V, 4 expense, 6 PNT, 7 receipt, 10
             ' RLV, 11 ID, 13 TBL. Reordering columns in the designer shifts them.
-            If (r.Cells(6).Value).trim = "" Then
+            If OutilsConv.DBnullDonneVide(r.Cells(6).Value).Trim = "" Then
                 ForcerPointer = True
             Else
                 ForcerDepointer = True
@@ -552,7 +552,7 @@ Public Class frmPointage
             Dim rw As DataRow = r.DataBoundItem.Row
             ' PNT_ORI holds the mark as loaded, so confirmation is asked only for entries ticked
             ' before this reload, not for ones ticked in this session.
-            If rw("PNT_ORI") = Params.iCompta.CaracterePointage Then
+            If OutilsConv.DBnullDonneVide(rw("PNT_ORI")) = Params.iCompta.CaracterePointage Then
                 Dim ret = OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000060", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
                 If ret = MsgBoxResult.No Then
                     Exit Sub
@@ -572,7 +572,7 @@ Public Class frmPointage
 
         If ForcerPointer Then 'On pointe
             'Si l'écriture n'est pas déjà pointé : on pointe
-            If r.Cells(6).Value <> Params.iCompta.CaracterePointage Then
+            If OutilsConv.DBnullDonneVide(r.Cells(6).Value) <> Params.iCompta.CaracterePointage Then
                 m_soldeP += montantEC
                 m_soldeP += montantER
                 m_soldeN += -montantEC
@@ -584,7 +584,7 @@ Public Class frmPointage
             r.Cells(10).Value = cPNT.agDateValue
         ElseIf ForcerDepointer Then 'On dépointe
             'Si l'écriture est pointée : on dépointe
-            If r.Cells(6).Value <> "" Then
+            If OutilsConv.DBnullDonneVide(r.Cells(6).Value) <> "" Then
                 m_soldeP -= montantEC
                 m_soldeP -= montantER
                 m_soldeN += montantEC
@@ -731,7 +731,7 @@ Public Class frmPointage
             Dim rw As DataRow = r.DataBoundItem.Row
             Dim exercice As String = CDate(rw("DAT")).Year
             Dim toSuppr As String
-            If rw("TBL") = "AGFRAP" And rw("PNT") = Params.iCompta.CaracterePointage Then
+            If rw("TBL") = "AGFRAP" And OutilsConv.DBnullDonneVide(rw("PNT")) = Params.iCompta.CaracterePointage Then
                 toSuppr = "DELETE from AGFRAP where ID = " & rw("ID")
                 Try
                     Dim cmd As New OleDb.OleDbCommand(toSuppr, Params.iUtilisateur.Base)
@@ -744,23 +744,25 @@ Public Class frmPointage
                 Dim dbPath As String = Params.iUtilisateur.DossierUtilisateur & "\" & exercice & "\valreren.mdb"
                 If IO.File.Exists(dbPath) Then
                     Try
-                        Dim connec As New OleDbConnection(Params.iSysteme.Connexion & dbPath)
-                        connec.Open()
-                        toSuppr = "select ID from AGFECR where CTP = ? and (PNT = '' or PNT is null) and DAT = " & OutilsConv.Date2DateSQL(rw("DAT")) & " and TYP = ? and LIB = ? and MTE = " & OutilsConv.Montant2MontantSQL(rw("MTE"))
-                        Dim cmd As New OleDbCommand(toSuppr, connec)
-                        cmd.Parameters.AddWithValue("@CTP", cCTP.agValue)
-                        cmd.Parameters.AddWithValue("@TYP", rw("TYP"))
-                        cmd.Parameters.AddWithValue("@LIB", rw("LIB"))
-                        ' ExecuteScalar returns Nothing when no entry matches. When several match,
-                        ' only the first one returned is ticked.
-                        Dim newid = cmd.ExecuteScalar()
-                        If Not IsNothing(newid) Then
-                            toSuppr = "update AGFECR set PNT = '" & Params.iCompta.CaracterePointage & "', RLV = " & cPNT.agSqlValue & " where ID = " & newid
-                            cmd = New OleDbCommand(toSuppr, connec)
-                            cmd.ExecuteNonQuery()
+                        Using connec As New OleDbConnection(Params.iSysteme.Connexion & dbPath)
+                            connec.Open()
+                            toSuppr = "select ID from AGFECR where CTP = ? and (PNT = '' or PNT is null) and DAT = " & OutilsConv.Date2DateSQL(rw("DAT")) & " and TYP = ? and LIB = ? and MTE = " & OutilsConv.Montant2MontantSQL(rw("MTE"))
+                            Dim cmd As New OleDbCommand(toSuppr, connec)
+                            cmd.Parameters.AddWithValue("@CTP", cCTP.agValue)
+                            cmd.Parameters.AddWithValue("@TYP", rw("TYP"))
+                            cmd.Parameters.AddWithValue("@LIB", rw("LIB"))
+                            ' ExecuteScalar returns Nothing when no entry matches. When several match,
+                            ' only the first one returned is ticked.
+                            Dim newid = cmd.ExecuteScalar()
+                            If Not IsNothing(newid) Then
+                                toSuppr = "update AGFECR set PNT = '" & Params.iCompta.CaracterePointage & "', RLV = " & cPNT.agSqlValue & " where ID = " & newid
+                                cmd = New OleDbCommand(toSuppr, connec)
+                                cmd.ExecuteNonQuery()
 
-                        End If
+                            End If
+                        End Using
                     Catch ex As Exception
+                        Outils.AfficherException(ex, "", "")
                         If Params.iDeveloppement.ModeDeveloppement Then Stop
                     End Try
 
