@@ -244,6 +244,7 @@ Public Class frmRemiseEnBanqueSuite
 
                 ' The report form is shown only when it found records.
                 If Not frm.NoRecord Then frm.ShowDialog()
+                frm.Dispose()
             Catch ex As Exception
                 AfficherException(ex, "", "")
             End Try
@@ -290,7 +291,7 @@ Public Class frmRemiseEnBanqueSuite
         Else
 
             If Not m_editiondemandee Then
-                If Confirmer("", "Titre00073", "", "Msg000056", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.No Then
+                If Confirmer("", "Titre00073", "", "Msg000056", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.No Then
                     m_phase = 2
                     AfficherSelonPhase()
                     ctrlValider.Enabled = True
