@@ -157,6 +157,7 @@ Public Class frmSauvegarde
             Erreur = Kernel.Ressources.LireChaine("Err00034", False)
             Erreur = Erreur.Replace("%1", m_cible)
             OutilsEcran.MessageErreur("Titre00058", "", "", Erreur, Nothing, Nothing)
+            Exit Sub
         End If
 
         ' With no compression mode chosen, the screen is refreshed instead of saving.
