@@ -198,6 +198,8 @@ Public Class frmTableauOG24Affichage
                 End Select
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Try
@@ -230,6 +232,7 @@ Public Class frmTableauOG24Affichage
     End Sub
 
     Private Sub dg_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dg.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf CellKeyPress
         AddHandler e.Control.KeyPress, AddressOf CellKeyPress
     End Sub
 
@@ -249,7 +252,7 @@ Public Class frmTableauOG24Affichage
             ' Only mode 1 rows count. With mode 1 rows of 100.50 and 200.25 and a mode 2 row of
             ' 50, the total is 300.75.
             If ligne.Cells("MODE").Value = "1" Then
-                Total_DAR += ligne.Cells("REINTEG").Value
+                Total_DAR += DBnullDonneDoubleZero(ligne.Cells("REINTEG").Value)
             End If
         Next
         Total_DAR = Arrondi(Total_DAR, 2)
