@@ -185,7 +185,7 @@ Partial Public Class frmTableauxOGParametrage
         ' The manual table editor opens only on an explicit Yes; any other answer leaves this
         ' window as it is. In archive mode the editor is pointed at the archive database path
         ' instead of the live one.
-        If Valreren.Kernel.OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000127", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+        If Valreren.Kernel.OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000127", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
 
             'Appeler la bonne Vue Access directement ou passer par la récupération du nom
