@@ -46,12 +46,13 @@ Partial Public Class frmTableauxOGParametrage
             If ReponseOui Then
 
                 Try
-                    ' Any failure of this delete is ignored. The reload and display below still
-                    ' run, so the screen shows whatever the reload returns.
+                    ' If this delete fails, the error is shown and the reload, display and
+                    ' success message below do not run.
                     Dim MoCMD As New OleDb.OleDbCommand("delete from AGFSYS6 where CLE = 'BAL'", Params.iUtilisateur.Base)
                     MoCMD.ExecuteNonQuery()
                 Catch ex As Exception
-                    'rien
+                    MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End Try
 
                 ' The defaults must be reloaded before AfficherParametres, which reads
