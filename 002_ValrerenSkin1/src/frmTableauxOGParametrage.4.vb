@@ -65,11 +65,12 @@ Partial Public Class frmTableauxOGParametrage
         If Not EnErreur(Me, Me.ErrorProvider1) Then
 
             ' Joins up to three accounts with commas, adding a comma before FD2 or FD3 only when
-            ' that field is filled. For example, "411", "" and "412" give "411,412".
+            ' that field is filled and an account comes before it. For example, "411", "" and
+            ' "412" give "411,412", and "", "411" and "412" give "411,412".
             Dim sFD As String = ""
             sFD += c24FD1.agValue
-            sFD += IIf(c24FD2.agValue <> "", ",", "") & c24FD2.agValue
-            sFD += IIf(c24FD3.agValue <> "", ",", "") & c24FD3.agValue
+            sFD += IIf(c24FD2.agValue <> "" AndAlso sFD <> "", ",", "") & c24FD2.agValue
+            sFD += IIf(c24FD3.agValue <> "" AndAlso sFD <> "", ",", "") & c24FD3.agValue
 
             ' Each account is written twice: once with an empty part, then to the paired line with
             ' the part from RecupererPart. FD and FF break this pattern: FF uses the fixed part
@@ -223,7 +224,7 @@ Partial Public Class frmTableauxOGParametrage
                                     Optional ByVal CTPexclus As String = "#")
         Dim da As New OleDb.OleDbDataAdapter( _
               "select * from PARAMOG where " & _
-             "(PlanComptable = ? or PlanComptable = '*') and Tableau = ? and Donnee = ?", _
+             "(PlanComptable = ? or PlanComptable = '*') and Tableau = ? and Donnee = ? order by PlanComptable desc", _
               Params.iUtilisateur.Base)
         ' OleDb binds "?" placeholders by position, not by name, so these three AddWithValue calls
         ' must stay in the same order as the placeholders. The trailing & "" turns Nothing into an
@@ -237,10 +238,10 @@ Partial Public Class frmTableauxOGParametrage
         Dim cb As New OleDb.OleDbCommandBuilder(da)
         Dim dt As New DataTable
         da.Fill(dt)
-        ' Exactly one matching row is updated in place. Because the filter also accepts
-        ' PlanComptable = '*', that single row may be a row shared by every plan rather than one
-        ' for the current plan.
-        If dt.Rows.Count = 1 Then 'la ligne existe
+        ' The first matching row is updated in place: the current plan's own row, which sorts
+        ' before a row shared by every plan (PlanComptable = '*'), or else that shared row, since
+        ' the computation adds up both kinds of rows.
+        If dt.Rows.Count > 0 Then 'la ligne existe
             dt.Rows(0)("CPTinclus") = VideDonneDBnull(Valeur)
             dt.Rows(0)("Part") = VideDonneDBnull(Part)
             ' "#" is the default for both optional arguments and means "leave this column as it
