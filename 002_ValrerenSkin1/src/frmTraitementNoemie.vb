@@ -612,6 +612,9 @@ Public Class frmTraitementNoemie
             Outils.AfficherException(ex, "", "")
             Trans.Rollback()
             DefinirZoneMessage("", "")
+            Me.Cursor = Cursors.Default
+            FermerFenetreAttente(fenetre)
+            Me.Visible = True
             Exit Sub
         End Try
         Trans.Commit()
@@ -804,8 +807,8 @@ Public Class frmTraitementNoemie
 
         Dim RSpct As String = cbRSP.Text.Trim
         ' r holds expected rows and s holds payments, both sorted by REF.
-        Dim r() As DataRow = m_tablerecherche.Select("NOT (ACT = 'REG' AND (MTE < 0 OR LIB like '%(RSP%'))", "REF")
-        Dim s() As DataRow = m_tablerecherche.Select("    (ACT = 'REG' AND (MTE < 0 OR LIB like '%(RSP%'))", "REF")
+        Dim r() As DataRow = m_tablerecherche.Select("NOT ((ACT = 'REG' AND MTE < 0) OR (MTE > 0 AND LIB like '%(RSP%'))", "REF")
+        Dim s() As DataRow = m_tablerecherche.Select("    ((ACT = 'REG' AND MTE < 0) OR (MTE > 0 AND LIB like '%(RSP%'))", "REF")
         Dim lstID As New ArrayList
         Dim lstIDcumul As ArrayList
         Dim trw As DataRow
