@@ -724,6 +724,9 @@ Public Class frmTraitementTP
             Outils.AfficherException(ex, "", "")
             t.Rollback()
             DefinirZoneMessage("", "")
+            Cursor = Cursors.Default
+            FermerFenetreAttente(frmAttente)
+            Me.Visible = True
             Exit Sub
         End Try
         t.Commit()
