@@ -297,6 +297,7 @@ Public Class frmTraitementTPSuite
             If Not frm.NoRecord Then
                 frm.ShowDialog()
             End If
+            frm.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
