@@ -198,31 +198,31 @@ Public Class frmValidationEcritures
     ''' </summary>
     Private Sub ValiderBrouillard(ByVal RequeteSelection As String, ByVal Message As String)
         Dim Transaction As OleDb.OleDbTransaction = iUtilisateur.Base.BeginTransaction()
-        Dim AdaptaterBrouillardBrouillard As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter("select * from AGFBRO" + RequeteSelection, iUtilisateur.Base)
-        ' On a connection with a pending OLE DB transaction, every command must be enlisted in
-        ' that transaction or it is refused.
-        AdaptaterBrouillardBrouillard.SelectCommand.Transaction = Transaction
-        Dim BuilderBrouillard As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(AdaptaterBrouillardBrouillard)
-        Dim TableBrouillard As DataTable = New DataTable
-        ' The delete below reuses this same filter, so it removes the same rows that are read and
-        ' copied here.
-        AdaptaterBrouillardBrouillard.Fill(TableBrouillard)
-        ' Only the column layout of AGFECR is needed, so that NewRow matches it. Update writes
-        ' only added rows, so any row loaded here is left untouched.
-        Dim AdaptaterFichierEcritures As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter("select * from AGFECR where ID = 0", iUtilisateur.Base)
-        AdaptaterFichierEcritures.SelectCommand.Transaction = Transaction
-        Dim BuilderFichierEcritures As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(AdaptaterFichierEcritures)
-        Dim TableEcritures As DataTable = New DataTable
-        AdaptaterFichierEcritures.Fill(TableEcritures)
-        Dim Ligne As DataRow
-        Dim Nouvelligne As DataRow
-        For Each Ligne In TableBrouillard.Rows
-            OutilsEcran.DefinirZoneMessage("", Message & Ligne("DAT"))
-            Nouvelligne = TableEcritures.NewRow
-            OutilsCompta.TransfererEcriture(Ligne, Nouvelligne)
-            TableEcritures.Rows.Add(Nouvelligne)
-        Next Ligne
         Try
+            Dim AdaptaterBrouillardBrouillard As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter("select * from AGFBRO" + RequeteSelection, iUtilisateur.Base)
+            ' On a connection with a pending OLE DB transaction, every command must be enlisted in
+            ' that transaction or it is refused.
+            AdaptaterBrouillardBrouillard.SelectCommand.Transaction = Transaction
+            Dim BuilderBrouillard As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(AdaptaterBrouillardBrouillard)
+            Dim TableBrouillard As DataTable = New DataTable
+            ' The delete below reuses this same filter, so it removes the same rows that are read and
+            ' copied here.
+            AdaptaterBrouillardBrouillard.Fill(TableBrouillard)
+            ' Only the column layout of AGFECR is needed, so that NewRow matches it. Update writes
+            ' only added rows, so any row loaded here is left untouched.
+            Dim AdaptaterFichierEcritures As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter("select * from AGFECR where ID = 0", iUtilisateur.Base)
+            AdaptaterFichierEcritures.SelectCommand.Transaction = Transaction
+            Dim BuilderFichierEcritures As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(AdaptaterFichierEcritures)
+            Dim TableEcritures As DataTable = New DataTable
+            AdaptaterFichierEcritures.Fill(TableEcritures)
+            Dim Ligne As DataRow
+            Dim Nouvelligne As DataRow
+            For Each Ligne In TableBrouillard.Rows
+                OutilsEcran.DefinirZoneMessage("", Message & Ligne("DAT"))
+                Nouvelligne = TableEcritures.NewRow
+                OutilsCompta.TransfererEcriture(Ligne, Nouvelligne)
+                TableEcritures.Rows.Add(Nouvelligne)
+            Next Ligne
             ' The delete and the insert share the transaction, so either both take effect or
             ' neither does.
             Dim Commande As OleDb.OleDbCommand = New OleDb.OleDbCommand("delete from AGFBRO " + RequeteSelection, iUtilisateur.Base, Transaction)
