@@ -384,12 +384,13 @@ Public Class frmficheAdministrative
         Dr("BANQUE") = cBANQUE.agValue
         Dr("RECTO") = cRECTO.Text
         Dr("VERSO") = cVERSO.Text
-        ' A failed Update is reported here and m_modifEC is still cleared below, so the form no
-        ' longer prompts for these edits.
+        ' A failed Update is reported here and m_modifEC stays set, so the form keeps these
+        ' edits and stays open.
         Try
             m_dafiche.Update(m_fiche)
         Catch ex As Exception
             AfficherException(ex, "", "")
+            Exit Sub
         End Try
         m_modifEC = False
 
@@ -408,15 +409,17 @@ Public Class frmficheAdministrative
             ' "%1" in the message text is replaced by the patient's name.
             Reponse = LireChaine("Msg000020", False)
             Reponse = Reponse.Replace("%1", m_nomEC)
-            Msg = Confirmer("", "Titre00029", Reponse, "", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical)
-            ' The function returns True once the user confirms, including when Update raises. It
-            ' returns False when there is no row or the user declines.
+            Msg = Confirmer("", "Titre00029", Reponse, "", MsgBoxStyle.YesNo + MsgBoxStyle.Critical)
+            ' The function returns True once the user confirms and Update succeeds. It
+            ' returns False when there is no row, the user declines or Update raises.
             If Msg = MsgBoxResult.Yes Then
                 m_fiche.Rows(0).Delete()
                 Try
                     m_dafiche.Update(m_fiche)
                 Catch ex As Exception
                     AfficherException(ex, "", "")
+                    m_fiche.Rows(0).RejectChanges()
+                    Return False
                 End Try
                 Return True
             End If
@@ -444,6 +447,7 @@ Public Class frmficheAdministrative
             objEditionPatient = New Report.frmEditionPatient(mode, Me, m_fiche)
             ' NoRecord lets the report form refuse to open when it has nothing to show.
             If Not objEditionPatient.NoRecord Then objEditionPatient.ShowDialog()
+            objEditionPatient.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
@@ -788,11 +792,11 @@ Public Class frmficheAdministrative
         Dim fin As Integer
         deb = IndexDebutSelection(ControleAssocie)
         fin = IndexFinSelection(ControleAssocie)
-        Me.Text = CStr(deb) & "/" & CStr(fin)
         Dim lex As New frmLexique(450, ControleAssocie.Text.Substring(deb, fin - deb + 1), frmLexique.eMode.ChoixDansListe, ControleAssocie)
         '>pour développer avec le clic droit, il faut qu l'utilisateur ait donné un focus préalable sur le champ à étendre....
         AddHandler lex.SelectionValeur, AddressOf SelectionValeurLexique
         lex.ShowDialog()
+        lex.Dispose()
 
     End Sub
     ''' <summary>
