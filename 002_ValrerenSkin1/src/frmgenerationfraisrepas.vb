@@ -194,6 +194,7 @@ Public Class frmgenerationfraisrepas
         lvi3.SubItems.Add("")
         lvi3.SubItems.Add("")
         lvi3.SubItems.Add(Format(montanttotal, "######0.00"))
+        LVRepas.Items.Add(lvi3)
 
         Label2.Text = "Montant total de l'écriture : " & Format(montanttotal, "######0.00")
 
@@ -299,6 +300,7 @@ Public Class frmgenerationfraisrepas
             m_da.Update(m_dt)
         Catch ex As Exception
             Kernel.Outils.AfficherException(ex)
+            Exit Sub
         End Try
 
         MsgBox("Ecritures générées pour " & m_annee)
