@@ -21,6 +21,7 @@ Public Class myPanel
             ' Width and height are reduced by 1 so the right and bottom strokes stay inside the
             ' panel.
             DrawRoundRect(p.Graphics, pn, p.ClipRectangle.X, p.ClipRectangle.Y, p.ClipRectangle.Width - 1, p.ClipRectangle.Height - 1, m_RoundCornerRadius)
+            pn.Dispose()
         End If
 
     End Sub
