@@ -21,12 +21,12 @@ Public Class frmAnalyseComparativeDesComptes
         Me.m_exercice1 = exercice1
         Me.m_exercice2 = exercice2
         ' Both periods keep the day and month of datedeb and datefin in each year, e.g. 15/03 with
-        ' exercice1 in 2022 gives 15/03/2022. A 29 February throws ArgumentOutOfRangeException
+        ' exercice1 in 2022 gives 15/03/2022. A 29 February becomes 28 February
         ' when the target year is not a leap year.
-        Me.m_datedeb1 = New Date(exercice1.Year, datedeb.Month, datedeb.Day)
-        Me.m_datefin1 = New Date(exercice1.Year, datefin.Month, datefin.Day)
-        Me.m_datedeb2 = New Date(exercice2.Year, datedeb.Month, datedeb.Day)
-        Me.m_datefin2 = New Date(exercice2.Year, datefin.Month, datefin.Day)
+        Me.m_datedeb1 = New Date(exercice1.Year, datedeb.Month, Math.Min(datedeb.Day, Date.DaysInMonth(exercice1.Year, datedeb.Month)))
+        Me.m_datefin1 = New Date(exercice1.Year, datefin.Month, Math.Min(datefin.Day, Date.DaysInMonth(exercice1.Year, datefin.Month)))
+        Me.m_datedeb2 = New Date(exercice2.Year, datedeb.Month, Math.Min(datedeb.Day, Date.DaysInMonth(exercice2.Year, datedeb.Month)))
+        Me.m_datefin2 = New Date(exercice2.Year, datefin.Month, Math.Min(datefin.Day, Date.DaysInMonth(exercice2.Year, datefin.Month)))
         ' Data is loaded in the constructor behind a wait window, so NoRecord is already known
         ' before the form is shown.
         Dim frm As Form = OutilsEcran.OuvrirFenetreAttente(Ressources.LireChaine("Msg000019", False), "")
@@ -60,8 +60,8 @@ Public Class frmAnalyseComparativeDesComptes
         Dim p1 As String = Ressources.LireChaine("rptLib00009", False) : p1 = p1.Replace("%1", Format(m_exercice1, "yyyy"))
         Dim p2 As String = Ressources.LireChaine("rptLib00009", False) : p2 = p2.Replace("%1", Format(m_exercice2, "yyyy"))
         Dim TITRE2 As String = Ressources.LireChaine("rptLib00036", False) : TITRE2 = TITRE2.Replace("%1", Format(m_exercice1, "yyyy")) : TITRE2 = TITRE2.Replace("%2", Format(m_exercice2, "yyyy"))
-        ' The day and month are the same in both years, so the exercice-2 dates stand for both
-        ' periods.
+        ' The day and month are the same in both years, apart from a 29 February moved to the
+        ' 28th, so the exercice-2 dates stand for both periods.
         TITRE2 = TITRE2.Replace("%3", Format(m_datedeb2, "dd/MM")) : TITRE2 = TITRE2.Replace("%4", Format(m_datefin2, "dd/MM"))
         If m_compterubrique = eMODE.Comptes Then
             Dim TITRE As String = Ressources.LireChaine("rptTitre00010", False)
@@ -92,12 +92,16 @@ Public Class frmAnalyseComparativeDesComptes
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is disabled before PrintDialog so the 300 ms timer cannot fire again
-                ' while the dialog is open. On failure it is re-enabled to retry on the next tick.
+                ' while the dialog is open.
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -110,6 +114,7 @@ Public Class frmAnalyseComparativeDesComptes
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If Me.NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' Starts the print timer. Timer1_Tick acts only in DirectToPrinter mode, printing once
@@ -173,14 +178,15 @@ Public Class frmAnalyseComparativeDesComptes
                 ' Only archive folders named after one of the two years are read. Each one holds
                 ' its own valreren.mdb under the user folder.
                 If e = Format(m_exercice1, "yyyy") Or e = Format(m_exercice2, "yyyy") Then
-                    Dim cn2 As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Params.iUtilisateur.DossierUtilisateur & "\" & e & "\valreren.mdb")
-                    cn2.Open()
-                    Dim dt2 As DataTable
-                    dt2 = OutilsBD.LireTable("SELECT * from AGFECR where DAT >= " & OutilsConv.Date2DateSQL(datedeb2) & " and DAT <= " & OutilsConv.Date2DateSQL(datefin2) & " and (TIE is null or TIE = '')", cn2, Nothing)
-                    If dt2.Rows.Count > 0 Then
-                        dtBro.Merge(dt2)
-                    End If
-                    cn2.Close()
+                    Using cn2 As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Params.iUtilisateur.DossierUtilisateur & "\" & e & "\valreren.mdb")
+                        cn2.Open()
+                        Dim dt2 As DataTable
+                        dt2 = OutilsBD.LireTable("SELECT * from AGFECR where DAT >= " & OutilsConv.Date2DateSQL(datedeb2) & " and DAT <= " & OutilsConv.Date2DateSQL(datefin2) & " and (TIE is null or TIE = '')", cn2, Nothing)
+                        If dt2.Rows.Count > 0 Then
+                            dtBro.Merge(dt2)
+                        End If
+                        cn2.Close()
+                    End Using
                 End If
             Next
         End If
@@ -315,7 +321,7 @@ Public Class frmAnalyseComparativeDesComptes
             End If
         Next
         ' dernier compte
-        If idcpt <> "" Then
+        If idcpt <> "" And (mt1 <> 0 Or mt2 <> 0) Then
             ' dernier code : on le memorise s'il est mappé
             Dim row As DataRow
             row = rtecr.NewRow
