@@ -94,9 +94,12 @@ Public Class frmBalanceDeCloture
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' Si l'impression n'a pas abotti, réactive le timer
+            Catch ex As InvalidOperationException
+                ' Rendu encore en cours : le timer est réactivé pour réessayer au tick suivant
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -115,6 +118,7 @@ Public Class frmBalanceDeCloture
         ' soon as rendering ends.
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
 
         If m_IsLoaded Then
