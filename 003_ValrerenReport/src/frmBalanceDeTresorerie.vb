@@ -68,12 +68,16 @@ Public Class frmBalanceDeTresorerie
         If m_ModeImpression = eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the dialog so the tick cannot run again while it is
-                ' open. After an exception it is restarted, so printing is retried every 300 ms.
+                ' open.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Valreren.Kernel.Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -84,7 +88,7 @@ Public Class frmBalanceDeTresorerie
     End Sub
 
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         If m_IsLoaded Then
             Timer1.Enabled = True
         End If
