@@ -74,9 +74,12 @@ Public Class frmBalanceDesComptes
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' On failure the print is tried again on a later tick, 300 ms on.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -89,7 +92,7 @@ Public Class frmBalanceDesComptes
 
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' With no rows the form closes once rendering ends.
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         If m_IsLoaded Then Timer1.Enabled = True
     End Sub
 
