@@ -92,9 +92,12 @@ Public Class frmBalanceReconstitutionResultatFiscal
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' If printing fails, the next tick 300 ms later tries again.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -108,6 +111,7 @@ Public Class frmBalanceReconstitutionResultatFiscal
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' Printing starts from the timer only after the first full render.
