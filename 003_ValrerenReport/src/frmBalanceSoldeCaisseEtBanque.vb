@@ -70,10 +70,12 @@ Public Class frmBalanceSoldeCaisseEtBanque
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' If printing fails, the timer is restarted so the dialog is retried on the next
-                ' tick.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -89,6 +91,7 @@ Public Class frmBalanceSoldeCaisseEtBanque
         ' render completes.
         If Me.NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If Me.m_IsLoaded Then
             ' In print mode, the timer opens the print dialog 300 ms after rendering completes.
