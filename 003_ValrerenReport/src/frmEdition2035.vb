@@ -98,12 +98,16 @@ Public Class frmEdition2035
 
             Try
                 ' The timer is stopped first so no other tick starts a second print dialog while
-                ' this one is open; on failure it is restarted to retry 300 ms later.
+                ' this one is open.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -123,6 +127,7 @@ Public Class frmEdition2035
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
 
         If m_IsLoaded Then
