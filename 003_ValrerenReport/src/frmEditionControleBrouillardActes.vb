@@ -114,14 +114,16 @@ Public Class frmEditionControleBrouillardActes
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the modal dialog, so further ticks cannot open a
-                ' second dialog. On failure it is restarted, and the dialog is retried every 300
-                ' ms.
+                ' second dialog.
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' Problème imprimante...
+            Catch ex As InvalidOperationException
+                ' Rendu encore en cours : le timer est réactivé pour réessayer au tick suivant
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -140,6 +142,7 @@ Public Class frmEditionControleBrouillardActes
         ' On est dans le cas du report vide
         If NoRecord Then
             Close()
+            Return
         End If
 
         ' The first complete render after loading starts the print timer.
