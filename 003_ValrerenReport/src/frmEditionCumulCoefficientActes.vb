@@ -68,12 +68,15 @@ Public Class frmEditionCumulCoefficientActes
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the print dialog so it cannot fire again meanwhile.
-                ' If printing throws, it is restarted and printing is retried after 300 ms.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -85,7 +88,7 @@ Public Class frmEditionCumulCoefficientActes
 
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' NoRecord is set while the constructor runs, so the form closes after its first render.
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         If m_IsLoaded Then
             Timer1.Enabled = True
         End If
