@@ -99,14 +99,17 @@ Public Class frmEditionCumulMontantActes
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' On failure, the timer is re-enabled so the print is retried on the next tick.
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Me.Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -120,7 +123,7 @@ Public Class frmEditionCumulMontantActes
     ''' The timer fires 300 ms after rendering, which triggers immediate printing.
     ''' </summary>
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As System.Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         If m_IsLoaded Then
             Timer1.Enabled = True
         End If
