@@ -58,13 +58,16 @@ Public Class frmEditionEcrituresType
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
-                ' Disabled first to prevent re-entry during the dialog, and re-enabled to retry if
-                ' printing throws.
+                ' Disabled first to prevent re-entry during the dialog.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -76,6 +79,7 @@ Public Class frmEditionEcrituresType
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If (NoRecord) Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             Timer1.Enabled = True
