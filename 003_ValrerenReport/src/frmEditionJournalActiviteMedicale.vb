@@ -79,13 +79,16 @@ Public Class frmEditionJournalActiviteMedicale
 		If m_ModeImpression = Kernel.OutilsReport.eModeImpression.Impression Then
 			' Open print dialog
 			Try
-				' The timer is stopped first so later ticks cannot open a second print dialog. If
-				' printing fails, it is re-enabled to try again after 300 ms.
+				' The timer is stopped first so later ticks cannot open a second print dialog.
 				Timer1.Enabled = False
 				ReportViewer1.PrintDialog()
 				Me.Close()
-			Catch ex As Exception
+			Catch ex As InvalidOperationException
+				' The viewer throws this while it is still rendering; the next tick tries again.
 				Timer1.Enabled = True
+			Catch ex As Exception
+				Outils.AfficherException(ex, "", "")
+				Me.Close()
 			End Try
 		End If
 	End Sub
@@ -96,6 +99,7 @@ Public Class frmEditionJournalActiviteMedicale
 	Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
 		If (Me.NoRecord) Then
 			Me.Close()
+			Return
 		End If
 		' The print timer starts only after the report has rendered.
 		If m_IsLoaded = True Then
