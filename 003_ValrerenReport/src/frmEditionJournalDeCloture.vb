@@ -64,13 +64,16 @@ Public Class frmEditionJournalDeCloture
         'Si l'impression est immédiate, on imprime puis on ferme
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
-                ' The timer is stopped first so no tick fires while the print dialog is open. On
-                ' failure it is restarted, which retries 300 ms later.
+                ' The timer is stopped first so no tick fires while the print dialog is open.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -84,6 +87,7 @@ Public Class frmEditionJournalDeCloture
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As System.Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord = True Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' Printing only starts after a render that followed Load.
