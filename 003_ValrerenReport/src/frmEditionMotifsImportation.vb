@@ -71,13 +71,16 @@ Public Class frmEditionMotifsImportation
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         If m_ModeImpression = eModeImpression.Impression Then
             Try
-                ' The timer is stopped before the dialog so the tick cannot fire again. If
-                ' printing throws, the timer is re-enabled and the next tick retries.
+                ' The timer is stopped before the dialog so the tick cannot fire again.
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Close()
             End Try
         End If
     End Sub
@@ -89,6 +92,7 @@ Public Class frmEditionMotifsImportation
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' In direct print mode, the timer opens the print dialog only after the first render
