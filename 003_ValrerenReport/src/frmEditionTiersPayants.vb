@@ -136,12 +136,15 @@ Public Class frmEditionTiersPayants
             Case OutilsReport.eModeImpression.Impression
                 Try
                     ' Disabled before the dialog so that later ticks cannot open it a second time.
-                    ' On failure it is re-enabled so the print is tried again.
                     Timer1.Enabled = False
                     ReportViewer1.PrintDialog()
                     Me.Close()
-                Catch ex As Exception
+                Catch ex As InvalidOperationException
+                    ' The viewer throws this while it is still rendering; the next tick tries again.
                     Timer1.Enabled = True
+                Catch ex As Exception
+                    Outils.AfficherException(ex, "", "")
+                    Me.Close()
                 End Try
                 Exit Sub
         End Select
@@ -157,6 +160,7 @@ Public Class frmEditionTiersPayants
         ' The constructor found no rows, so the form closes as soon as the viewer has rendered.
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' The print timer only starts once a render has finished, so the print dialog sees a
