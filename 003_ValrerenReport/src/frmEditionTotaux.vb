@@ -100,15 +100,18 @@ Public Class frmEditionTotaux
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' The timer is enabled only after a completed render, so printing waits for a rendered
-        ' report. If PrintDialog throws, the timer is re-enabled and printing is retried 300 ms
-        ' later.
+        ' report.
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch exp As Exception
+            Catch exp As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch exp As Exception
+                Outils.AfficherException(exp, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -119,7 +122,7 @@ Public Class frmEditionTotaux
         e.Cancel = Not m_IsLoaded
     End Sub
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
 
         If m_IsLoaded Then Timer1.Enabled = True
     End Sub
