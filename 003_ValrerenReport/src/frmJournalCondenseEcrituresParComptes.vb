@@ -131,10 +131,12 @@ Public Class frmJournalCondenseEcrituresParComptes
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' On failure the timer is re-armed, so printing is retried after the 300 ms
-                ' interval.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
 
         End If
@@ -149,6 +151,7 @@ Public Class frmJournalCondenseEcrituresParComptes
         ' With no data, the form closes as soon as the first render ends.
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         ' In print mode, printing starts only after a complete render, through the timer.
         If m_IsLoaded = True Then
