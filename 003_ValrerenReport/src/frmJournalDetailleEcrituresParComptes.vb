@@ -114,8 +114,7 @@ Public Class frmJournalDetailleEcrituresParComptes
         Me.Close()
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' The timer prints only in SansApercu mode. If the print dialog throws, the timer is
-        ' turned back on and printing is retried every 300 ms.
+        ' The timer prints only in SansApercu mode.
         If m_ModeImpression <> eModeImpression.Impression Then
             Exit Sub
         End If
@@ -123,8 +122,12 @@ Public Class frmJournalDetailleEcrituresParComptes
             Timer1.Enabled = False
             ReportViewer1.PrintDialog()
             Me.Close()
-        Catch ex As Exception
+        Catch ex As InvalidOperationException
+            ' The viewer throws this while it is still rendering; the next tick tries again.
             Timer1.Enabled = True
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+            Me.Close()
         End Try
     End Sub
     Private Sub ReportViewer1_RenderingBegin(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ReportViewer1.RenderingBegin
@@ -135,6 +138,7 @@ Public Class frmJournalDetailleEcrituresParComptes
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
 
         ' Printing is started only once the form has loaded.
