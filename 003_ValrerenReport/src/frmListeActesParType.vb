@@ -92,10 +92,12 @@ Public Class frmListeActesParType
             Timer1.Enabled = False
             ReportViewer1.PrintDialog()
             Me.Close()
-        Catch ex As Exception
-            ' On failure the timer is restarted, so printing is retried every 300 ms.
+        Catch ex As InvalidOperationException
+            ' The viewer throws this while it is still rendering; the next tick tries again.
             Timer1.Enabled = True
-            Exit Sub
+        Catch ex As Exception
+            Outils.AfficherException(ex, "", "")
+            Me.Close()
         End Try
     End Sub
 
@@ -112,7 +114,7 @@ Public Class frmListeActesParType
 
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' After an empty or failed load, the form closes once the first render completes.
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         ' Printing starts from the timer rather than here, so the print dialog opens only after
         ' the viewer has finished rendering.
         If m_IsLoaded Then Timer1.Enabled = True
