@@ -149,9 +149,12 @@ Public Class frmListeEcrituresParCompte
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Close()
-            Catch excError As Exception
-                ' On failure the print is retried on the next tick, every 300 ms.
+            Catch excError As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch excError As Exception
+                Outils.AfficherException(excError, "", "")
+                Close()
             End Try
         End If
     End Sub
@@ -163,7 +166,7 @@ Public Class frmListeEcrituresParCompte
 
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
 
-        If NoRecord Then Close()
+        If NoRecord Then Close() : Exit Sub
 
         ' Printing starts only after a completed render.
         If m_IsLoaded Then Timer1.Enabled = True
