@@ -176,9 +176,12 @@ Public Class frmListeEcrituresParDate
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' On failure the timer is re-armed, so the print dialog is retried every 300 ms.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -192,6 +195,7 @@ Public Class frmListeEcrituresParDate
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If Me.NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' Printing is deferred to the timer so it starts only after a completed render.
