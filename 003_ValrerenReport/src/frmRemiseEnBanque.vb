@@ -101,12 +101,16 @@ Public Class frmRemiseEnBanque
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
                 ' Stopping the timer first keeps ticks from re-entering while the print dialog is
-                ' open; on failure it is restarted so the next tick retries.
+                ' open.
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -119,6 +123,7 @@ Public Class frmRemiseEnBanque
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As System.Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If Me.m_IsLoaded Then
             ' The timer starts only after a render completes, so printing works on a finished
