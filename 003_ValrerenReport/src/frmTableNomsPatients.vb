@@ -53,9 +53,12 @@ Public Class frmTableNomsPatients
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' If printing throws, the next tick retries the dialog.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -70,7 +73,7 @@ Public Class frmTableNomsPatients
 
         ' When there are no rows, the form closes after the first render; the warning was already
         ' shown while loading.
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         ' The print timer only starts after a render that follows Load.
         If m_IsLoaded Then Me.Timer1.Enabled = True
 
