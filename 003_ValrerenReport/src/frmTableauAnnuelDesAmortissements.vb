@@ -102,12 +102,16 @@ Public Class frmTableauAnnuelDesAmortissements
         If m_ModeImpression = Valreren.Kernel.OutilsReport.eModeImpression.Impression Then
             Try
                 ' The timer is stopped before the modal print dialog so a later tick cannot open
-                ' it again. On failure it is re-enabled and printing is retried on the next tick.
+                ' it again.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
 
@@ -128,6 +132,7 @@ Public Class frmTableauAnnuelDesAmortissements
 
         If NoRecord = True Then
             Me.Close()
+            Exit Sub
         End If
 
         If m_IsLoaded = True Then
