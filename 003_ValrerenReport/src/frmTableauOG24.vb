@@ -77,13 +77,17 @@ Public Class frmTableauOG24
     If m_ModeImpression = eModeImpression.Impression Then
       Try
         ' The timer stops before the modal dialog so the tick cannot fire again while the dialog
-        ' is open. If the dialog fails, the timer restarts and it is retried on the next tick.
+        ' is open.
         Timer1.Enabled = False
         Me.ReportViewer1.PrintDialog()
         'TACHE 589 : disparition de la fenetre
         Me.Close()
-      Catch ex As Exception
+      Catch ex As InvalidOperationException
+        ' The viewer throws this while it is still rendering; the next tick tries again.
         Timer1.Enabled = True
+      Catch ex As Exception
+        Outils.AfficherException(ex, "", "")
+        Me.Close()
       End Try
     End If
   End Sub
@@ -96,7 +100,7 @@ Public Class frmTableauOG24
 
   Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
     ' An empty table closes the window as soon as its first render completes.
-    If NoRecord Then Me.Close()
+    If NoRecord Then Me.Close() : Exit Sub
     ' The print timer starts only after a render that happens once the form has loaded. In print
     ' mode its first tick, about 300 ms later, opens the print dialog.
     If m_IsLoaded Then Me.Timer1.Enabled = True
