@@ -71,13 +71,16 @@ Public Class frmTableauOG27
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If m_ModeImpression = eModeImpression.Impression Then
             Try
-                ' The timer is stopped before the print dialog so ticks cannot reopen it. On
-                ' failure it is restarted, and printing is tried again on the next tick.
+                ' The timer is stopped before the print dialog so ticks cannot reopen it.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -88,7 +91,7 @@ Public Class frmTableauOG27
     End Sub
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' With an empty table, the form closes after its first render.
-        If NoRecord Then Me.Close()
+        If NoRecord Then Me.Close() : Exit Sub
         ' The timer starts only after a render that happened after Load, so direct printing sees a
         ' finished report.
         If m_IsLoaded Then Timer1.Enabled = True
