@@ -89,9 +89,12 @@ Public Class frmTableauOG31
                 Me.Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' On failure the timer is re-enabled, so printing is retried on the next tick.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Me.Timer1.Enabled = True
+            Catch ex As Exception
+                Kernel.Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -107,6 +110,7 @@ Public Class frmTableauOG31
         ' here, after the first render.
         If Me.NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If Me.m_IsLoaded Then
             ' The print dialog opens from the timer, 300 ms after rendering, and only once the
