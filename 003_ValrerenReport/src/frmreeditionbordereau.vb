@@ -172,7 +172,7 @@ Public Class Frmreeditionbordereau
     End Sub
 
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
-        If Me.NoRecord Then Me.Close()
+        If Me.NoRecord Then Me.Close() : Return
         ' Printing waits for a finished render, started from the timer outside this event.
         If m_IsLoaded Then Timer1.Enabled = True
     End Sub
@@ -183,15 +183,17 @@ Public Class Frmreeditionbordereau
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' A failed print dialog re-enables the timer, so it is tried again on the next
-                ' tick.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ReportViewer1.CancelRendering(-1)
         Me.Close()
     End Sub
