@@ -31,7 +31,7 @@ Public Module FISImaj2
 					ok = TelechargerMAJ(iSysteme.DossierFISImaj, nomFichierMAJ)
 					OutilsEcran.FermerFenetreAttente(f)
 					If ok Then
-						If OutilsEcran.Confirmer("", "Titre00153", "", "Msg000121", MsgBoxStyle.Question Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Ok Then
+						If OutilsEcran.Confirmer("", "Titre00153", "", "Msg000121", MsgBoxStyle.OkCancel Or MsgBoxStyle.Critical) = MsgBoxResult.Ok Then
 							Try
 								nomFichierMAJ = Path.GetFileName(nomFichierMAJ)
 								If Path.GetExtension(nomFichierMAJ).ToLower <> ".exe" Then
