@@ -49,7 +49,7 @@ Public Class frmChargementFoxpro
                                       "ATTENTION : toutes les données de la base Access vont être effacées..."))
         ' DefaultButton2 makes No the default, so pressing Enter cancels the wipe.
         If MsgBox(sMsg & vbCrLf & vbCrLf & "Voulez-vous continuer ?", _
-                    MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then
+                    MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then
             Exit Sub
         End If
        
