@@ -133,6 +133,7 @@ Partial Public Class frmMain
     Private Sub LeSaviezvousToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LeSaviezvousToolStripMenuItem.Click
         Dim frm As New frmLSV(frmLSV.MODE.ModeAvecCheckbox)
         frm.ShowDialog(Me)
+        frm.Dispose()
     End Sub
 
 #End Region
@@ -237,6 +238,7 @@ Partial Public Class frmMain
         Dim frm As New frmEdition(frmEdition.eMode.ListeFichesImmo, Nothing)
         AddHandler frm.FormClosed, AddressOf AllFormClosed
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub DesdépensesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DesdépensesToolStripMenuItem.Click
@@ -327,7 +329,7 @@ Partial Public Class frmMain
         Dim table As String = "AGFSYS"
         If sender Is NomenclaturecomptableToolStripMenuItem Then table = "AGFPLC"
         If sender Is FichiersDimportExportToolStripMenuItem Then table = "AGFPAR"
-        If OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000127", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
+        If OutilsEcran.Confirmer("", "MsgAttention", "", "Msg000127", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) <> MsgBoxResult.Yes Then Exit Sub
         Dim frm As New frmMaintenanceModifTable(Params.iUtilisateur.Base, Params.iUtilisateur.CheminBase, table)
         ' les comptes de trésorerie (lignes MOD) ont pu changer
         AddHandler frm.FormClosed, Sub() Params.ChargerComptesTresorerieUtilisateur(Params.iUtilisateur.Base)
@@ -358,6 +360,7 @@ Partial Public Class frmMain
         Dim myF As New frmParametres
         AddHandler myF.FormClosed, AddressOf AllFormClosed
         myF.ShowDialog(Me)
+        myF.Dispose()
     End Sub
 
     ''' <summary>Le code du technicien ouvre l'éditeur des tables de l'utilisateur ou débloque les soldes de trésorerie.</summary>
@@ -368,9 +371,11 @@ Partial Public Class frmMain
             Case frmMaintenance.eResult.ModificationTables
                 Dim f As New frmMaintenanceModifTable(Params.iUtilisateur.Base, IIf(Params.iUtilisateur.ModeArchive, Params.iUtilisateur.CheminBaseArchive, Params.iUtilisateur.CheminBase))
                 f.ShowDialog(Me)
+                f.Dispose()
             Case frmMaintenance.eResult.DeblocageSoldes
                 OutilsCompta.DeblocageDesSoldes()
         End Select
+        myF.Dispose()
     End Sub
 
     ''' <summary>Couper, copier, coller dans la zone de saisie active de l'écran actif ; d'une grille, on copie les cellules choisies.</summary>
