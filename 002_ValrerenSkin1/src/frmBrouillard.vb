@@ -179,7 +179,7 @@ Public Class frmBrouillard
         Else
             msg = Ressources.LireChaine("Msg000006", False).Replace("%1", DBnullDonneVide(r("LIB")).Trim)
         End If
-        If Confirmer("", "Titre00008", msg, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.Critical) <> MsgBoxResult.Yes Then Exit Sub
+        If Confirmer("", "Titre00008", msg, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) <> MsgBoxResult.Yes Then Exit Sub
         Try
             Dim cmd As New OleDb.OleDbCommand("delete from AGFBRO where ID = ?", iUtilisateur.Base)
             cmd.Parameters.AddWithValue("@ID", r("ID"))
