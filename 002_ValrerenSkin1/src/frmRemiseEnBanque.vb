@@ -604,7 +604,7 @@ Public Class frmRemiseEnBanque
 
         'si la date de remise en banque est > de plus de 14 jours par rapport à la date du plus vieux chèque alors :
         If cDAT.agDateValue > DateAdd(DateInterval.Day, 14, datelimite) Then
-            If Confirmer(, "MsgAttention", , "Msg000054", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return
+            If Confirmer(, "MsgAttention", , "Msg000054", MsgBoxStyle.YesNo + MsgBoxStyle.Critical) <> MsgBoxResult.Yes Then Return
         End If
         ' Flags are saved before the next screen opens; it receives only the kind, date, count and
         ' amount.
