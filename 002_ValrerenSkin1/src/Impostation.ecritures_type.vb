@@ -481,7 +481,7 @@ Public Class frmEcritureType
         Dim tTmp As String = ""
         tTmp = Ressources.LireChaine("Msg000036", False)
         tTmp = tTmp.Replace("%1", Me.ctrlLIB.agValue)
-        If Confirmer("", "Titre00008", tTmp, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+        If Confirmer("", "Titre00008", tTmp, "", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
             If lSupprimer Then
                 Me.Supprimer()
             End If
@@ -528,6 +528,7 @@ Public Class frmEcritureType
             If Not f.NoRecord Then
                 f.ShowDialog()
             End If
+            f.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
