@@ -211,7 +211,9 @@ Public Class frmTableauxOG
                 If Not fenetreEtat.NoRecord Then
                     fenetreEtat.ShowDialog()
                 End If
+                fenetreEtat.Dispose()
             End If
+            frm.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
@@ -266,6 +268,7 @@ Public Class frmTableauxOG
             If Not m_tableau27OK Then CalculerTableauOG27(cAnnee.agDateValue, bro_ecr2.Checked)
             Dim fenetreEtat As New frmTableauOG27(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, DonneesTableauOG27)
             If Not fenetreEtat.NoRecord Then fenetreEtat.ShowDialog()
+            fenetreEtat.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
@@ -282,6 +285,7 @@ Public Class frmTableauxOG
 
             Dim fenetreEtat As New frmTableauOG31(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, DonneesTableauOG31)
             If Not fenetreEtat.NoRecord Then fenetreEtat.ShowDialog()
+            fenetreEtat.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
@@ -316,9 +320,11 @@ Public Class frmTableauxOG
 
                         Dim fenetreEtat2 As New frmBalanceDeClotureDetail(mode, Me, cAnnee.agDateValue, bro_ecr2.Checked, SansDetail)
                         If Not fenetreEtat2.NoRecord Then fenetreEtat2.ShowDialog()
+                        fenetreEtat2.Dispose()
                     End If
                 End If
             End If
+            fenetreEtat.Dispose()
         Catch ex As Exception
             AfficherException(ex, "", "")
         End Try
