@@ -299,6 +299,7 @@ Public Class frmJournalEcrituresParComptesNomenclature
                 If frm.NoRecord = False Then
                     frm.ShowDialog()
                 End If
+                frm.Dispose()
             Catch ex As Exception
                 AfficherException(ex, "", "")
             End Try
@@ -318,6 +319,7 @@ Public Class frmJournalEcrituresParComptesNomenclature
                 If frm.NoRecord = False Then
                     frm.ShowDialog()
                 End If
+                frm.Dispose()
             Catch ex As Exception
                 AfficherException(ex, "", "")
             End Try
