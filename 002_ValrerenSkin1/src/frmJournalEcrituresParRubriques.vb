@@ -362,6 +362,7 @@ Public Class frmJournalEcrituresParRubriques
                 If Not frm.NoRecord Then
                     frm.ShowDialog()
                 End If
+                frm.Dispose()
 
             Catch ex As Exception
 
@@ -397,6 +398,7 @@ Public Class frmJournalEcrituresParRubriques
                 If Not frm.NoRecord Then
                     frm.ShowDialog()
                 End If
+                frm.Dispose()
 
             Catch ex As Exception
 
