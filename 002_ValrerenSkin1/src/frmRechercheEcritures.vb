@@ -392,6 +392,7 @@ Public Class frmRechercheEcritures
             Dim frm As New frmListeEcrituresSurCriteres(mode, Me, Brct, _
         cLIB.agValue, cREF.agValue, IIf(cbMTE.Checked, cMTE1.agValue, Double.MinValue), IIf(cbMTE.Checked, cMTE2.agValue, Double.MaxValue), m_tablerecherche)
             If frm.NoRecord = False Then frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
             AfficherException(ex, "", "")
