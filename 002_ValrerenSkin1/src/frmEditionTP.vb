@@ -143,6 +143,7 @@ Public Class frmEditionTP
                 IIf(cbSST.Checked, frmEditionTiersPayants.typesstotal.avecsstotmois, frmEditionTiersPayants.typesstotal.sanssstotmois),
                 IIf(rbCOND.Checked, frmEditionTiersPayants.typeetat.condense, frmEditionTiersPayants.typeetat.detaille))
             If Not frm.NoRecord Then frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
