@@ -105,6 +105,7 @@ Public Class frmTotaux
         Try
             Dim frm As New Valreren.Report.frmEditionTotaux(Mode, Me, m_titre, m_infos, m_libvir, m_entetes, New String() {"", "", "", "", "", ""}, m_totaux, m_reportreel, m_reportfiscal)
             If Not frm.NoRecord Then frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
