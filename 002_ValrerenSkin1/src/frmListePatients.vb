@@ -163,12 +163,14 @@ Public Class frmListePatients
         If NomSelectionne() = "" Then Exit Sub
         Dim frm As New frmficheAdministrative(NomSelectionne())
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnHistorique_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHistorique.Click
         If NomSelectionne() = "" Then Exit Sub
         Dim frm As New frmHistoriqueActes(NomSelectionne())
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>Ctrl+A ouvre la fiche administrative du patient choisi, Ctrl+H son historique des actes.</summary>
@@ -186,6 +188,7 @@ Public Class frmListePatients
         Try
             Dim frm As New Report.frmTableNomsPatients(Mode, Me)
             If Not frm.NoRecord Then frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
