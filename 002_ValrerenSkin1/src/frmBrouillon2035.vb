@@ -50,6 +50,7 @@ Public Class frmBrouillon2035
         Try
             Dim frm As New frmEdition2035(mode, Me, New Date(Params.iUtilisateur.ExerciceEC, 1, 1), cbCentimes.Checked, rbBRO.Checked)
             If Not frm.NoRecord Then frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
