@@ -117,6 +117,7 @@ Public Class Frmreeditionbordereau
             Dim frm As New Report.Frmreeditionbordereau(mode, Me, tri, CInt(r("CTP")), CInt(r("BQE")), rbIZN.Checked, CDate(r("DAT")),
                 CLng(r("ID")) + 1, IIf(IsDBNull(suivante), Integer.MaxValue, suivante))
             If Not frm.NoRecord Then frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
