@@ -566,6 +566,7 @@ Public Class frmInterrogationCompteRubrique
         ' The grid's source is m_tableaffichage, passed here together with both reports.
         Dim frm As New frmTotauxReport(Titre, InfosCompl, CType(dg.DataSource, DataTable), m_reportreel, m_reportfiscal)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub VerifierDates()
