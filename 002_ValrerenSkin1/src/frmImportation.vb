@@ -70,6 +70,7 @@ Public Class frmImportation
         Dim frm As New frmImportationAffichage(IO.Path.GetFileName(Chemin), m_Ecritures)
         AddHandler frm.agSaisieTerminee, Sub(Continuer As Boolean) m_Importer = Continuer
         frm.ShowDialog()
+        frm.Dispose()
         ' l'importation suit la fermeture de l'affichage : sous Mono, une fenêtre d'attente ouverte pendant une boîte
         ' modale ne se ferme plus
         If m_Importer Then Importer()
@@ -93,6 +94,7 @@ Public Class frmImportation
         For Each Mode As frmEdition.eMode In {frmEdition.eMode.EcrituresRefuseesImportation, frmEdition.eMode.MotifsDeRefusImportation}
             Dim Edition As New frmEdition(Mode, Refusees)
             Edition.ShowDialog()
+            Edition.Dispose()
         Next
     End Sub
 
