@@ -177,6 +177,7 @@ Public Class frmEditionSelectionDates
                         IIf(m_mode = eMode.AnalyseComptes, frmAnalyseComparativeDesComptes.eMODE.Comptes, frmAnalyseComparativeDesComptes.eMODE.Rubriques))
             End Select
             If Not Etat.NoRecord Then Etat.ShowDialog()
+            Etat.Dispose()
         Catch ex As Exception
             Outils.AfficherException(ex, "", "")
         End Try
