@@ -126,6 +126,7 @@ Public Class Frmsaisiefraisrepas
         If Protection.VerifierLimite(Protection.eTypeLimite.ecrituresDansPeriode, "Err00082") Then Exit Sub
         Dim frm As New frmgenerationfraisrepas(Params.iUtilisateur.ExerciceEC, cCPTREPAS.agValue, cCPTDEDUCTIBLE.agValue)
         frm.ShowDialog()
+        frm.Dispose()
         AfficherCumul()
     End Sub
 
