@@ -195,6 +195,7 @@ Public Class ctrlMontant
             calc.StartPosition = FormStartPosition.Manual
             calc.Location = PointToScreen(New Point(0, Height))
             calc.ShowDialog()
+            calc.Dispose()
             Exit Sub
         End If
         If e.KeyChar <> "-"c Then ConvertirTouchesNumeriquesSansShift(e.KeyChar)
