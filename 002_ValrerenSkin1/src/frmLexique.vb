@@ -383,6 +383,7 @@ Public Class frmLexique
         Dim fr As New frmAjoutLexique(m_texteorigine)
         AddHandler fr.agMotCleAjoute, AddressOf MCAjoute
         fr.ShowDialog()
+        fr.Dispose()
     End Sub
     ''' <summary>
     ''' Reloads, then selects the keyword just added.
