@@ -78,9 +78,12 @@ Public Class frmBalanceDeClotureDetail
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' Si l'impression n'a pas abouti, réactive le timer
+            Catch ex As InvalidOperationException
+                ' Rendu encore en cours : le timer est réactivé pour réessayer au tick suivant
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -94,6 +97,7 @@ Public Class frmBalanceDeClotureDetail
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             Timer1.Enabled = True
