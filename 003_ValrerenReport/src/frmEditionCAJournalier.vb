@@ -77,8 +77,12 @@ Public Class frmEditionCAJournalier
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -90,6 +94,7 @@ Public Class frmEditionCAJournalier
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If (Me.NoRecord) Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded = True Then
             Timer1.Enabled = True
