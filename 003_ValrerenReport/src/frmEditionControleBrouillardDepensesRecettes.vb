@@ -81,13 +81,16 @@ Public Class frmEditionControleBrouillardDepensesRecettes
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
-                ' Disabled first so the next tick cannot re-enter while the dialog is open. On
-                ' failure it is re-enabled to retry 300 ms later.
+                ' Disabled first so the next tick cannot re-enter while the dialog is open.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -99,6 +102,7 @@ Public Class frmEditionControleBrouillardDepensesRecettes
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If (NoRecord) Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             Timer1.Enabled = True
