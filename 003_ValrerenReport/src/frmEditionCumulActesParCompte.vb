@@ -136,15 +136,17 @@ Public Class frmEditionCumulActesParCompte
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
-                ' The timer is stopped before the dialog so further ticks cannot open it again. If
-                ' printing throws, the timer is restarted and another attempt follows after 300
-                ' ms.
+                ' The timer is stopped before the dialog so further ticks cannot open it again.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
 
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
 
@@ -161,6 +163,7 @@ Public Class frmEditionCumulActesParCompte
         ' the print dialog.
         If Me.NoRecord = True Then
             Me.Close()
+            Exit Sub
 
         End If
         ' The timer starts only after a render that happened once loading was complete.
