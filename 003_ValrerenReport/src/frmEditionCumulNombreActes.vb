@@ -73,10 +73,12 @@ Public Class frmEditionCumulNombreActes
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' If printing throws, the timer is re-enabled, so the print dialog is retried
-                ' every 300 ms.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -88,7 +90,7 @@ Public Class frmEditionCumulNombreActes
 
     Private Sub ReportViewer1_RenderingComplete(ByVal sender As Object, ByVal e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         ' With no data, the form closes itself once rendering finishes.
-        If NoRecord = True Then Close()
+        If NoRecord = True Then Close() : Exit Sub
         If m_IsLoaded Then
             Timer1.Enabled = True
         End If
