@@ -70,8 +70,12 @@ Public Class frmEditionEcrituresRefuseesImportation
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
+            Catch ex As InvalidOperationException
+                ' Rendu encore en cours : le timer est réactivé pour réessayer au tick suivant
+                Timer1.Enabled = True
             Catch ex As Exception
-                Timer1.Enabled = True 'L'utilisateur a annule la dialogue de l'imprimante et ferme le report viewer, redemarrer le timer
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -87,6 +91,7 @@ Public Class frmEditionEcrituresRefuseesImportation
 
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
 
         'Demarrer le timer pour l'impression auto lorsque createdocumet et rendering sont completes
