@@ -104,10 +104,12 @@ Public Class frmEditionPatient
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
-                ' If printing fails, the timer is restarted, so the print is tried again every 300
-                ' ms.
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
 
@@ -130,6 +132,7 @@ Public Class frmEditionPatient
         'Si le report ne contient pas de valeure dans la db
         If Me.NoRecord = True Then
             Me.Close()
+            Exit Sub
         End If
 
         'Si l'impression est pur un review, on lance le timer pr afficher l'ecran
