@@ -118,15 +118,17 @@ Public Class frmFicheImmo
         If m_ModeImpression = OutilsReport.eModeImpression.Impression Then
             Try
 
-                ' Stopped before the modal print dialog so further ticks cannot open a second one;
-                ' if printing throws, the timer is restarted and retries every 300 ms.
+                ' Stopped before the modal print dialog so further ticks cannot open a second one.
                 Timer1.Enabled = False
                 ReportViewer1.PrintDialog()
                 Me.Close()
 
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
-
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
 
@@ -141,6 +143,7 @@ Public Class frmFicheImmo
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As Microsoft.Reporting.WinForms.RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
         If m_IsLoaded Then
             ' Printing starts only after a render has completed.
