@@ -126,7 +126,6 @@ Public Class frmJournalTiersPayantsSelectionnes
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' If printing throws, the timer is re-enabled and the dialog is retried after 300 ms.
         If m_ModeImpression = Kernel.OutilsReport.eModeImpression.Impression Then
             Try
                 ' On arrete le timer
@@ -136,9 +135,12 @@ Public Class frmJournalTiersPayantsSelectionnes
                 ' Si on imprime, la boite de dialogue d'impression est OK, on ferme la fenetre
                 Me.Close()
 
-            Catch ex As Exception
-                'On reactive le timer
+            Catch ex As InvalidOperationException
+                ' Rendu encore en cours : le timer est réactivé pour réessayer au tick suivant
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Kernel.Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
 
@@ -155,6 +157,7 @@ Public Class frmJournalTiersPayantsSelectionnes
         'si pas de record , on ferme directe
         If NoRecord Then
             Me.Close()
+            Exit Sub
         End If
 
         'Lancer le Time Si lon veut imprimer directe
