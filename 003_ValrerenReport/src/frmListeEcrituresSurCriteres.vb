@@ -135,12 +135,16 @@ Public Class frmListeEcrituresSurCriteres
         If (m_ModeImpression = OutilsReport.eModeImpression.Impression) Then
             Try
                 ' Disabled before the modal dialog so the next 300 ms tick cannot open a second
-                ' one. On failure it is re-enabled to retry.
+                ' one.
                 Timer1.Enabled = False
                 Me.ReportViewer1.PrintDialog()
                 Me.Close()
-            Catch ex As Exception
+            Catch ex As InvalidOperationException
+                ' The viewer throws this while it is still rendering; the next tick tries again.
                 Timer1.Enabled = True
+            Catch ex As Exception
+                Outils.AfficherException(ex, "", "")
+                Me.Close()
             End Try
         End If
     End Sub
@@ -154,6 +158,7 @@ Public Class frmListeEcrituresSurCriteres
     Private Sub ReportViewer1_RenderingComplete(sender As Object, e As RenderingCompleteEventArgs) Handles ReportViewer1.RenderingComplete
         If NoRecord = True Then
             Me.Close()
+            Exit Sub
         End If
         ' The timer starts only after Load, so printing follows the first full render.
         If m_IsLoaded = True Then
