@@ -153,7 +153,7 @@ INSERT INTO agusys (CLE, CODE, LIBELLE, VALEUR, MONTANT, MONNAIE, TEXTE) VALUES
   ('BQE', 'SG', 'Société Générale', 0, 0, '', ''),
   ('BQE', 'LBP', 'La Banque Postale', 0, 0, '', '');
 
--- Paramètres récents (listé pour agfsys6, que InitialiserDonnéesUtilisateur ne recopie pas)
+-- Paramètres récents (recopiés dans agfsys6 par InitialiserDonnéesUtilisateur)
 CREATE TABLE agusys6 (
   CLE     TEXT(3) COLLATE NOCASE NOT NULL,
   CODE    TEXT(100) COLLATE NOCASE NOT NULL,
