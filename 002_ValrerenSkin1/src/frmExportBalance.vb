@@ -243,24 +243,24 @@ Public Class frmExportBalance : Inherits modTooltipAide
         Dim ch As String
 
         ' False overwrites any existing file; Encoding.Default is the system ANSI code page.
-        Dim sw As New System.IO.StreamWriter(filename, False, System.Text.Encoding.Default)
-        For Each row In Balances.wfbac.Rows
-            If row("typ") = type Then
-                ch = """" & row("cpt") & """" & vbTab
-                ch += """" & row("lib") & """" & vbTab
-                ' Format uses the current culture's decimal separator, which is then turned into a
-                ' point, e.g. 1234.5 -> "1234,50" -> "1234.50".
-                ch += OutilsConv.Virgule2Point(Format(row("ini"), "0.00")) & vbTab
-                ch += OutilsConv.Virgule2Point(Format(row("deb"), "0.00")) & vbTab
-                ch += OutilsConv.Virgule2Point(Format(row("mvt"), "0.00")) & vbTab
-                ' The last column is ini + deb + mvt, e.g. 100 + 20 + (-5) = 115.00; every line
-                ' ends with a tab before CRLF.
-                ch += OutilsConv.Virgule2Point(Format(row("ini") + row("deb") + row("mvt"), "0.00")) & vbTab
+        Using sw As New System.IO.StreamWriter(filename, False, System.Text.Encoding.Default)
+            For Each row In Balances.wfbac.Rows
+                If row("typ") = type Then
+                    ch = """" & row("cpt") & """" & vbTab
+                    ch += """" & row("lib") & """" & vbTab
+                    ' Format uses the current culture's decimal separator, which is then turned into a
+                    ' point, e.g. 1234.5 -> "1234,50" -> "1234.50".
+                    ch += OutilsConv.Virgule2Point(Format(row("ini"), "0.00")) & vbTab
+                    ch += OutilsConv.Virgule2Point(Format(row("deb"), "0.00")) & vbTab
+                    ch += OutilsConv.Virgule2Point(Format(row("mvt"), "0.00")) & vbTab
+                    ' The last column is ini + deb + mvt, e.g. 100 + 20 + (-5) = 115.00; every line
+                    ' ends with a tab before CRLF.
+                    ch += OutilsConv.Virgule2Point(Format(row("ini") + row("deb") + row("mvt"), "0.00")) & vbTab
 
-                sw.Write(ch & vbCrLf)
-            End If
-        Next
-        sw.Close()
+                    sw.Write(ch & vbCrLf)
+                End If
+            Next
+        End Using
     End Sub
 
 End Class
