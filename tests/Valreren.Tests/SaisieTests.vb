@@ -82,19 +82,46 @@ Public Class SaisieTests
         Assert.Equal("", New EcritureSaisie With {.Compte = Params.iCompta.DefVirInterneRetrait, .Tresorerie = "6", .Montant = 10}.Verifier())
     End Sub
 
+    ''' <summary>
+    ''' Une grappe d'actes, puis, au journal d'activité du jour, la suppression d'un de ses actes (validé) sans supprimer
+    ''' la grappe entière : seul cet acte part.
+    ''' </summary>
     <Fact>
     Public Sub Une_grappe_prend_le_numero_suivant_et_suit_son_total_en_tiers_payant()
         Dim Avant As Long = OutilsCompta.LireDernierNumeroDeGrappe()
         Dim n As Long = OutilsSaisie.NumeroDeGrappeSuivant()
         Assert.Equal(Avant + 1, n)
         Assert.Equal(n, OutilsCompta.LireDernierNumeroDeGrappe())
+        Dim Id As Integer = 0
         For Each Patient As String In {"Durand Paul", "Petit Louise"}
-            OutilsSaisie.EnregistrerActeGrappe(New EcritureSaisie With {.Dat = #2/6/2026#, .Libelle = Patient, .Acte = "C", .Compte = "900000", .Montant = 30}, n, "CPAM")
+            Id = OutilsSaisie.EnregistrerActeGrappe(New EcritureSaisie With {.Dat = #2/6/2026#, .Libelle = Patient, .Acte = "C", .Compte = "900000", .Montant = 30}, n, "CPAM")
         Next
         Assert.Equal(2, Compter("select ID from AGFECR where TIE = 'GRAP' and CTP = '9' and REF = 'G" & n & "'"))
         Dim t As DataTable = OutilsBD.LireTable("select * from AGFBRO where GRP = True and REF = 'G" & n & "'", Params.iUtilisateur.Base)
         Assert.Equal(1, t.Rows.Count)
         Assert.Equal("CPAM|9|A|60", Valeurs(t.Rows(0), "TIE", "CTP", "TYP", "MTE"))
+
+        Dim f As New frmActiviteJournaliere(frmActiviteJournaliere.eMode.JournalActiviteMedicale)
+        Try
+            f.Show()
+            Zone(Of ComboBox)(f, "cbMois").SelectedIndex = 1
+            ' l'onglet 31, absent de février, laisse le jour affiché
+            Zone(Of TabControl)(f, "TabControl1").SelectedIndex = 30
+            Assert.EndsWith("4 février 2026", f.Text, StringComparison.OrdinalIgnoreCase)
+            Zone(Of TabControl)(f, "TabControl1").SelectedIndex = 5
+            Dim dg = Zone(Of DataGridView)(f, "dg")
+            dg.ClearSelection()
+            dg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(CType(r.DataBoundItem, DataRowView)("ID")) = Id And CStr(CType(r.DataBoundItem, DataRowView)("V")) <> "").Selected = True
+            Dim Brouillard As Integer = Compter("select ID from AGFBRO")
+            ' la grappe n'est pas supprimée entière (Non), l'acte l'est (Oui)
+            Assert.Equal(2, Dialogues.Pendant(Sub() Zone(Of Button)(f, "S").PerformClick(), DialogResult.No, DialogResult.Yes).Count)
+            Assert.Equal(0, Compter("select ID from AGFECR where ID = " & Id))
+            Assert.Equal(1, Compter("select ID from AGFECR where TIE = 'GRAP' and REF = 'G" & n & "'"))
+            Assert.Equal(Brouillard, Compter("select ID from AGFBRO"))
+        Finally
+            f.Close()
+            Programme.RemettreBaseLivree()
+        End Try
     End Sub
 
     <Fact>
