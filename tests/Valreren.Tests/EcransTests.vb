@@ -105,6 +105,30 @@ Public Class EcransTests
         Assert.Same(dg, Recherche.Grille)
         Assert.Equal(Colonnes(1), Recherche.Colonne)
         Ecran.Close()
+
+        ' un montant tapé avec la virgule décimale, en début de champ, trouve ce montant
+        Dim Depenses As New frmBrouillardDepenses(OutilsCompta.eEcritures.Brouillard)
+        Depenses.Show()
+        dg = Zone(Of DataGridView)(Depenses, "dg")
+        ClicDroit(dg, dg.Columns("colMTE").Index)
+        Recherche = Params.iSysteme.SearchForm
+        Zone(Of ComboBox)(Recherche, "cbRecherche").Text = "96,4"
+        Assert.Empty(Dialogues.Pendant(Sub() Zone(Of Button)(Recherche, "btnSuivant").PerformClick()))
+        Assert.Equal(96.4, CDbl(dg.CurrentCell.Value), 2)
+        Depenses.Close()
+
+        ' la colonne sans titre du suivi du tiers payant n'a pas de valeur : rien n'y est trouvé
+        Dim Tiers As New frmTraitementTP()
+        Tiers.Show()
+        ConsultationsTests.Saisir(Zone(Of Control)(Tiers, "cTIE"), "CPAM")
+        ConsultationsTests.Appeler(Tiers, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
+        dg = Zone(Of DataGridView)(Tiers, "dg")
+        ClicDroit(dg, dg.Columns("Column4").Index)
+        Recherche = Params.iSysteme.SearchForm
+        Assert.Equal(dg.Columns("Column4").Index, Recherche.Colonne)
+        Zone(Of ComboBox)(Recherche, "cbRecherche").Text = "x"
+        Assert.Equal({Ressources.LireChaine("Msg000096", False)}, Dialogues.Pendant(Sub() Zone(Of Button)(Recherche, "btnSuivant").PerformClick()))
+        Dialogues.Pendant(Sub() Tiers.Close())
     End Sub
 
     <Fact>
@@ -121,6 +145,20 @@ Public Class EcransTests
         histo.Show()
         histo.Refresh()
         Assert.Equal(2, CType(histo.Controls.Find("dgv", True)(0), DataGridView).Rows.Count)
+        histo.Close()
+
+        ' un exercice archivé où la consultation portait un autre nom : chaque acte garde le nom de son exercice
+        Directory.CreateDirectory(Path.Combine(Programme.Dossier, "00", "2025"))
+        File.Copy(Path.Combine(Programme.Dossier, "livre", "valreren.mdb"), Path.Combine(Programme.Dossier, "00", "2025", "valreren.mdb"))
+        Using Archive As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Path.Combine(Programme.Dossier, "00", "2025", "valreren.mdb"))
+            Archive.Open()
+            Call New OleDb.OleDbCommand("update agfsys set LIBELLE = 'Consultation G' where CLE = 'ACT' and CODE = 'C'", Archive).ExecuteNonQuery()
+            Call New OleDb.OleDbCommand("update agfecr set DAT = #01/03/2025# where LIB = 'Bernard Luc'", Archive).ExecuteNonQuery()
+        End Using
+        Assert.True(Params.ChargerParametresUtilisateur(0))
+        histo = New frmHistoriqueActes("Bernard Luc")
+        histo.Show()
+        Assert.Equal({"Consultation", "Consultation", "Consultation G"}, Zone(Of DataGridView)(histo, "dgv").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Column2").Value)))
         histo.Close()
     End Sub
 
@@ -262,6 +300,12 @@ Public Class EcransTests
         Assert.Equal("La date de cession précède la date d'acquisition.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, New Date(2026, 1, 1), 0))
         Assert.Equal("Un prix de cession demande une date de cession.", frmFichesImmobilisations.EnregistrerFiche(num, "Fauteuil", "", New Date(2026, 2, 1), 3000, 0, 100, 5, "L", 1, Nothing, 500))
         Assert.Equal("", num)
+
+        ' le tableau annuel, année libre : une année mal tapée laisse l'aperçu et l'impression inactifs
+        Dim Choix = Ouvrir(New frmEditionSelectionAnnee(frmEditionSelectionAnnee.eMode.TableauAnnuelAmortissements, "Aide00027", frmEditionSelectionAnnee.eModeDate.ToutesAnnees))
+        Zone(Of ComboBox)(Choix, "cmbAnnee").Text = "2O26"
+        ConsultationsTests.Appeler(Choix, "cmbAnnee_LostFocus", Nothing, EventArgs.Empty)
+        Assert.False(Zone(Of ctrlPreviewPrint)(Choix, "CtrlPreviewPrint1").agPreviewActif)
     End Sub
 
     <Fact>
