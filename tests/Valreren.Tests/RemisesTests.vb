@@ -109,6 +109,22 @@ Public Class RemisesTests
              End Sub)
         Assert.Equal(0, Compter("select ID from AGFBRO where TIE = 'CPAM'"))
         Assert.Equal(2, Compter("select ID from AGFECR where TIE = 'CPAM' and RLV = #01/31/2026#"))
+        ' le relevé suivant : l'acte de Roux Marie, payé 40 avec une reprise de 10 (ligne positive du relevé, comptée
+        ' en paiement) ; les trois se compensent et sont présélectionnés
+        For Each l In {(30, "C", "Roux Marie"), (-40, "REG", "Roux Marie (RSP00043)"), (10, "C", "Roux Marie (RSP00043)")}
+            Dim Ligne As New OleDb.OleDbCommand("insert into AGFBRO (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, ACT, TIE, MON, FLA, REF) values (?, '90', '9', ?, 0, ?, 'A', '900000', ?, 'CPAM', '2', '', '')", Params.iUtilisateur.Base)
+            For Each v As Object In {New Date(2026, 2, 12), l.Item1, l.Item3, l.Item2}
+                Ligne.Parameters.AddWithValue("?", v)
+            Next
+            Ligne.ExecuteNonQuery()
+        Next
+        Avec(New frmTraitementNoemie,
+             Sub(f)
+                 Appeler(f, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
+                 Assert.Equal("RSP00043", Zone(Of ComboBox)(f, "cbRSP").Text)
+                 Dim t As DataTable = Champ(f, "m_tablerecherche")
+                 Assert.Equal(3, t.Rows.Cast(Of DataRow).Count(Function(r) CStr(r("FLA")) = Params.iCompta.CaractereSelection))
+             End Sub)
     End Sub
 
     <Fact>
@@ -150,6 +166,17 @@ Public Class RemisesTests
                  Appeler(f, "PointerEcriture", ligne, False, False)
                  Assert.Equal("", Marque())
                  Assert.Equal({"1750,00€", "-1101,40€", "648,60€"}, Soldes())
+                 ' une écriture importée (ses zones vides enregistrées NULL, PNT compris) se coche et se décoche aussi
+                 Dim Importee As New OleDb.OleDbCommand("insert into AGFBRO (DAT, RUB, CTP, MTE, PCT, LIB, TYP, CPT, MON) values (?, '20', '1', 40, 100, 'Eau du cabinet', 'D', '606100', '2')", Params.iUtilisateur.Base)
+                 Importee.Parameters.AddWithValue("?", New Date(2026, 1, 25))
+                 Importee.ExecuteNonQuery()
+                 Appeler(f, "TimerRecherche_Tick", Nothing, EventArgs.Empty)
+                 ligne = dg.Rows.Cast(Of DataGridViewRow).Single(Function(l) CType(l.DataBoundItem, DataRowView)("LIB") = "Eau du cabinet")
+                 rw = CType(ligne.DataBoundItem, DataRowView).Row
+                 Appeler(f, "PointerEcriture", ligne, False, False)
+                 Assert.Equal("#", Marque())
+                 Appeler(f, "PointerEcriture", ligne, False, False)
+                 Assert.Equal("", Marque())
              End Sub)
     End Sub
 
