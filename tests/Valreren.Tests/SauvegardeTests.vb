@@ -41,7 +41,8 @@ Public Class SauvegardeTests
 
     ''' <summary>
     ''' Système ▸ Sauvegarde des données, non compressée, dans le dossier du programme (son chemin écrit avec "\" comme
-    ''' Params le construit) : refusée avec le message du programme, la base de l'utilisateur reste en place.
+    ''' Params le construit) : refusée avec le message du programme, la base de l'utilisateur reste en place. Un dossier
+    ''' de sauvegarde qui n'existe plus est refusé de même, sans autre question.
     ''' </summary>
     <Fact>
     Public Sub La_sauvegarde_dans_le_dossier_du_programme_est_refusee_et_ne_touche_pas_la_base()
@@ -55,6 +56,13 @@ Public Class SauvegardeTests
             Dim Messages = Dialogues.Pendant(Sub() CType(f.Controls.Find("ctrlSauvegarder", True)(0).Controls.Find("Button1", True)(0), Button).PerformClick(), DialogResult.OK, DialogResult.No)
             Assert.Equal({Ressources.LireChaine("Err00035")}, Messages)
             Assert.Equal(Nombre, Compter("select * from agfbro"))
+            f.Close()
+            Dim Absent As String = Path.Combine(Programme.Dossier, "absent")
+            Call New OleDb.OleDbCommand("update agfuser set TXT = '" & Absent & "' where NUM = 0", Params.iSysteme.Base).ExecuteNonQuery()
+            f = New Valreren.Skin1.frmSauvegarde
+            f.Show()
+            Messages = Dialogues.Pendant(Sub() CType(f.Controls.Find("ctrlSauvegarder", True)(0).Controls.Find("Button1", True)(0), Button).PerformClick(), DialogResult.OK, DialogResult.No)
+            Assert.Equal({Ressources.LireChaine("Err00034", False).Replace("%1", Absent & Path.DirectorySeparatorChar)}, Messages)
         Finally
             f.Close()
             Params.iSysteme.ExecutableAg = Executable
