@@ -79,6 +79,25 @@ Public Class SystemeTests
     End Sub
 
     <Fact>
+    Public Sub La_reorganisation_de_l_utilisateur_01_ne_signale_que_les_ecritures_validees_hors_nomenclature()
+        Dim Creee As Boolean = Not File.Exists(Dossier("01", "valreren.mdb"))
+        OutilsUtilisateur.CreerBaseUtilisateur(1)
+        Try
+            Using w As New FenetrePrincipale("01")
+                ' le compte de l'assurance, passée en écriture validée, rattaché à une autre rubrique ; le brouillard reste conforme
+                Call New OleDb.OleDbCommand("update agfplc set RUB = '23' where CODE = '616000'", Params.iUtilisateur.Base).ExecuteNonQuery()
+                w.Menu("RéorganisationDesfichiersToolStripMenuItem").PerformClick()
+                Dim Ecran = w.Main.MdiChildren.OfType(Of frmReorganisationFichiers)().Single()
+                Dim Messages = Dialogues.Pendant(Sub() FenetrePrincipale.Cliquer(Ecran, "ctrlLancer"))
+                Ecran.Close()
+                Assert.Equal({"Erreur grave : Compte de nomenclature invalide dans certaines écritures de agfecr. Appeler le support technique pour réparation"}, Messages)
+            End Using
+        Finally
+            If Creee Then Directory.Delete(Dossier("01"), True) Else File.Copy(Params.iSysteme.CheminBaseReference, Dossier("01", "valreren.mdb"), True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub La_telemaintenance_refuse_un_code_faux_et_ouvre_l_editeur_des_tables_sur_le_code_du_technicien()
         Using w As New FenetrePrincipale("00")
             Dim Refuse As Boolean
