@@ -62,6 +62,17 @@ Public Class FenetrePrincipaleTests
                 Assert.Equal(1, Params.iUtilisateur.Numero)
                 Assert.Equal("Valreren - 01 Démonstration", w.Main.Text)
                 Assert.Equal({False, True, True}, w.Actifs("RegénérationDujeuDessaiToolStripMenuItem", "AnalysesAnnuellesToolStripMenuItem", "ImporterUneComptabilitéDeVersionInférieureÀ6ToolStripMenuItem"))
+                ' la base de l'utilisateur choisi en lecture seule : le message, et l'utilisateur ouvert le reste
+                Dim Base00 As String = Path.Combine(Programme.Dossier, "00", "valreren.mdb")
+                File.SetAttributes(Base00, FileAttributes.ReadOnly)
+                Try
+                    Dim Messages = w.Pendant(AddressOf w.Menu("ChoixDeLutilisateurToolStripMenuItem").PerformClick, New Dictionary(Of String, Action(Of Form)) From {
+                                             {"frmChoixUtilisateur", Sub(f) FenetrePrincipale.ChoisirUtilisateur(f, "00")}})
+                    Assert.Equal({Ressources.LireChaine("MsgRODatabase1")}, Messages)
+                    Assert.Equal(1, Params.iUtilisateur.Numero)
+                Finally
+                    File.SetAttributes(Base00, FileAttributes.Normal)
+                End Try
             End Using
         Finally
             If Creee Then Directory.Delete(Path.Combine(Programme.Dossier, "01"), True)
