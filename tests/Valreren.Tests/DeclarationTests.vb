@@ -143,6 +143,10 @@ Public Class DeclarationTests
             Assert.Contains("non validées", messages.Single())
 
             Call New OleDb.OleDbCommand("delete from agfbro", Params.iUtilisateur.Base).ExecuteNonQuery()
+            ' la cotisation sans référence de pièce, la banque ouverte à 123 456,78 (comme l'écran des comptes la recharge)
+            Call New OleDb.OleDbCommand("update agfecr set REF = null where CPT = '646000'", Params.iUtilisateur.Base).ExecuteNonQuery()
+            Call New OleDb.OleDbCommand("update agfsys set MONTANT = 123456.78 where CLE = 'MOD' and CODE = 1", Params.iUtilisateur.Base).ExecuteNonQuery()
+            Params.ChargerComptesTresorerieUtilisateur(Params.iUtilisateur.Base)
             messages = Repondre(exporter, "123456789", Nothing)
             Dim fec = Path.Combine(Programme.Dossier, "00", "123456789FEC20261231.txt")
             Assert.Contains(fec.Replace("/", "\"), messages.Single().Replace("/", "\"))
@@ -151,9 +155,12 @@ Public Class DeclarationTests
             Assert.Equal(8, lignes.Count)
             Assert.Equal({"JournalCode", "JournalLib", "EcritureNum"}, lignes(0).Take(3))
             Assert.Equal({"AN", "530000", "150,00"}, {lignes(1)(0), lignes(1)(4), lignes(1)(11)})
-            Assert.Equal({"D", "3", "20260102", "646000", "Cotisation URSSAF", "1250,00", "0,00"}, {lignes(3)(0), lignes(3)(2), lignes(3)(3), lignes(3)(4), lignes(3)(10), lignes(3)(11), lignes(3)(12)})
+            Assert.Equal({"AN", "512100", "123456,78"}, {lignes(2)(0), lignes(2)(4), lignes(2)(11)})
+            Assert.Equal({"D", "3", "20260102", "646000", "AUCUNE", "Cotisation URSSAF", "1250,00", "0,00"}, {lignes(3)(0), lignes(3)(2), lignes(3)(3), lignes(3)(4), lignes(3)(8), lignes(3)(10), lignes(3)(11), lignes(3)(12)})
             Assert.All(lignes, Sub(l) Assert.Equal(23, l.Length))
             Assert.Contains("siren=123456789", File.ReadAllText(Path.Combine(Programme.Dossier, "00", "2035.ini")))
+            ' SIREN effacé : rien n'est exporté
+            Assert.Empty(Repondre(exporter, "", Nothing))
         End Using
     End Sub
 
@@ -208,24 +215,33 @@ Public Class DeclarationTests
 
     <Fact>
     Public Sub L_analyse_annuelle_compare_l_exercice_a_l_archive_de_l_annee_precedente()
-        ' l'utilisateur de démonstration (le menu est fermé à l'utilisateur 0), avec l'exercice 2025 archivé
+        ' l'utilisateur de démonstration (le menu est fermé à l'utilisateur 0), avec les exercices 2025 et 2024 archivés,
+        ' la cotisation (1 000) datée du 02/01/2025 et du 29/02/2024
         OutilsUtilisateur.CreerBaseUtilisateur(1)
-        Dim archive = Path.Combine(Programme.Dossier, "01", "2025")
-        Directory.CreateDirectory(archive)
-        File.Copy(Path.Combine(Programme.Dossier, "01", "valreren.mdb"), Path.Combine(archive, "valreren.mdb"), True)
-        Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Path.Combine(archive, "valreren.mdb"))
-            cn.Open()
-            Dim cmd As New OleDb.OleDbCommand("update AGFECR set DAT = ?, MTE = 1000 where CPT = '646000'", cn)
-            cmd.Parameters.AddWithValue("?", New Date(2025, 1, 2))
-            cmd.ExecuteNonQuery()
-        End Using
+        Dim archives As New List(Of String)
+        For Each cotisation In {New Date(2025, 1, 2), New Date(2024, 2, 29)}
+            Dim archive = Path.Combine(Programme.Dossier, "01", CStr(cotisation.Year))
+            archives.Add(archive)
+            Directory.CreateDirectory(archive)
+            File.Copy(Path.Combine(Programme.Dossier, "01", "valreren.mdb"), Path.Combine(archive, "valreren.mdb"), True)
+            Using cn As New OleDb.OleDbConnection(Params.iSysteme.Connexion & Path.Combine(archive, "valreren.mdb"))
+                cn.Open()
+                Dim cmd As New OleDb.OleDbCommand("update AGFECR set DAT = ?, MTE = 1000 where CPT = '646000'", cn)
+                cmd.Parameters.AddWithValue("?", cotisation)
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
         Try
             Assert.True(Params.ChargerParametresUtilisateur(1))
             Dim f As New frmEditionSelectionDates(frmEditionSelectionDates.eMode.AnalyseComptes, "rptTitre00010")
             f.Show()
-            Dim lr As LocalReport
+            Dim lr, fevrier As LocalReport
             Try
                 lr = Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "CtrlPreviewPrint1").agRaisePreview()).Single()
+                ' janvier et février 2024, jusqu'au 29, comparés à 2023 qui n'a pas de 29 février
+                Zone(Of ctrlDate)(f, "DateDeb").agDateValue = New Date(2024, 1, 1)
+                Zone(Of ctrlDate)(f, "DateFin").agDateValue = New Date(2024, 2, 29)
+                fevrier = Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "CtrlPreviewPrint1").agRaisePreview()).Single()
             Finally
                 f.Close()
             End Try
@@ -235,8 +251,12 @@ Public Class DeclarationTests
             Assert.Equal({"1000", "1250", "25,00"}, {CStr(cotisations("MT1")), CStr(cotisations("MT2")), CStr(cotisations("RATIO"))})
             Assert.Equal({0.0, 280.0}, {CDbl(comptes.Single(Function(r) r("CODE") = "700000")("MT1")), CDbl(comptes.Single(Function(r) r("CODE") = "700000")("MT2"))})
             Assert.Equal("Exercices 2025 et 2026 - période du 01/01 au 31/12", lr.GetParameters()("TITRE2").Values(0))
+            Assert.Equal(1000.0, CDbl(Lignes(fevrier).Single(Function(r) r("CODE") = "646000")("MT2")))
+            Assert.Equal("Exercices 2023 et 2024 - période du 01/01 au 29/02", fevrier.GetParameters()("TITRE2").Values(0))
         Finally
-            Directory.Delete(archive, True)
+            For Each archive In archives
+                Directory.Delete(archive, True)
+            Next
         End Try
     End Sub
 
