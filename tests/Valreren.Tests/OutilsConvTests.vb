@@ -12,6 +12,9 @@ Public Class OutilsConvTests
             Assert.Equal("#03/05/2024#", OutilsConv.Date2DateSQL(New Date(2024, 3, 5)))
             ' le montant garde un point décimal quelle que soit la culture
             Assert.Equal("1234.57", OutilsConv.Montant2MontantSQL(1234.567))
+            ' la date garde ses barres quand la culture en sépare les parties autrement
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("de-DE")
+            Assert.Equal("#03/05/2024#", OutilsConv.Date2DateSQL(New Date(2024, 3, 5)))
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try
