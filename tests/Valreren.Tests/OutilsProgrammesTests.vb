@@ -192,6 +192,8 @@ Public Class OutilsProgrammesTests
         ' 9 511 jours après le 01/01/2000, et 3 600 pas de deux secondes
         Assert.Equal({"Date de la version [9511.3600] : 15/01/2026 02:00:00"}, saisir("7.3.9511.3600"))
         Assert.Equal({"N° de version invalide."}, saisir("9511"))
+        ' des lettres O tapées pour des zéros
+        Assert.Equal({"N° de version invalide."}, saisir("7.3.9511.36OO"))
         ' proposé : le numéro du programme
         Dim v = FileVersionInfo.GetVersionInfo(Params.iSysteme.ExecutableAg)
         Assert.StartsWith("Date de la version [" & v.ProductBuildPart & "." & v.ProductPrivatePart & "] : ", saisir(Nothing).Single())
