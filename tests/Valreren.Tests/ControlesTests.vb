@@ -85,6 +85,28 @@ Public Class ControlesTests
     End Sub
 
     <Fact>
+    Public Sub La_calculatrice_d_un_montant_part_du_montant_et_y_ecrit_son_resultat()
+        ' Réglé comme le montant d'une dépense : un opérateur tapé dans la zone ouvre la calculatrice, ses boutons cliqués
+        Dim m As New ctrlMontant With {.agAvecCalculatrice = True}
+        Dim saisie = m.Controls("Saisie")
+        Dim calculer = Sub(texte As String, operateur As Char, boutons As String())
+                           saisie.Text = texte
+                           Dialogues.Fenetres(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(saisie, {New KeyPressEventArgs(operateur)}),
+                                              Sub(f)
+                                                  For Each b In boutons
+                                                      Zone(Of Button)(f, b).PerformClick()
+                                                  Next
+                                              End Sub)
+                       End Sub
+        ' 0 + 12, changé de signe, puis 3 : -123
+        calculer("0", "+"c, {"b1", "b2", "plusmoins", "b3", "egal"})
+        Assert.Equal("-123,00", saisie.Text)
+        ' 100 x puis = sans second nombre : le montant reste
+        calculer("100", "*"c, {"egal"})
+        Assert.Equal("100,00", saisie.Text)
+    End Sub
+
+    <Fact>
     Public Sub Une_liste_obligatoire_refuse_le_vide_et_les_codes_hors_selection()
         Dim f As New frmJournalEcrituresParRubriques(frmJournalEcrituresParRubriques.eMode.Brouillard)
         f.Show()
