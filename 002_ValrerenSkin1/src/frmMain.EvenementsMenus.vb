@@ -97,7 +97,7 @@ Partial Public Class frmMain
 
 #Region "Evènements de menus"
 
-  Private Sub MenuItem90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegénérationDujeuDessaiToolStripMenuItem.Click
+  Private Sub RegénérationDujeuDessaiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegénérationDujeuDessaiToolStripMenuItem.Click
     If uiMain.RegenererJeuEssai(Params.iUtilisateur.Nom) Then
       ' Parameters are reloaded and the screen refreshed only when regeneration reports success.
       Params.ChargerParametresUtilisateur(0, 0)
@@ -106,7 +106,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub MenuItem92_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoixDeLexerciceactifArchivéToolStripMenuItem.Click
+  Private Sub ChoixDeLexerciceactifArchivéToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChoixDeLexerciceactifArchivéToolStripMenuItem.Click
     Dim myDialogResult As DialogResult
     Try
       ' User parameters are saved before the exercise dialog opens, so they are stored whatever
@@ -127,7 +127,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub MenuItem134_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurgeDeLexerciceLePlusAncienToolStripMenuItem.Click
+  Private Sub PurgeDeLexerciceLePlusAncienToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurgeDeLexerciceLePlusAncienToolStripMenuItem.Click
     ' The Sub returns nothing itself, so callers must test MdpPersoOK right after it.
     SaisieMdpPersonnel(Ressources.LireChaine("MsgPurgeExercice1", False))
     If Params.iUtilisateur.MdpPersoOK = True Then
@@ -138,7 +138,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub MenuItem91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RéorganisationDesfichiersToolStripMenuItem.Click
+  Private Sub RéorganisationDesfichiersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RéorganisationDesfichiersToolStripMenuItem.Click
     Try
       Dim myF As New frmReorganisationFichiers
       myF.MdiParent = Me
@@ -152,7 +152,7 @@ Partial Public Class frmMain
   End Sub
 
 
-  Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActesMédicauxToolStripMenuItem.Click
+  Private Sub ActesMédicauxToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActesMédicauxToolStripMenuItem.Click
     ' A True result means the limit is reached, and the command ends before any screen is built.
     ' The check sits outside Try, so errors from it are not caught here.
     If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") = True Then Exit Sub
@@ -189,7 +189,7 @@ Partial Public Class frmMain
 
   End Sub
 
-  Private Sub MenuItem76_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FichierDesPatientsToolStripMenuItem.Click
+  Private Sub FichierDesPatientsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FichierDesPatientsToolStripMenuItem.Click
     If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") = True Then Exit Sub
     SaisieMdpPersonnel(Ressources.LireChaine("TitreFichierPatients", False))
     If Params.iUtilisateur.MdpPersoOK = True Then
@@ -203,7 +203,7 @@ Partial Public Class frmMain
 
   End Sub
 
-  Private Sub MenuItem122_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParCompteDenomenclatureToolStripMenuItem.Click
+  Private Sub ParCompteDenomenclatureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParCompteDenomenclatureToolStripMenuItem.Click
     'ecran des brouillard des Charges et des produits
     Dim myF As New frmJournalEcrituresParComptesNomenclature(frmJournalEcrituresParComptesNomenclature.eMode.Brouillard)
     AddHandler myF.FormClosed, AddressOf AllFormClosed
@@ -212,7 +212,7 @@ Partial Public Class frmMain
 
   End Sub
 
-  Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LivresDeCaisseEtBanquesToolStripMenuItem.Click
+  Private Sub LivresDeCaisseEtBanquesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LivresDeCaisseEtBanquesToolStripMenuItem.Click
 
     SaisieMdpPersonnel(Ressources.LireChaine("Titre00002", False))
 
@@ -224,7 +224,7 @@ Partial Public Class frmMain
     End If
   End Sub
 
-  Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DépensesToolStripMenuItem.Click
+  Private Sub DépensesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DépensesToolStripMenuItem.Click
     If Protection.VerifierLimite(Protection.eTypeLimite.Six, "Err00082") = True Then Exit Sub
 
     Try
