@@ -24,7 +24,7 @@ Partial Public Class frmMain
       If Params.iUtilisateur.ModeArchive = True Then
 
         'Menus globaux pour les exercices archives
-        QuitterToolStripMenuItem.Enabled = False
+        SaisieDesÉcrituresToolStripMenuItem.Enabled = False
         RemisesEnBanqueToolStripMenuItem.Enabled = False
         TierspayantEtPaiementsDifférésToolStripMenuItem.Enabled = False
         ValidationDuBrouillardToolStripMenuItem.Enabled = False

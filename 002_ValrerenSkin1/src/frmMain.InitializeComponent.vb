@@ -28,8 +28,8 @@ Partial Public Class frmMain
 		Me.HelpProvider1 = New System.Windows.Forms.HelpProvider
 		Me.PanelFond = New System.Windows.Forms.Panel
 		Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
-		Me.FichierToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-		Me.QuitterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+		Me.ComptabilitéToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+		Me.SaisieDesÉcrituresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
 		Me.DépensesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
 		Me.ActesMédicauxToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
 		Me.AutresrecettesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -338,26 +338,26 @@ Partial Public Class frmMain
 		'
 		'MenuStrip1
 		'
-		Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FichierToolStripMenuItem, Me.ImmobilisationsToolStripMenuItem, Me.StatistiquesToolStripMenuItem, Me.TablesToolStripMenuItem, Me.SystèmeToolStripMenuItem, Me.OutilsToolStripMenuItem, Me.DéveloppementToolStripMenuItem, Me.AideToolStripMenuItem})
+		Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ComptabilitéToolStripMenuItem, Me.ImmobilisationsToolStripMenuItem, Me.StatistiquesToolStripMenuItem, Me.TablesToolStripMenuItem, Me.SystèmeToolStripMenuItem, Me.OutilsToolStripMenuItem, Me.DéveloppementToolStripMenuItem, Me.AideToolStripMenuItem})
 		Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
 		Me.MenuStrip1.Name = "MenuStrip1"
 		Me.MenuStrip1.Size = New System.Drawing.Size(821, 24)
 		Me.MenuStrip1.TabIndex = 7
 		Me.MenuStrip1.Text = "MenuStrip1"
 		'
-		'FichierToolStripMenuItem
+		'ComptabilitéToolStripMenuItem
 		'
-		Me.FichierToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.QuitterToolStripMenuItem, Me.RemisesEnBanqueToolStripMenuItem, Me.TierspayantEtPaiementsDifférésToolStripMenuItem, Me.ToolStripMenuItem1, Me.ValidationDuBrouillardToolStripMenuItem, Me.ToolStripMenuItem2, Me.PointageCaisseEtBanquesToolStripMenuItem, Me.ToolStripMenuItem3, Me.ConsultationsÉcranToolStripMenuItem, Me.JournauxEtLivresComptablesToolStripMenuItem, Me.DéclarationFiscale2035ToolStripMenuItem, Me.BalancesToolStripMenuItem, Me.AnalysesAnnuellesToolStripMenuItem, Me.ToolStripMenuItem4, Me.ClôtureAnnuelleToolStripMenuItem, Me.ToolStripMenuItem5, Me.QuitterAg2035ToolStripMenuItem})
-		Me.FichierToolStripMenuItem.Name = "FichierToolStripMenuItem"
-		Me.FichierToolStripMenuItem.Size = New System.Drawing.Size(88, 20)
-		Me.FichierToolStripMenuItem.Text = "&Comptabilité"
+		Me.ComptabilitéToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SaisieDesÉcrituresToolStripMenuItem, Me.RemisesEnBanqueToolStripMenuItem, Me.TierspayantEtPaiementsDifférésToolStripMenuItem, Me.ToolStripMenuItem1, Me.ValidationDuBrouillardToolStripMenuItem, Me.ToolStripMenuItem2, Me.PointageCaisseEtBanquesToolStripMenuItem, Me.ToolStripMenuItem3, Me.ConsultationsÉcranToolStripMenuItem, Me.JournauxEtLivresComptablesToolStripMenuItem, Me.DéclarationFiscale2035ToolStripMenuItem, Me.BalancesToolStripMenuItem, Me.AnalysesAnnuellesToolStripMenuItem, Me.ToolStripMenuItem4, Me.ClôtureAnnuelleToolStripMenuItem, Me.ToolStripMenuItem5, Me.QuitterAg2035ToolStripMenuItem})
+		Me.ComptabilitéToolStripMenuItem.Name = "ComptabilitéToolStripMenuItem"
+		Me.ComptabilitéToolStripMenuItem.Size = New System.Drawing.Size(88, 20)
+		Me.ComptabilitéToolStripMenuItem.Text = "&Comptabilité"
 		'
-		'QuitterToolStripMenuItem
+		'SaisieDesÉcrituresToolStripMenuItem
 		'
-		Me.QuitterToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DépensesToolStripMenuItem, Me.ActesMédicauxToolStripMenuItem, Me.AutresrecettesToolStripMenuItem, Me.VirementsinternesToolStripMenuItem, Me.TransfertsDeCompteÀCompteToolStripMenuItem, Me.RemboursementEmpruntsToolStripMenuItem, Me.VéhiculesEtFraisKilométriquesToolStripMenuItem, Me.FraisDeRepasToolStripMenuItem, Me.ToolStripMenuItem6, Me.VisualisationsDeContrôleToolStripMenuItem, Me.EditionsDeContrôleToolStripMenuItem})
-		Me.QuitterToolStripMenuItem.Name = "QuitterToolStripMenuItem"
-		Me.QuitterToolStripMenuItem.Size = New System.Drawing.Size(253, 22)
-		Me.QuitterToolStripMenuItem.Text = "&Saisie des écritures"
+		Me.SaisieDesÉcrituresToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DépensesToolStripMenuItem, Me.ActesMédicauxToolStripMenuItem, Me.AutresrecettesToolStripMenuItem, Me.VirementsinternesToolStripMenuItem, Me.TransfertsDeCompteÀCompteToolStripMenuItem, Me.RemboursementEmpruntsToolStripMenuItem, Me.VéhiculesEtFraisKilométriquesToolStripMenuItem, Me.FraisDeRepasToolStripMenuItem, Me.ToolStripMenuItem6, Me.VisualisationsDeContrôleToolStripMenuItem, Me.EditionsDeContrôleToolStripMenuItem})
+		Me.SaisieDesÉcrituresToolStripMenuItem.Name = "SaisieDesÉcrituresToolStripMenuItem"
+		Me.SaisieDesÉcrituresToolStripMenuItem.Size = New System.Drawing.Size(253, 22)
+		Me.SaisieDesÉcrituresToolStripMenuItem.Text = "&Saisie des écritures"
 		'
 		'DépensesToolStripMenuItem
 		'

@@ -2,8 +2,8 @@ Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents FichierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents QuitterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComptabilitéToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaisieDesÉcrituresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RemisesEnBanqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TierspayantEtPaiementsDifférésToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImmobilisationsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
