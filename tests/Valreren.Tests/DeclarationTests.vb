@@ -32,7 +32,7 @@ Public Class DeclarationTests
     End Function
 
     ''' <summary>
-    ''' Mène une action d'un écran ; les états qu'elle ouvre en modal sont lus puis fermés (rendus dans l'ordre), l'écran
+    ''' Mène une action d'un écran ; les états qu'elle ouvre en modal sont lus (une fois chacun) puis fermés (rendus dans l'ordre), l'écran
     ''' de saisie du tableau OG24 est validé tel quel ; aucun message ne doit s'afficher.
     ''' </summary>
     Friend Shared Function Etats(ByVal Action As Action) As List(Of LocalReport)
@@ -40,7 +40,8 @@ Public Class DeclarationTests
         Dim messages = Dialogues.Pendant(Sub() Dialogues.Fenetres(Action, Sub(f)
                                                                Dim rv = f.Controls.OfType(Of ReportViewer)().FirstOrDefault()
                                                                If rv IsNot Nothing Then
-                                                                   lus.Add(rv.LocalReport) : f.DialogResult = DialogResult.Cancel
+                                                                   If Not lus.Contains(rv.LocalReport) Then lus.Add(rv.LocalReport)
+                                                                   f.DialogResult = DialogResult.Cancel
                                                                ElseIf TypeOf f Is frmTableauOG24Affichage Then
                                                                    Zone(Of Button)(Zone(Of Control)(f, "btnContinuer"), "Button1").PerformClick()
                                                                End If
