@@ -421,7 +421,6 @@ Public Module OutilsUtilisateur
             aCMD = New OleDbCommand(sql, Connexion)
             cptCommande = aCMD.ExecuteNonQuery
 
-            Connexion.Close()
         Catch excpt As Exception
             AfficherException(excpt, "", "")
         Finally

@@ -502,7 +502,6 @@ Public Module Reprise
                     dataAccess2.Update(data2)
                 End If
             Next
-            iBase1.Close()
         Catch ex As Exception
             AfficherException(ex, "", "")
         Finally
@@ -540,7 +539,6 @@ Public Module Reprise
                     End If
                 End If
             End If
-            iBase1.Close()
         Catch ex As Exception
             AfficherException(ex, "", "")
         Finally

@@ -29,7 +29,6 @@ Public Module Statistiques
                 Dim dtEX As New DataTable
                 daEX.Fill(dtEX)
                 If dtEX.Rows.Count > 0 Then dtRet.Merge(dtEX)
-                cxe.Close()
             End Using
         Next
         Dim TabCols() As Integer = {4, 10}

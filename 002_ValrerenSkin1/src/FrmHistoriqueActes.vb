@@ -40,7 +40,6 @@ Public Class frmHistoriqueActes
                     Using dbArchive As New OleDbConnection(Params.iSysteme.Connexion & CheminDeLaBase)
                         dbArchive.Open()
                         ChargerEcritures(dbArchive, True)
-                        dbArchive.Close()
                     End Using
                 Catch ex As Exception
 
