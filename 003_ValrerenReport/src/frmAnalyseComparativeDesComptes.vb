@@ -21,12 +21,12 @@ Public Class frmAnalyseComparativeDesComptes
         Me.m_exercice1 = exercice1
         Me.m_exercice2 = exercice2
         ' Both periods keep the day and month of datedeb and datefin in each year, e.g. 15/03 with
-        ' exercice1 in 2022 gives 15/03/2022. A 29 February becomes 28 February
-        ' when the target year is not a leap year.
-        Me.m_datedeb1 = New Date(exercice1.Year, datedeb.Month, Math.Min(datedeb.Day, Date.DaysInMonth(exercice1.Year, datedeb.Month)))
-        Me.m_datefin1 = New Date(exercice1.Year, datefin.Month, Math.Min(datefin.Day, Date.DaysInMonth(exercice1.Year, datefin.Month)))
-        Me.m_datedeb2 = New Date(exercice2.Year, datedeb.Month, Math.Min(datedeb.Day, Date.DaysInMonth(exercice2.Year, datedeb.Month)))
-        Me.m_datefin2 = New Date(exercice2.Year, datefin.Month, Math.Min(datefin.Day, Date.DaysInMonth(exercice2.Year, datefin.Month)))
+        ' exercice1 in 2022 gives 15/03/2022. AddYears turns a 29 February
+        ' into 28 February when the target year is not a leap year.
+        Me.m_datedeb1 = datedeb.Date.AddYears(exercice1.Year - datedeb.Year)
+        Me.m_datefin1 = datefin.Date.AddYears(exercice1.Year - datefin.Year)
+        Me.m_datedeb2 = datedeb.Date.AddYears(exercice2.Year - datedeb.Year)
+        Me.m_datefin2 = datefin.Date.AddYears(exercice2.Year - datefin.Year)
         ' Data is loaded in the constructor behind a wait window, so NoRecord is already known
         ' before the form is shown.
         Dim frm As Form = OutilsEcran.OuvrirFenetreAttente(Ressources.LireChaine("Msg000019", False), "")
@@ -185,7 +185,6 @@ Public Class frmAnalyseComparativeDesComptes
                         If dt2.Rows.Count > 0 Then
                             dtBro.Merge(dt2)
                         End If
-                        cn2.Close()
                     End Using
                 End If
             Next
