@@ -240,10 +240,10 @@ Public Class frmEcritureType
                     Me.m_saisieEC = False
                     Me.ActiverControlesSelonEtat()
                     Me.m_dt.DefaultView.Sort = "LIB"
-                    ' Find returns a position in the view sorted on LIB, and that position is then
-                    ' used as an index into Rows. This only matches while Rows is in LIB order, as
-                    ' ChargerTable loads it.
-                    Me.m_indextable = Me.m_dt.DefaultView.Find(Me.ctrlLIB.agValue)
+                    ' Find returns a position in the view sorted on LIB; the row found there gives
+                    ' the index into Rows, which a record renamed and saved from the navigation
+                    ' prompt (no reload) has put out of LIB order.
+                    Me.m_indextable = Me.m_dt.Rows.IndexOf(Me.m_dt.DefaultView(Me.m_dt.DefaultView.Find(Me.ctrlLIB.agValue)).Row)
                     Me.AfficherEnregistrement()
                     Me.ActiverControlesSelonEnregistrement()
                     Me.ActiveControl = Me.ctrlMTE.Saisie

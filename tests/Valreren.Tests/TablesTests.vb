@@ -62,6 +62,17 @@ Public Class TablesTests
     Public Sub Une_ecriture_type_creee_s_imprime_puis_se_supprime()
         Dim f = Ouvrir(New frmEcritureType)
         Try
+            ' renommée puis enregistrée en passant à la suivante, une autre choisie ensuite s'affiche bien
+            Saisir(f, "ctrlLIB", "Abonnement téléphonique")
+            Saisir(f, "ctrlLIB", "Zz abonnement")
+            Assert.Single(Dialogues.Pendant(Sub() Zone(Of Button)(f, "btnNext").PerformClick(), DialogResult.Yes))
+            Zone(Of Button)(Zone(Of Control)(f, "CtrlTroisBoutons1"), "btn3").PerformClick()
+            ' tapée puis quittée, comme d'une tabulation
+            Zone(Of ctrlListe)(f, "ctrlLIB").Controls("Saisie").Text = "Loyer du cabinet"
+            OutilsEcran.TerminerSaisie(f)
+            Assert.Equal({"Loyer du cabinet", "850"}, {Zone(Of ctrlListe)(f, "ctrlLIB").agValue, CStr(Zone(Of ctrlMontant)(f, "ctrlMTE").agValue)})
+            Zone(Of Button)(Zone(Of Control)(f, "CtrlTroisBoutons1"), "btn3").PerformClick()
+
             Saisir(f, "ctrlLIB", "Abonnement internet")
             Zone(Of ctrlMontant)(f, "ctrlMTE").agValue = 29.99
             Saisir(f, "ctrlCPT", "626000")
@@ -73,7 +84,7 @@ Public Class TablesTests
             Assert.Equal({"29.99", "626000", "1", "100", "D", "2"}, {"MTE", "CPT", "CTP", "PCT", "TYP", "MON"}.Select(Function(c) Convert.ToString(ligne(c), Globalization.CultureInfo.InvariantCulture)))
 
             Dim lr = DeclarationTests.Etats(Sub() Zone(Of ctrlPreviewPrint)(f, "CtrlPreviewPrint1").agRaisePreview()).Single()
-            Assert.Equal({"Abonnement internet", "Abonnement téléphonique", "Loyer du cabinet"}, DeclarationTests.Lignes(lr).Select(Function(r) CStr(r("LIB"))))
+            Assert.Equal({"Abonnement internet", "Loyer du cabinet", "Zz abonnement"}, DeclarationTests.Lignes(lr).Select(Function(r) CStr(r("LIB"))))
 
             ' choisie de nouveau, elle est supprimée après confirmation
             Saisir(f, "ctrlLIB", "abonnement internet")
