@@ -401,51 +401,56 @@ Public Class frmTableauxOG
         Dim NomFichierCumuls As String, NomFichierDetails As String, NomFichierOG33 As String, NomFichierOG32 As String, NomFichierOG34 As String
         Dim DossierEnvoiEDI As String
         Me.Cursor = Cursors.WaitCursor
+        Try
 
-        If Not m_balanceOK Then
-            Me.Cursor = Cursors.WaitCursor
-            CalculerBalanceDeCloture(cAnnee.agDateValue, bro_ecr2.Checked)
+            If Not m_balanceOK Then
+                Me.Cursor = Cursors.WaitCursor
+                CalculerBalanceDeCloture(cAnnee.agDateValue, bro_ecr2.Checked)
+                Me.Cursor = Cursors.Default
+            End If
+
+            If Not m_tableau24OK Then
+                CalculerTableauOG24(cAnnee.agDateValue, bro_ecr2.Checked)
+                ' During export the saved OG24.xml, if present, is loaded without a prompt.
+                ChargerSauvegardeOG24(True)
+                Try
+                    ' Export stops with Err00098 if any OG24 row lacks CODE1, CODE2 or CODE3. This
+                    ' check runs only when OG24 was recomputed here, and an error inside the loop lets
+                    ' the export continue.
+                    For Each row24 As DataRow In DonneesTableauOG24.Rows
+                        If row24("CODE1").ToString() = "" Or row24("CODE2").ToString() = "" Or row24("CODE3").ToString() = "" Then
+                            MessageErreur("MsgErreur", "Err00098", "", "", Nothing, Nothing)
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End If
+                    Next
+                Catch ex As Exception
+
+                End Try
+            End If
+
+            If Not m_tableau27OK Then CalculerTableauOG27(cAnnee.agDateValue, bro_ecr2.Checked)
+            If Not m_tableau31OK Then CalculerTableauOG31(cAnnee.agDateValue, bro_ecr2.Checked)
+
+            DossierEnvoiEDI = Params.iUtilisateur.DossierUtilisateur
+            ' Appends a trailing backslash so the file names join correctly, as AjouterAntislash does
+            ' elsewhere.
+            If Strings.Right(DossierEnvoiEDI, 1) <> "\" Then DossierEnvoiEDI = DossierEnvoiEDI & "\"
+            NomFichierDetails = DossierEnvoiEDI & "EDI-TDFC_BalanceDeClotureDetail_" & cAnnee.agValue & ".csv"
+            NomFichierCumuls = DossierEnvoiEDI & "EDI-TDFC_BalanceDeClotureCumuls_" & cAnnee.agValue & ".csv"
+            NomFichierOG33 = DossierEnvoiEDI & "EDI-TDFC_OGBNC03_" & cAnnee.agValue & ".csv"
+            NomFichierOG32 = DossierEnvoiEDI & "EDI-TDFC_OGBNC02_" & cAnnee.agValue & ".csv"
+            NomFichierOG34 = DossierEnvoiEDI & "EDI-TDFC_OGBNC04_" & cAnnee.agValue & ".csv"
+
+            ExporterDonneesEDI(NomFichierDetails, NomFichierCumuls, NomFichierOG33, NomFichierOG32, NomFichierOG34)
+
             Me.Cursor = Cursors.Default
-        End If
+            MessageInformation("Titre00007", "Msg000136", "", "")
 
-        If Not m_tableau24OK Then
-            CalculerTableauOG24(cAnnee.agDateValue, bro_ecr2.Checked)
-            ' During export the saved OG24.xml, if present, is loaded without a prompt.
-            ChargerSauvegardeOG24(True)
-            Try
-                ' Export stops with Err00098 if any OG24 row lacks CODE1, CODE2 or CODE3. This
-                ' check runs only when OG24 was recomputed here, and an error inside the loop lets
-                ' the export continue.
-                For Each row24 As DataRow In DonneesTableauOG24.Rows
-                    If row24("CODE1").ToString() = "" Or row24("CODE2").ToString() = "" Or row24("CODE3").ToString() = "" Then
-                        MessageErreur("MsgErreur", "Err00098", "", "", Nothing, Nothing)
-                        Me.Cursor = Cursors.Default
-                        Exit Sub
-                    End If
-                Next
-            Catch ex As Exception
-
-            End Try
-        End If
-
-        If Not m_tableau27OK Then CalculerTableauOG27(cAnnee.agDateValue, bro_ecr2.Checked)
-        If Not m_tableau31OK Then CalculerTableauOG31(cAnnee.agDateValue, bro_ecr2.Checked)
-
-        DossierEnvoiEDI = Params.iUtilisateur.DossierUtilisateur
-        ' Appends a trailing backslash so the file names join correctly, as AjouterAntislash does
-        ' elsewhere.
-        If Strings.Right(DossierEnvoiEDI, 1) <> "\" Then DossierEnvoiEDI = DossierEnvoiEDI & "\"
-        NomFichierDetails = DossierEnvoiEDI & "EDI-TDFC_BalanceDeClotureDetail_" & cAnnee.agValue & ".csv"
-        NomFichierCumuls = DossierEnvoiEDI & "EDI-TDFC_BalanceDeClotureCumuls_" & cAnnee.agValue & ".csv"
-        NomFichierOG33 = DossierEnvoiEDI & "EDI-TDFC_OGBNC03_" & cAnnee.agValue & ".csv"
-        NomFichierOG32 = DossierEnvoiEDI & "EDI-TDFC_OGBNC02_" & cAnnee.agValue & ".csv"
-        NomFichierOG34 = DossierEnvoiEDI & "EDI-TDFC_OGBNC04_" & cAnnee.agValue & ".csv"
-
-        ExporterDonneesEDI(NomFichierDetails, NomFichierCumuls, NomFichierOG33, NomFichierOG32, NomFichierOG34)
-
-        Me.Cursor = Cursors.Default
-        MessageInformation("Titre00007", "Msg000136", "", "")
-
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            AfficherException(ex, "", "")
+        End Try
     End Sub
 
     Private Sub CtrlExportEDI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CtrlExportEDI.Load

@@ -122,8 +122,13 @@ Public Class DeclarationTests
         f.Show()
         Try
             Zone(Of RadioButton)(f, "bro_ecr3").Checked = True
-            Dim messages = Dialogues.Pendant(Sub() Zone(Of Button)(Zone(Of Control)(f, "CtrlExportEDI"), "Button1").PerformClick())
-            Assert.Equal({Ressources.LireChaine("Msg000136", False)}, messages)
+            Dim exporter = Sub() Zone(Of Button)(Zone(Of Control)(f, "CtrlExportEDI"), "Button1").PerformClick()
+            ' un calcul en erreur (le solde d'un mode de règlement vide) est signalé et le curseur revient
+            Call New OleDb.OleDbCommand("update agfsys set MONTANT = null where CLE = 'MOD' and CODE = 8", Params.iUtilisateur.Base).ExecuteNonQuery()
+            Assert.StartsWith("Valreren a rencontré une erreur", Dialogues.Pendant(exporter).Single())
+            Assert.Equal(Cursors.Default, f.Cursor)
+            Call New OleDb.OleDbCommand("update agfsys set MONTANT = 0 where CLE = 'MOD' and CODE = 8", Params.iUtilisateur.Base).ExecuteNonQuery()
+            Assert.Equal({Ressources.LireChaine("Msg000136", False)}, Dialogues.Pendant(exporter))
         Finally
             f.Close()
         End Try
