@@ -127,7 +127,7 @@ Public Module FISImaj2
 				If Not (IsNumeric(params(0)) And IsNumeric(params(1)) And IsNumeric(params(2))) Then
 					Continue For
 				End If
-				If Left(params(3), 7).ToLower <> "http://" Then
+				If Left(params(3), 7).ToLower <> "http://" And Left(params(3), 8).ToLower <> "https://" Then
 					Continue For
 				End If
 				If CDbl(params(0)) = FileMajorPart And CDbl(params(1)) = FileMinorPart And CDbl(params(2)) > FileBuildPart Then

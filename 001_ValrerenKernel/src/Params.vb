@@ -305,7 +305,7 @@ Public Module Params
             iSysteme.SiteWeb = CStr(gen.Item("SiteWeb"))
             If iSysteme.SiteWeb Is Nothing Then iSysteme.SiteWeb = "http://www.editeur.example/Valreren"
             iSysteme.SiteWebDALNERIA = CStr(gen.Item("SiteWebDALNERIA"))
-            If iSysteme.SiteWebDALNERIA Is Nothing Then iSysteme.SiteWebDALNERIA = "http://www.editeur.example"
+            If iSysteme.SiteWebDALNERIA Is Nothing Then iSysteme.SiteWebDALNERIA = "https://www.editeur.example"
             'automatisation test fichiers FEC
             iSysteme.SiteWebDGFIP = CStr(gen.Item("SiteWebDGFIP"))
             If iSysteme.SiteWebDGFIP Is Nothing Then iSysteme.SiteWebDGFIP = "http://www.economie.gouv.fr/dgfip/outil-test-des-fichiers-des-ecritures-comptables-fec"

@@ -33,6 +33,9 @@ Public Class OutilsTests
                            "7,4,9999,http://h/autre.ex_", "8,3,9999,http://h/v8.ex_", "7,3,9700,ftp://h/ftp.ex_", "7,3,9700", "7,3,9600,http://h/nouvelle.ex_"})
         Assert.Equal("http://h/nouvelle.ex_", FISImaj2.AnalyserListeMAJ(Scratch, "Ag2035v7", 7, 3, 9511))
         Assert.Equal("", FISImaj2.AnalyserListeMAJ(Scratch, "Ag2035v7", 7, 3, 9600))
+        ' un lien sécurisé est offert comme les autres
+        File.WriteAllLines(Path.Combine(Scratch, "Ag2035v7.txt"), {"7,3,9700,https://h/sure.ex_"})
+        Assert.Equal("https://h/sure.ex_", FISImaj2.AnalyserListeMAJ(Scratch, "Ag2035v7", 7, 3, 9600))
     End Sub
 
     <Fact>
