@@ -60,7 +60,7 @@ Public Module Outils
 
     Public Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
 
-    Public Declare Function GetTickCount Lib "kernel32" () As Long
+    Public Declare Function GetTickCount Lib "kernel32" () As Integer
 
     Public Sub AfficherException(ByVal TheEx As System.Exception,
                                     Optional ByVal ChaineTitre As String = "",
